@@ -1,0 +1,61 @@
+Partial Class ColoriNew
+    Inherits System.Windows.Forms.Form
+#Region "Codice generato da Progettazione Windows Form "
+    Public WithEvents Picture1 As System.Windows.Forms.PictureBox
+    Friend WithEvents ButtonUscita As System.Windows.Forms.Button
+    Public WithEvents _Colori_0 As System.Windows.Forms.Button
+    Public WithEvents Colori As Microsoft.VisualBasic.Compatibility.VB6.ButtonArray
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Public WithEvents _Colori_1 As System.Windows.Forms.Button
+    Public WithEvents _Colori_2 As System.Windows.Forms.Button
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Public WithEvents _Colori_4 As System.Windows.Forms.Button
+    Friend WithEvents ButtonAnnulla As System.Windows.Forms.Button
+    Public WithEvents _Colori_3 As System.Windows.Forms.Button
+    Public WithEvents _Colori_5 As System.Windows.Forms.Button
+    Public WithEvents Timer1 As System.Windows.Forms.Timer
+    Public WithEvents _Colori_6 As System.Windows.Forms.Button
+    Public WithEvents _Colori_7 As System.Windows.Forms.Button
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Public WithEvents _Colori_8 As System.Windows.Forms.Button
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Public WithEvents _Colori_9 As System.Windows.Forms.Button
+    Public WithEvents _Grigio_0 As System.Windows.Forms.Button
+    Public WithEvents Grigio As Microsoft.VisualBasic.Compatibility.VB6.ButtonArray
+    Public WithEvents PictureBoxArray1 As Microsoft.VisualBasic.Compatibility.VB6.PictureBoxArray
+    Public WithEvents _Colori_10 As System.Windows.Forms.Button
+    Public WithEvents _Colori_11 As System.Windows.Forms.Button
+    Public WithEvents _Colori_12 As System.Windows.Forms.Button
+    Public WithEvents LabelArray1 As Microsoft.VisualBasic.Compatibility.VB6.LabelArray
+    Public WithEvents _Colori_13 As System.Windows.Forms.Button
+    Public WithEvents _Colori_14 As System.Windows.Forms.Button
+    Public WithEvents _Colori_15 As System.Windows.Forms.Button
+    Public WithEvents _Colori_16 As System.Windows.Forms.Button
+    Public WithEvents _Colori_17 As System.Windows.Forms.Button
+    Public WithEvents _Colori_19 As System.Windows.Forms.Button
+    Public WithEvents _Colori_18 As System.Windows.Forms.Button
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Public WithEvents _Grigio_1 As System.Windows.Forms.Button
+    Public WithEvents _Colori_20 As System.Windows.Forms.Button
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Public WithEvents _Colori_21 As System.Windows.Forms.Button
+    Public WithEvents _Colori_22 As System.Windows.Forms.Button
+    Public WithEvents Picture2 As Microsoft.VisualBasic.Compatibility.VB6.PanelArray
+    Public WithEvents _Picture2_1 As System.Windows.Forms.Panel
+    Public WithEvents _Colori_23 As System.Windows.Forms.Button
+    Public WithEvents _Colori_24 As System.Windows.Forms.Button
+    Public WithEvents _Colori_25 As System.Windows.Forms.Button
+    Public WithEvents _Colori_26 As System.Windows.Forms.Button
+    Public WithEvents _Colori_27 As System.Windows.Forms.Button
+    Public WithEvents _Colori_28 As System.Windows.Forms.Button
+    Public WithEvents _Colori_29 As System.Windows.Forms.Button
+    Public WithEvents _Grigio_2 As System.Windows.Forms.Button
+    Public WithEvents _Colori_30 As System.Windows.Forms.Button
+    Public WithEvents _Colori_31 As System.Windows.Forms.Button
+    Public WithEvents _Colori_32 As System.Windows.Forms.Button
+    Public WithEvents _Colori_33 As System.Windows.Forms.Button
+    Public WithEvents _Colori_34 As System.Windows.Forms.Button
+    Public WithEvents _Colori_35 As System.Windows.Forms.Button
+#End Region
+End Class

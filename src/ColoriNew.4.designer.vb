@@ -1,0 +1,54 @@
+Partial Class ColoriNew
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents _Colori_81 As System.Windows.Forms.Button
+    Public WithEvents _Colori_82 As System.Windows.Forms.Button
+    Public WithEvents _Colori_83 As System.Windows.Forms.Button
+    Public WithEvents _Colori_84 As System.Windows.Forms.Button
+    Public WithEvents _Colori_85 As System.Windows.Forms.Button
+    Public WithEvents _Colori_86 As System.Windows.Forms.Button
+    Public WithEvents _Colori_87 As System.Windows.Forms.Button
+    Public WithEvents _Colori_88 As System.Windows.Forms.Button
+    Public WithEvents _Colori_89 As System.Windows.Forms.Button
+    Public WithEvents _Grigio_8 As System.Windows.Forms.Button
+    Public WithEvents _Colori_90 As System.Windows.Forms.Button
+    Public WithEvents _Colori_91 As System.Windows.Forms.Button
+    Public WithEvents _Colori_92 As System.Windows.Forms.Button
+    Public WithEvents _Colori_93 As System.Windows.Forms.Button
+    Public WithEvents _Colori_94 As System.Windows.Forms.Button
+    Public WithEvents _Colori_95 As System.Windows.Forms.Button
+    Public WithEvents _Colori_96 As System.Windows.Forms.Button
+    Public WithEvents _Colori_97 As System.Windows.Forms.Button
+    Public WithEvents _Colori_98 As System.Windows.Forms.Button
+    Public WithEvents _Colori_99 As System.Windows.Forms.Button
+    Public WithEvents _Grigio_9 As System.Windows.Forms.Button
+    Public WithEvents _Colori_100 As System.Windows.Forms.Button
+    Public WithEvents _Colori_101 As System.Windows.Forms.Button
+    Public WithEvents _Colori_102 As System.Windows.Forms.Button
+    Public WithEvents _Colori_103 As System.Windows.Forms.Button
+    Public WithEvents _Colori_104 As System.Windows.Forms.Button
+    Public WithEvents _Colori_105 As System.Windows.Forms.Button
+    Public WithEvents _Colori_106 As System.Windows.Forms.Button
+    Public WithEvents _Colori_107 As System.Windows.Forms.Button
+    Public WithEvents _Colori_108 As System.Windows.Forms.Button
+    Public WithEvents _Colori_109 As System.Windows.Forms.Button
+    Public WithEvents _Grigio_10 As System.Windows.Forms.Button
+    Public WithEvents _Colori_110 As System.Windows.Forms.Button
+    Public WithEvents _Colori_111 As System.Windows.Forms.Button
+    Public WithEvents _Colori_112 As System.Windows.Forms.Button
+    Public WithEvents _Colori_113 As System.Windows.Forms.Button
+    Public WithEvents _Colori_114 As System.Windows.Forms.Button
+    Public WithEvents _Colori_115 As System.Windows.Forms.Button
+    Public WithEvents _Colori_116 As System.Windows.Forms.Button
+    Public WithEvents _Colori_117 As System.Windows.Forms.Button
+    Public WithEvents _Colori_118 As System.Windows.Forms.Button
+    Public WithEvents _Colori_119 As System.Windows.Forms.Button
+    Public WithEvents _Grigio_11 As System.Windows.Forms.Button
+    Public WithEvents _Colori_120 As System.Windows.Forms.Button
+    Public WithEvents _Colori_121 As System.Windows.Forms.Button
+    Public WithEvents _Colori_122 As System.Windows.Forms.Button
+    Public WithEvents _Colori_123 As System.Windows.Forms.Button
+    Public WithEvents _Colori_124 As System.Windows.Forms.Button
+    Public WithEvents _Colori_125 As System.Windows.Forms.Button
+    Public WithEvents _Colori_126 As System.Windows.Forms.Button
+End Class

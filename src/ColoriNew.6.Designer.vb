@@ -1,0 +1,54 @@
+Partial Class ColoriNew
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents _Colori_172 As System.Windows.Forms.Button
+    Public WithEvents _Colori_173 As System.Windows.Forms.Button
+    Public WithEvents _Colori_174 As System.Windows.Forms.Button
+    Public WithEvents _Colori_175 As System.Windows.Forms.Button
+    Public WithEvents _Colori_176 As System.Windows.Forms.Button
+    Public WithEvents _Colori_177 As System.Windows.Forms.Button
+    Public WithEvents _Colori_178 As System.Windows.Forms.Button
+    Public WithEvents _Colori_179 As System.Windows.Forms.Button
+    Public WithEvents _Grigio_17 As System.Windows.Forms.Button
+    Public WithEvents _Colori_180 As System.Windows.Forms.Button
+    Public WithEvents _Colori_181 As System.Windows.Forms.Button
+    Public WithEvents _Colori_182 As System.Windows.Forms.Button
+    Public WithEvents _Colori_183 As System.Windows.Forms.Button
+    Public WithEvents _Colori_184 As System.Windows.Forms.Button
+    Public WithEvents _Colori_185 As System.Windows.Forms.Button
+    Public WithEvents _Colori_186 As System.Windows.Forms.Button
+    Public WithEvents _Colori_187 As System.Windows.Forms.Button
+    Public WithEvents _Colori_188 As System.Windows.Forms.Button
+    Public WithEvents _Colori_189 As System.Windows.Forms.Button
+    Public WithEvents _Grigio_18 As System.Windows.Forms.Button
+    Public WithEvents _Colori_190 As System.Windows.Forms.Button
+    Public WithEvents _Colori_191 As System.Windows.Forms.Button
+    Public WithEvents _Colori_192 As System.Windows.Forms.Button
+    Public WithEvents _Colori_193 As System.Windows.Forms.Button
+    Public WithEvents _Colori_194 As System.Windows.Forms.Button
+    Public WithEvents _Colori_195 As System.Windows.Forms.Button
+    Public WithEvents _Colori_196 As System.Windows.Forms.Button
+    Public WithEvents _Colori_197 As System.Windows.Forms.Button
+    Public WithEvents _Colori_198 As System.Windows.Forms.Button
+    Public WithEvents _Colori_199 As System.Windows.Forms.Button
+    Public WithEvents _Grigio_19 As System.Windows.Forms.Button
+    Public WithEvents _Colori_200 As System.Windows.Forms.Button
+    Public WithEvents _Colori_201 As System.Windows.Forms.Button
+    Public WithEvents _Colori_202 As System.Windows.Forms.Button
+    Public WithEvents _Colori_203 As System.Windows.Forms.Button
+    Public WithEvents _Colori_204 As System.Windows.Forms.Button
+    Public WithEvents _Colori_205 As System.Windows.Forms.Button
+    Public WithEvents _Colori_206 As System.Windows.Forms.Button
+    Public WithEvents _Colori_207 As System.Windows.Forms.Button
+    Public WithEvents _Colori_208 As System.Windows.Forms.Button
+    Public WithEvents _Colori_209 As System.Windows.Forms.Button
+    Public WithEvents _Grigio_20 As System.Windows.Forms.Button
+    Public WithEvents _Colori_210 As System.Windows.Forms.Button
+    Public WithEvents _Colori_211 As System.Windows.Forms.Button
+    Public WithEvents _Colori_212 As System.Windows.Forms.Button
+    Public WithEvents _Colori_213 As System.Windows.Forms.Button
+    Public WithEvents _Colori_214 As System.Windows.Forms.Button
+    Public WithEvents _Colori_215 As System.Windows.Forms.Button
+    Public WithEvents _Colori_216 As System.Windows.Forms.Button
+    Public WithEvents _Colori_217 As System.Windows.Forms.Button
+End Class
