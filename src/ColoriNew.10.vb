@@ -5,11 +5,6 @@ Partial Friend Class ColoriNew
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' This is the user32 function that maps a system colour index to its current colour value.
-    ''' </summary>
-    Private Declare Function GetSysColor Lib "user32" (ByVal nIndex As Long) As Long
-
-    ''' <summary>
     ''' This is the model for the other eighteen swatch handlers. They differ only in which button
     ''' they read, so any change here must be repeated in all of them. The swatch's BackColor is the
     ''' only input. The three sample labels, the hex label and the form background are set before

@@ -1,11 +1,6 @@
 Partial Class ColoriNew
     Inherits System.Windows.Forms.Form
 
-    ''' <summary>
-    ''' Win32 GetSysColor takes a system colour index and returns that colour's current value as a
-    ''' COLORREF, laid out as 0x00BBGGRR.
-    ''' </summary>
-    Private Declare Function GetSysColor Lib "user32" (ByVal nIndex As Long) As Long
 #Region "Uso"
 
 #Region "178 Click"

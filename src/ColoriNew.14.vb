@@ -2,12 +2,6 @@ Partial Class ColoriNew
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Called only with a system-color index taken from an OLE value. It returns the color in the
-    ''' same 0x00BBGGRR layout that ToOle uses.
-    ''' </summary>
-    Private Declare Function GetSysColor Lib "user32" (ByVal nIndex As Long) As Long
-
-    ''' <summary>
     ''' Previews the swatch color, shows its hex code, then asks for confirmation with the timer
     ''' paused. The preview labels and the form background keep the new color even if the user
     ''' answers No.

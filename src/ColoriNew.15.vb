@@ -4,12 +4,6 @@ Option Explicit On
 Partial Friend Class ColoriNew
 	Inherits System.Windows.Forms.Form
 
-    ''' <summary>
-    ''' Takes a system colour index and returns that colour as a COLORREF. It is reached only for
-    ''' OLE values with the high byte set.
-    ''' </summary>
-    Private Declare Function GetSysColor Lib "user32" (ByVal nIndex As Long) As Long
-
 
 	''' <summary>
 	''' Handles a palette swatch: it previews the colour, shows its code, then asks whether to keep

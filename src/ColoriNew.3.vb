@@ -2,12 +2,6 @@ Partial Friend Class ColoriNew
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Resolves a system colour index to its colour value, which comes back in the same 0x00BBGGRR
-    ''' byte layout as an OLE colour.
-    ''' </summary>
-    Private Declare Function GetSysColor Lib "user32" (ByVal nIndex As Long) As Long
-
-    ''' <summary>
     ''' Previews this swatch's colour, shows its hex code and asks for confirmation. Yes hands over
     ''' to Button2_Click, and No restarts Tempo. Every other swatch handler repeats these steps with
     ''' only the source button changed.

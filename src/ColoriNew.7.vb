@@ -6,12 +6,6 @@ Partial Friend Class ColoriNew
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Takes a system color index and returns the color the system currently uses for it, laid out
-    ''' as 0x00BBGGRR.
-    ''' </summary>
-    Private Declare Function GetSysColor Lib "user32" (ByVal nIndex As Long) As Long
-
-    ''' <summary>
     ''' Previews the color of swatch 100 on three labels and on the form, shows its code in Label3,
     ''' then asks whether to pick it. The eighteen handlers below repeat these steps with only the
     ''' button changed, so a change made here must be made in all of them.

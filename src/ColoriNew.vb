@@ -35,30 +35,10 @@ Partial Friend Class ColoriNew
 	Private TagColore As Integer
  Private I As Long
  ''' <summary>
- ''' The call writes the cursor position into the structure, hence ByRef. POINTAPI must lay out as
- ''' two 32-bit integers, x then y, to match the Win32 POINT structure; any other size or order
- ''' gives wrong coordinates. A zero result means the call failed and the point should not be used.
- ''' </summary>
- Private Declare Function GetCursorPos Lib "USER32" (ByRef lpPoint As POINTAPI) As Integer
- ''' <summary>
- ''' Passing 0 as hwnd returns a DC for the whole screen. Every DC obtained here must be given back
- ''' with ReleaseDC using the same hwnd, or one device context stays allocated for each sample
- ''' taken.
- ''' </summary>
- Private Declare Function GetDC Lib "USER32" (ByVal hwnd As Integer) As Integer
- ''' <summary>
  ''' The hwnd must be the one passed to GetDC for this hdc. It returns 1 when the DC was released
  ''' and 0 when it was not.
  ''' </summary>
  Private Declare Function ReleaseDC Lib "USER32" (ByVal hwnd As Integer, ByVal hdc As Integer) As Integer
- ''' <summary>
- ''' Returns the COLORREF of the pixel at x, y in the DC's coordinates; for the screen DC these are
- ''' the screen coordinates that GetCursorPos writes. When the point lies outside the DC's clipping
- ''' region it returns CLR_INVALID, &amp;HFFFFFFFF, which reads as -1 in an Integer. Split into
- ''' channels, that value gives 255, 255, 255 and looks like white, so it has to be tested before
- ''' use.
- ''' </summary>
- Private Declare Function GetPixel Lib "GDI32" (ByVal hdc As Integer, ByVal x As Integer, ByVal y As Integer) As Integer
  ''' <summary>
  ''' nIndex is a system colour index, one of the COLOR_ constants. The result is a COLORREF in the
  ''' same 0x00BBGGRR order as lngColour.

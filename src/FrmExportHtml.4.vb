@@ -194,7 +194,7 @@ Partial Friend Class FrmExportHtml
         '*********************************************************************************************************************
 
         For I = Len(NomeMDb) To 1 Step -1
-            If Chr(Asc(Mid(NomeMDb, I, 1))) = "\" Then
+            If Chr(Asc(Mid(NomeMDb, I, 1))) = "\" Or Mid(NomeMDb, I, 1) = "/" Then
                 PathDataAziendale = Mid(NomeMDb, 1, I - 1)
                 'Imposto il PATHDATA aziendale in un Variabile
                 PercorsoAziendale = PathDataAziendale
@@ -244,6 +244,65 @@ ErrOpen:
 
 
         End If
+    End Sub
+    ''' <summary>
+    ''' Reads the chosen database's user tables and their fields, in definition order, into Tabelle
+    ''' and Campi of DataBase\Struttura.mdb, writes the layout file "table>field>type" beside the
+    ''' database when there is none, then fills List1 and Combo1.
+    ''' </summary>
+    Public Sub Populate_TreeView()
+        Dim Tabella As ADOX.Table
+        Dim Colonna As ADOX.Column
+        Dim RsTabelle, RsCampi As ADODB.Recordset
+        Dim NomeLayout As String
+        Dim ScriviLayout As Boolean
+
+        MyPercorsoDatabase = strDBLocation
+        dbConnect = New ADODB.Connection
+        dbConnect.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & MyPercorsoDatabase
+        dbConnect.Open()
+        catDB.ActiveConnection = dbConnect ' Collega il Catalog al database scelto
+
+        DBStruttura = New ADODB.Connection
+        DBStruttura.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & My.Application.Info.DirectoryPath & "\DataBase\Struttura.mdb"
+        DBStruttura.Open()
+        DBStruttura.Execute("DELETE FROM Campi")
+        DBStruttura.Execute("DELETE FROM Tabelle")
+        RsTabelle = New ADODB.Recordset
+        RsTabelle.Open("Tabelle", DBStruttura, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
+        RsCampi = New ADODB.Recordset
+        RsCampi.Open("Campi", DBStruttura, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
+
+        NomeLayout = PercorsoAziendale & "\" & Mid(DataAziendale, 1, Len(DataAziendale) - 4) & ".Txt"
+        ScriviLayout = Dir(NomeLayout) = ""
+        If ScriviLayout Then FileOpen(36, NomeLayout, OpenMode.Output)
+        FileOpen(55, My.Application.Info.DirectoryPath & "\Verifiche.Log", OpenMode.Output)
+        For Each Tabella In catDB.Tables
+            If Tabella.Type = "TABLE" Then
+                RsTabelle.AddNew()
+                RsTabelle.Fields("NomeTabella").Value = Tabella.Name
+                RsTabelle.Update()
+                For Each Colonna In Tabella.Columns
+                    RsCampi.AddNew()
+                    RsCampi.Fields("IdTabella").Value = RsTabelle.Fields("id").Value
+                    RsCampi.Fields("Campo").Value = Colonna.Name
+                    RsCampi.Fields("Tipo").Value = TipoCampo(Colonna.Type)
+                    RsCampi.Fields("Lungo").Value = Colonna.DefinedSize
+                    RsCampi.Fields("Ricerca").Value = False
+                    RsCampi.Fields("Contatore").Value = VerificaCampoAutoIncrement(Tabella.Name, MyPercorsoDatabase, Colonna.Name)
+                    RsCampi.Fields("PrimaryKey").Value = VerificaCampoPrimaryKey(Tabella.Name, MyPercorsoDatabase, Colonna.Name)
+                    RsCampi.Fields("Index").Value = VerificaIndex(MyPercorsoDatabase, Tabella.Name, Colonna.Name) <> ""
+                    RsCampi.Fields("Visualizza").Value = True
+                    RsCampi.Update()
+                    If ScriviLayout Then PrintLine(36, Tabella.Name & ">" & Colonna.Name & ">" & TipoCampo(Colonna.Type))
+                Next Colonna
+            End If
+        Next Tabella
+        FileClose(55)
+        If ScriviLayout Then FileClose(36)
+        RsCampi.Close()
+        RsTabelle.Close()
+        PopolaListComnbo()
     End Sub
     ''' <summary>
     ''' Fills List1 and Combo1 with the same table names, sorted by NomeTabella, from the Tabelle

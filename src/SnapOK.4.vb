@@ -67,7 +67,7 @@ Partial Friend Class SnapOK
                     ' .frm files start in the body state 7, so the header block never runs for
                     ' them. Their lines before "Attribute VB_Exposed = False" are then cut by the
                     ' reopen below.
-                    If UCase(Right(Sorgente, 4)) = ".FRM" Then
+                    If UCase(VB.Right(Sorgente, 4)) = ".FRM" Then
                         Colonne = 7
                     End If
                     Do While Not EOF(1)
