@@ -97,6 +97,8 @@ Partial Class ColoriNew
 			End If
 			b.BackColor = System.Drawing.Color.FromArgb(c(0), c(1), c(2))
 			b.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+			b.FlatAppearance.MouseOverBackColor = b.BackColor
+			b.FlatAppearance.MouseDownBackColor = b.BackColor
 			b.UseVisualStyleBackColor = False
 			b.TabStop = False
 			Me.ToolTip2.SetToolTip(b, "RGB(" & c(0) & ", " & c(1) & ", " & c(2) & ")")

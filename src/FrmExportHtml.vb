@@ -165,25 +165,7 @@ Partial Friend Class FrmExportHtml
 	''' </summary>
 	Private Declare Function SendMessage Lib "user32"  Alias "SendMessageA"(ByVal hwnd As Integer, ByVal wMsg As Integer, ByVal wParam As Integer, ByVal lParam As String) As Integer
 	
-	''' <summary>
-	''' The returned Integer is the item ID list of the chosen folder, or zero if the user cancels.
-	''' A nonzero list is allocated by the shell and must be released with CoTaskMemFree once the
-	''' path has been read.
-	''' </summary>
-	Private Declare Function SHBrowseForFolder Lib "shell32" (ByRef lpbi As BrowseInfo) As Integer
-	''' <summary>
-	''' lpBuffer must already be at least MAX_PATH characters long, because the function writes into
-	''' it without knowing its size. Returns zero when the item is not a file-system folder, leaving
-	''' the buffer unchanged.
-	''' </summary>
-	Private Declare Function SHGetPathFromIDList Lib "shell32" (ByVal pidList As Integer, ByVal lpBuffer As String) As Integer
 	
-	Private Declare Function lstrcat Lib "kernel32"  Alias "lstrcatA"(ByVal lpString1 As String, ByVal lpString2 As String) As Integer
-	''' <summary>
-	''' Frees memory allocated by the shell task allocator, such as the list returned by
-	''' SHBrowseForFolder.
-	''' </summary>
-	Private Declare Sub CoTaskMemFree Lib "ole32.dll" (ByVal hMem As Integer)
 	
 	Dim ElencoStrutture As String
 	

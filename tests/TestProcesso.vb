@@ -1,0 +1,60 @@
+' J1 and J16 through the program's own process, as a user drives it: the ending paths call End,
+' which would end the test host too.
+Public Class TestProcesso
+    Private Shared Function Avvia() As Process
+        Dim Info As New ProcessStartInfo("mono", """" & Path.Combine(Programma, "ExportASP.exe") & """") With {.UseShellExecute = False}
+        Info.EnvironmentVariables("PATH") = Programma & ":" & Environment.GetEnvironmentVariable("PATH")
+        Return Process.Start(Info)
+    End Function
+
+    ''' <summary>Waits for a window whose title is Titolo and gives it the focus.</summary>
+    Private Shared Sub Finestra(Titolo As String)
+        For Prova = 1 To 60
+            Dim Cerca = Process.Start(New ProcessStartInfo("xdotool", "search --sync --onlyvisible --name """ & Titolo & """ windowfocus --sync") With {.UseShellExecute = False})
+            If Cerca.WaitForExit(2000) AndAlso Cerca.ExitCode = 0 Then Threading.Thread.Sleep(500) : Exit Sub
+            If Not Cerca.HasExited Then Cerca.Kill()
+        Next
+        Throw New TimeoutException(Titolo)
+    End Sub
+
+    Private Shared Sub Tasti(Testo As String)
+        Process.Start(New ProcessStartInfo("xdotool", Testo) With {.UseShellExecute = False}).WaitForExit()
+    End Sub
+
+    <Fact>
+    Public Sub Avvio_AnnullaIlDialogo_SalutaEFinisce()
+        Dim P = Avvia()
+        Try
+            Finestra("Apri il Database")
+            Tasti("key Escape")
+            Finestra("^OK$")
+            Tasti("key Return")
+            Assert.True(P.WaitForExit(20000))
+        Finally
+            If Not P.HasExited Then P.Kill()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub CaricatoIlDatabase_ChiudiEdEscFinisconoIlProgramma()
+        Dim Db = NuovoDatabase()
+        For Each Uscita In {"key Escape", "Chiudi"}
+            Dim P = Avvia()
+            Try
+                Finestra("Apri il Database")
+                Tasti("type --delay 20 """ & Db & """")
+                Tasti("key Return")
+                Finestra("Compilato il")
+                If Uscita = "Chiudi" Then
+                    ' the menu item "Chiudi", third on the menu bar
+                    Tasti("search --onlyvisible --name ""Compilato il"" mousemove --window %1 310 16 click 1")
+                Else
+                    Tasti(Uscita)
+                End If
+                Assert.True(P.WaitForExit(20000), Uscita)
+            Finally
+                If Not P.HasExited Then P.Kill()
+            End Try
+        Next
+    End Sub
+End Class
