@@ -29,6 +29,16 @@ Friend Module Aiuti
         Return Cartella
     End Function
 
+    ''' <summary>The viewer stand-ins' folder (Notepad.exe, explorer.exe, Explorer), first on PATH
+    ''' as the README's start command puts it, so the program's Shell calls reach them.</summary>
+    Public ReadOnly Visori As String = VisoriSuPath()
+
+    Private Function VisoriSuPath() As String
+        Dim Cartella = Path.GetFullPath(Path.Combine(ExportASP.My.Application.Info.DirectoryPath, "..", "..", "..", "..", "stubs", "Viewer", "bin", "Debug", "net48"))
+        Environment.SetEnvironmentVariable("PATH", Cartella & ":" & Environment.GetEnvironmentVariable("PATH"))
+        Return Cartella
+    End Function
+
     Public ReadOnly Property Programma As String
         Get
             Return ExportASP.My.Application.Info.DirectoryPath

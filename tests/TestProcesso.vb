@@ -3,7 +3,7 @@
 Public Class TestProcesso
     Private Shared Function Avvia() As Process
         Dim Info As New ProcessStartInfo("mono", """" & Path.Combine(Programma, "ExportASP.exe") & """") With {.UseShellExecute = False}
-        Info.EnvironmentVariables("PATH") = Programma & ":" & Environment.GetEnvironmentVariable("PATH")
+        Info.EnvironmentVariables("PATH") = Visori & ":" & Environment.GetEnvironmentVariable("PATH")
         Return Process.Start(Info)
     End Function
 
