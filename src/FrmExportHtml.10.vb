@@ -70,14 +70,14 @@ Partial Friend Class FrmExportHtml
 
         FileOpen(1, FileName & "\KO.asp", OpenMode.Output)
 
-        PrintLine(1, "")
+        PrintLine(1, "<%@language=" & Chr(34) & "VBscript" & Chr(34) & " %>")
         PrintLine(1, " <!--  *************************************************************************************  -->")
         PrintLine(1, " <!--  Questa procedura è stata scritta da : Paolo Valvirex                                    -->")
         PrintLine(1, " <!--  Funzione : ScriveKO                                                                    -->")
         PrintLine(1, " <!--   Data    :  " & Today & "                                                                 -->")
         PrintLine(1, " <!--  *************************************************************************************  -->")
         PrintLine(1, "")
-        PrintLine(1, "<%@language=" & Chr(34) & "VBscript" & Chr(34) & " %>")
+        PrintLine(1, "<%")
         PrintLine(1, "response.Write(" & Chr(34) & "<Html>" & Chr(34) & ")")
         PrintLine(1, "response.Write(" & Chr(34) & "<head>" & Chr(34) & ")")
         PrintLine(1, "response.Write(" & Chr(34) & "<Title>Errore di inserimento Dati: **.. Fare Attenzione ..**</title>" & Chr(34) & ")")
@@ -95,7 +95,7 @@ Partial Friend Class FrmExportHtml
         PrintLine(1, "response.Write(Server.HTMLEncode(request.QueryString(" & Chr(34) & "Errore" & Chr(34) & ") & " & Chr(34) & Chr(34) & "))")
         PrintLine(1, "response.Write(" & Chr(34) & "</center></h1>" & Chr(34) & ")")
         PrintLine(1, "response.Write(" & Chr(34) & "<hr>" & Chr(34) & ")")
-        PrintLine(1, "response.Write(" & Chr(34) & "<center><a href=" & Chr(34) & "javascript:history.back()" & Chr(34) & ">TORNA INDIETRO</a></center>" & Chr(34) & ")")
+        PrintLine(1, "response.Write(" & Chr(34) & "<center><a href=" & Chr(34) & Chr(34) & "javascript:history.back()" & Chr(34) & Chr(34) & ">TORNA INDIETRO</a></center>" & Chr(34) & ")")
         PrintLine(1, "response.Write(" & Chr(34) & "</body>" & Chr(34) & ")")
         PrintLine(1, "response.Write(" & Chr(34) & "</Html>" & Chr(34) & ")")
         PrintLine(1, "%>")
@@ -176,7 +176,7 @@ Partial Friend Class FrmExportHtml
         PrintLine(1, "     dim Rs")
         PrintLine(1, "     ")
         PrintLine(1, "     set Conn = server.createobject(" & Chr(34) & "ADODB.Connection" & Chr(34) & ")")
-        PrintLine(1, "     " & "<!--" & "#include file=" & Chr(34) & "Db.asp" & Chr(34) & "-->")
+        PrintLine(1, "     %>" & "<!--" & "#include file=" & Chr(34) & "Db.asp" & Chr(34) & "--><%")
         PrintLine(1, "      if Session(" & Chr(34) & "StringaConnessione" & Chr(34) & ") <> " & Chr(34) & Chr(34) & " then")
         PrintLine(1, "        Conn.Open Session(" & Chr(34) & "StringaConnessione" & Chr(34) & ")")
         PrintLine(1, "      Else")
@@ -201,7 +201,7 @@ Partial Friend Class FrmExportHtml
 
         PrintLine(1, "     Session(" & Chr(34) & "Identificato" & Chr(34) & ") = " & Chr(34) & "true" & Chr(34))
 
-        PrintLine(1, "        Session(" & Chr(34) & "Nominativo" & Chr(34) & ") = rs(" & Chr(34) & CampoNomePassword & Chr(34) & ")")
+        PrintLine(1, "        Session(" & Chr(34) & "Nominativo" & Chr(34) & ") = rs(" & Chr(34) & CampoNomeUser & Chr(34) & ")")
 
         PrintLine(1, "     rs.close()")
         PrintLine(1, "     conn.close()")
