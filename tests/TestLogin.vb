@@ -129,7 +129,6 @@ Public Class TestLogin
 
     <Fact>
     Public Sub ColoriNew_ScriveComandiEAnnullaNonPassaColori()
-        Environment.SetEnvironmentVariable("PATH", Programma & ":" & Environment.GetEnvironmentVariable("PATH"))
         Dim Frm = Avvia()
         ExportASP.MyColor = "#FFFFFF"
         Try

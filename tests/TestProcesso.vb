@@ -2,6 +2,10 @@
 ' which would end the test host too.
 Public Class TestProcesso
     Private Shared Function Avvia() As Process
+        ' The test host's own forms carry the same titles: out of the way while the program runs.
+        For Each F In Application.OpenForms.Cast(Of Form)().ToList()
+            F.Hide()
+        Next
         Dim Info As New ProcessStartInfo("mono", """" & Path.Combine(Programma, "ExportASP.exe") & """") With {.UseShellExecute = False}
         Info.EnvironmentVariables("PATH") = Visori & ":" & Environment.GetEnvironmentVariable("PATH")
         Return Process.Start(Info)
