@@ -130,7 +130,7 @@ Partial Friend Class FrmExportHtml
         PrintLine(1, "DataBase   :   " & PathDataAziendale & Space(100))
         PrintLine(1, NomeMDb)
         For I = 0 To Combo1.Items.Count - 1
-
+            Combo1.Text = Combo1.Items.Item(I).ToString()
             PrintLine(1, "")
 
             PrintLine(1, "' ********************************************************************")

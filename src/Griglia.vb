@@ -144,7 +144,7 @@ Errore1:
                 ' each time lets grid rows be matched in any order.
                 RstStruttura.MoveFirst()
 
-                If (System.DBNull.Value.Equals(DataGridView1.Rows(I).Cells(1).Value) = False) Then
+                If Not DataGridView1.Rows(I).IsNewRow And (System.DBNull.Value.Equals(DataGridView1.Rows(I).Cells(1).Value) = False) Then
                     accro = "Id = " & DataGridView1.Rows(I).Cells(1).Value
 
                     RstStruttura.Find(accro, 0, SearchDirectionEnum.adSearchForward)
@@ -183,7 +183,7 @@ errore:
 
     Private Sub DataGridView1_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellClick
         ' Any click, even one that changes nothing, makes the close-time save prompt appear.
-        CellaModificata = True
+        CellaModificata = True : RecordsetSalvato = False
         Label1.Text = ""
         Label1.Refresh()
     End Sub
