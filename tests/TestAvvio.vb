@@ -25,6 +25,7 @@ Public Class TestAvvio
         Dim Db = NuovoDatabase()
         Dim Frm = Carica(Db)
         File.Delete(Path.Combine(Path.GetDirectoryName(Db), "Ditta.Txt"))
+        Frm.Combo1.SelectedIndex = -1
         Using D As New Dialoghi()
             Frm.Combo1.SelectedIndex = 1
             Assert.Contains("File di ricognizione inesistente", D.Messaggi)

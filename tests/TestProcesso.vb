@@ -1,29 +1,41 @@
 ' J1 and J16 through the program's own process, as a user drives it: the ending paths call End,
 ' which would end the test host too.
 Public Class TestProcesso
-    Private Shared Function Avvia() As Process
-        ' The test host's own forms carry the same titles: out of the way while the program runs.
-        For Each F In Application.OpenForms.Cast(Of Form)().ToList()
-            F.Hide()
-        Next
+    Implements IDisposable
+    ' A display of its own, apart from the test host's forms, which carry the same titles.
+    Private ReadOnly Schermo As Process = Process.Start(New ProcessStartInfo("Xvfb", "-displayfd 1 -screen 0 1280x1024x24") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+    Private ReadOnly Display As String = ":" & Schermo.StandardOutput.ReadLine()
+
+    Private Function Avvia() As Process
         Dim Info As New ProcessStartInfo("mono", """" & Path.Combine(Programma, "ExportASP.exe") & """") With {.UseShellExecute = False}
         Info.EnvironmentVariables("PATH") = Visori & ":" & Environment.GetEnvironmentVariable("PATH")
+        Info.EnvironmentVariables("DISPLAY") = Display
         Return Process.Start(Info)
     End Function
 
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Schermo.Kill()
+    End Sub
+
     ''' <summary>Waits for a window whose title is Titolo and gives it the focus.</summary>
-    Private Shared Sub Finestra(Titolo As String)
+    Private Sub Finestra(Titolo As String)
         For Prova = 1 To 60
-            Dim Cerca = Process.Start(New ProcessStartInfo("xdotool", "search --sync --onlyvisible --name """ & Titolo & """ windowfocus --sync") With {.UseShellExecute = False})
+            Dim Cerca = Xdotool("search --sync --onlyvisible --name """ & Titolo & """ windowfocus --sync")
             If Cerca.WaitForExit(2000) AndAlso Cerca.ExitCode = 0 Then Threading.Thread.Sleep(500) : Exit Sub
             If Not Cerca.HasExited Then Cerca.Kill()
         Next
         Throw New TimeoutException(Titolo)
     End Sub
 
-    Private Shared Sub Tasti(Testo As String)
-        Process.Start(New ProcessStartInfo("xdotool", Testo) With {.UseShellExecute = False}).WaitForExit()
+    Private Sub Tasti(Testo As String)
+        Xdotool(Testo).WaitForExit()
     End Sub
+
+    Private Function Xdotool(Argomenti As String) As Process
+        Dim Info As New ProcessStartInfo("xdotool", Argomenti) With {.UseShellExecute = False}
+        Info.EnvironmentVariables("DISPLAY") = Display
+        Return Process.Start(Info)
+    End Function
 
     <Fact>
     Public Sub Avvio_AnnullaIlDialogo_SalutaEFinisce()
