@@ -104,14 +104,14 @@ Partial Friend Class FrmExportHtml
         
         '  ricerca il nome del campo primary key 
         Dim StrCampoPk As String
-        RsDBStruttura.MoveFirst()
+        Rs_Campo.MoveFirst()
         StrCampoPk = ""
-        Do While Not RsDBStruttura.EOF
-            If RsDBStruttura.Fields("Primarykey").Value = True Or RsDBStruttura.Fields("contatore").Value = True Then
-                StrCampoPk = RsDBStruttura.Fields("campo").Value
+        Do While Not Rs_Campo.EOF
+            If Rs_Campo.Fields("Primarykey").Value = True Or Rs_Campo.Fields("contatore").Value = True Then
+                StrCampoPk = Rs_Campo.Fields("campo").Value
                 Exit Do
             End If
-            RsDBStruttura.MoveNext()
+            Rs_Campo.MoveNext()
         Loop
         
         PrintLine(1, "                  if request.Querystring(""SidModifica"") <> """" then  ")
@@ -590,7 +590,6 @@ Partial Friend Class FrmExportHtml
         PrintLine(1, "    '****************************************************************************************-->")
         PrintLine(1, " <!--")
 
-        RsDBStruttura.MoveFirst()
         Do While Not RsDBStruttura.EOF
             PrintLine(1, "   <tr>")
             PrintLine(1, "     <td width=""15%""><strong>" & RsDBStruttura.Fields("Campo").Value & "</strong></td>")

@@ -155,6 +155,7 @@ Partial Friend Class FrmExportHtml
 
                 Kill(My.Application.Info.DirectoryPath & "\PercorsoProgetto.ini")
                 ScriviTutto_Click(ScriviTutto, New System.EventArgs)
+                Exit Sub
             End If
 
         End If

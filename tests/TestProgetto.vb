@@ -1,0 +1,196 @@
+' J6, J7, J9, J15: the whole project, the exported table list, the drafts per table and the help
+' page; then the branches the page writers rest on (search fields, counter and key fields).
+Imports Mono.Data.Sqlite
+
+Public Class TestProgetto
+    Implements IDisposable
+    Private ReadOnly Finestre As New List(Of Form)
+    Private Shared ReadOnly Ini As String = Path.Combine(Programma, "PercorsoProgetto.ini")
+
+    ''' <summary>A new main window, as the program starts, loaded on Db; hidden after the test, so
+    ''' that TestProcesso finds its own program's window by the title.</summary>
+    Private Function Avvia(Db As String) As ExportASP.FrmExportHtml
+        Dim Frm As New ExportASP.FrmExportHtml
+        Finestre.Add(Frm)
+        Using New Dialoghi(Db)
+            Frm.Show()
+        End Using
+        Return Frm
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Finestre.ForEach(Sub(F) F.Hide())
+    End Sub
+
+    ''' <summary>Answers the folder chooser with Percorso.</summary>
+    Private Shared Function Cartella(Percorso As String) As Action(Of Form)
+        Return Sub(F)
+                   CType(F.GetType().GetField("owner", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(F), FolderBrowserDialog).SelectedPath = Percorso
+                   F.Controls.OfType(Of Button)().First(Function(B) B.Text = "OK").PerformClick()
+               End Sub
+    End Function
+
+    ''' <summary>Ticks Ricerca for the named fields in the structure, as Griglia saves it.</summary>
+    Private Shared Sub Ricerca(ParamArray Campi() As String)
+        Using Cn As New SqliteConnection("Data Source=" & Path.Combine(Programma, "DataBase", "Struttura.mdb"))
+            Cn.Open()
+            For Each C In Campi
+                Using Cmd As New SqliteCommand("UPDATE Campi SET Ricerca = -1 WHERE Campo = @c", Cn)
+                    Cmd.Parameters.AddWithValue("@c", C)
+                    Cmd.ExecuteNonQuery()
+                End Using
+            Next
+        End Using
+    End Sub
+
+    ''' <summary>A written page, its name in any case (the writers name some in capitals).</summary>
+    Private Shared Function Pagina(Cartella As String, Nome As String) As String
+        Return File.ReadAllText(Directory.GetFiles(Cartella).Single(Function(F) Path.GetFileName(F).Equals(Nome, StringComparison.OrdinalIgnoreCase)))
+    End Function
+
+    Private Shared Sub ControllaProgetto(Cartella As String)
+        Dim Menu = Pagina(Cartella, "Menu.Asp")
+        For Each T In {"Clienti", "Ordini"}
+            For Each Tipo In {"Lst", "Mod", "Ins", "Ric"}
+                Assert.Contains("href=""" & T & Tipo & ".Asp""", Menu)
+            Next
+            Assert.Contains("help della procedura " & T, Pagina(Cartella, T & "Hlp.Asp"))
+        Next
+        For Each Tipo In {"Lst", "Mod", "Ins", "Ric"}
+            Assert.Contains("""Nome""", Pagina(Cartella, "Clienti" & Tipo & ".Asp"))
+            Assert.DoesNotContain("""Numero""", Pagina(Cartella, "Clienti" & Tipo & ".Asp"))
+            Assert.Contains("Numero", Pagina(Cartella, "Ordini" & Tipo & ".Asp"))
+            Assert.DoesNotContain("""Nome""", Pagina(Cartella, "Ordini" & Tipo & ".Asp"))
+        Next
+        Assert.True(File.Exists(Path.Combine(Cartella, "Picture", "Primo.jpg")))
+        Assert.True(File.Exists(Path.Combine(Cartella, "Ditta.MDB")))
+    End Sub
+
+    <Fact>
+    Public Sub ScriviTutto_ChiedeLaCartellaLaTieneENoLaChiedeDiNuovo()
+        Dim Frm = Avvia(NuovoDatabase())
+        Ricerca("Nome", "Numero")
+        File.Delete(Ini)
+        Dim Prima = NuovaCartella(), Dopo = NuovaCartella()
+        Using D As New Dialoghi(Cartella(Prima))
+            Frm.ScriviTutto_Click(Frm.ScriviTutto, EventArgs.Empty)
+            Assert.Equal({"Tutte le funzioni e procedure sono state create con successo"}, D.Messaggi)
+        End Using
+        Assert.Equal(Prima, File.ReadAllLines(Ini)(0))
+        ControllaProgetto(Prima)
+
+        Using D As New Dialoghi(DialogResult.No, Cartella(Dopo))
+            Frm.Button2.PerformClick()
+            Assert.Equal({"Vuoi riscrivere progetto in " & vbCrLf & Prima, "Tutte le funzioni e procedure sono state create con successo"}, D.Messaggi)
+        End Using
+        Assert.Equal(Dopo, File.ReadAllLines(Ini)(0))
+        ControllaProgetto(Dopo)
+    End Sub
+
+    <Fact>
+    Public Sub EsportaElenco_ChiedeLaCartellaEScriveLeTabelleSpuntate()
+        Dim Frm = Avvia(NuovoDatabase())
+        Frm.List1.SetItemChecked(1, False)
+        Dim Uscita = NuovaCartella()
+        Using D As New Dialoghi(Cartella(Uscita), DialogResult.Yes)
+            Frm.Command20.PerformClick()
+            Assert.Equal("Scrittura eseguita con successo", D.Messaggi.Last())
+        End Using
+        For Each Nome In {"Global.Asa", "KO.asp", "Ok.asp", "Intesta.Html", "IndiceTabella.Html", "Index.html", "ClientiLst.Asp", "ClientiMod.Asp", "ClientiIns.Asp", "ClientiRic.Asp", "ClientiHlp.Asp"}
+            Assert.NotEmpty(Pagina(Uscita, Nome))
+        Next
+        Assert.DoesNotContain(Directory.GetFiles(Uscita), Function(F) Path.GetFileName(F).StartsWith("Ordini", StringComparison.OrdinalIgnoreCase))
+    End Sub
+
+    <Fact>
+    Public Sub Brogliaccio_UnTestoPerTabellaConISuoiCampi()
+        Dim Db = NuovoDatabase()
+        Dim Frm = Avvia(Db)
+        Using D As New Dialoghi()
+            Frm.mnuTabInAsp_Click(Frm.mnuTabInAsp, EventArgs.Empty)
+            Assert.StartsWith("Creazione ok !", D.Messaggi.Single())
+        End Using
+        Dim Clienti = File.ReadAllText(Path.Combine(Path.GetDirectoryName(Db), "Tabella_Clienti.txt"))
+        Dim Ordini = File.ReadAllText(Path.Combine(Path.GetDirectoryName(Db), "Tabella_Ordini.txt"))
+        Assert.Contains("Dim Fido", Clienti)
+        Assert.DoesNotContain("Dim Qta", Clienti)
+        Assert.Contains("Qta = Request.Form(""Qta"")", Ordini)
+        Assert.DoesNotContain("Dim Fido", Ordini)
+    End Sub
+
+    <Fact>
+    Public Sub Aiuto_MostraHelpHtmlConExplorer()
+        Dim Frm = Avvia(NuovoDatabase())
+        Assert.True(File.Exists(Path.Combine(Visori, "explorer.exe")))
+        Frm.ToolStripMenuItem2.PerformClick()
+        Dim Visore As String = Nothing
+        For Prova = 1 To 50
+            Visore = Directory.GetDirectories("/proc").FirstOrDefault(Function(P) Path.GetFileName(P).All(AddressOf Char.IsDigit) AndAlso Comando(P).Contains("explorer.exe") AndAlso Comando(P).Contains("Help.html"))
+            If Visore IsNot Nothing Then Exit For
+            Threading.Thread.Sleep(200)
+        Next
+        Assert.NotNull(Visore)
+        Try
+            Dim Argomento = Comando(Visore).Split(ChrW(0)).Last(Function(A) A <> "")
+            Assert.True(File.Exists(Argomento.Replace("\", "/")), Argomento)
+        Finally
+            Process.GetProcessById(CInt(Path.GetFileName(Visore))).Kill()
+        End Try
+    End Sub
+
+    Private Shared Function Comando(Processo As String) As String
+        Try
+            Return File.ReadAllText(Path.Combine(Processo, "cmdline"))
+        Catch
+            Return ""
+        End Try
+    End Function
+
+    <Fact>
+    Public Sub SenzaCampiDiRicerca_AvvisaNoFermaSiScriveLoStesso()
+        Dim Frm = Avvia(NuovoDatabase())
+        Dim Uscita = NuovaCartella()
+        File.WriteAllText(Ini, Uscita & vbCrLf)
+        Using D As New Dialoghi(DialogResult.No)
+            Frm.ScriviTutto_Click(Frm.ScriviTutto, EventArgs.Empty)
+            Assert.Contains("Non contengono campi di ricerca" & vbCrLf & "Clienti", D.Messaggi.Single())
+            Assert.Contains("Ordini", D.Messaggi.Single())
+        End Using
+        Assert.Empty(Directory.GetFileSystemEntries(Uscita))
+        Using D As New Dialoghi(DialogResult.Yes, DialogResult.Yes)
+            Frm.ScriviTutto_Click(Frm.ScriviTutto, EventArgs.Empty)
+            Assert.Equal("Tutte le funzioni e procedure sono state create con successo", D.Messaggi.Last())
+        End Using
+        Assert.Contains("<option value= ""Nome"" >", Pagina(Uscita, "ClientiRic.Asp"))
+        Assert.Contains("Find ""Id = """, Pagina(Uscita, "ClientiMod.Asp"))
+    End Sub
+
+    <Fact>
+    Public Sub ConESenzaContatoreOChiave_LePagineUsanoLaChiave()
+        Dim Db = NuovoDatabase()
+        Using Cn As New SqliteConnection("Data Source=" & Db)
+            Cn.Open()
+            Using Cmd As New SqliteCommand("CREATE TABLE Voci (Testo TEXT(20), Valore LONG)", Cn)
+                Cmd.ExecuteNonQuery()
+            End Using
+        End Using
+        Dim Frm = Avvia(Db)
+        Ricerca("Nome", "Cliente", "Valore")
+        Dim Uscita = NuovaCartella()
+        File.WriteAllText(Ini, Uscita & vbCrLf)
+        Using New Dialoghi(DialogResult.Yes)
+            Frm.ScriviTutto_Click(Frm.ScriviTutto, EventArgs.Empty)
+        End Using
+        ' counter key Id, plain key Numero, no key at all in Voci
+        Assert.Contains("Find ""Id = """, Pagina(Uscita, "ClientiMod.Asp"))
+        Assert.Contains("Find ""Numero = """, Pagina(Uscita, "OrdiniMod.Asp"))
+        Assert.Contains("sIdModifica=<%=Server.URLEncode(Rs(""Id"")", Pagina(Uscita, "ClientiLst.Asp"))
+        Assert.Contains("inserisci al posto del testo ID", Pagina(Uscita, "VociLst.Asp"))
+        Assert.DoesNotContain("Dim sId", Pagina(Uscita, "ClientiIns.Asp"))
+        Assert.Contains("Dim sNumero", Pagina(Uscita, "OrdiniIns.Asp"))
+        ' the search page offers the table's own search, key and index fields only
+        Assert.Contains("<option value= ""Valore"" >", Pagina(Uscita, "VociRic.Asp"))
+        Assert.DoesNotContain("<option value= ""Testo"" >", Pagina(Uscita, "VociRic.Asp"))
+        Assert.DoesNotContain("<option value= ""Numero"" >", Pagina(Uscita, "ClientiRic.Asp"))
+    End Sub
+End Class
