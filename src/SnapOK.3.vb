@@ -260,9 +260,9 @@ Inizio:
 		MsgBox("Per visualizzare l'Identazione in maniera ottimizzata" & Chr(13) & "Selezionare il carattere TERMINAL - Normale", MsgBoxStyle.Information, "Lettura Ottimizzata")
 		For I = 0 To File1.Items.Count - 1
 			If File1.GetSelected(I) = True Then
-				' Drops the last four characters and appends ".Log", so "Form1.frm" becomes
-				' "Form1.Log"; this assumes a three-letter extension.
-				Destinazione = Module1.GetShortFileName(Dir1.Path & "\Appoggio\" & Mid(GetItemString(File1, I), 1, Len(GetItemString(File1, I)) - 4) & ".Log")
+				' Drops the last four characters and appends ".log", so "Form1.frm" becomes
+				' "Form1.log"; this assumes a three-letter extension.
+				Destinazione = Module1.GetShortFileName(Dir1.Path & "\Appoggio\" & Mid(GetItemString(File1, I), 1, Len(GetItemString(File1, I)) - 4) & ".log")
 				If Dir(Destinazione) <> "" Then
 					' The short path and the quotes both keep Notepad from splitting the name at
 					' spaces.

@@ -37,7 +37,7 @@ Partial Friend Class SnapOK
 				File1.SetSelected(I, False)
 				
 				NomeSrc = Dir1.Path & "\" & GetItemString(File1, I) & ".Old"
-				Destinazione = LCase(MiaDir & "\" & GetItemString(File1, I))
+				Destinazione = MiaDir & "\" & LCase(GetItemString(File1, I))
 				Sorgente = Dir1.Path & "\" & GetItemString(File1, I)
 				
 				Label2.Text = I & "/" & File1.Items.Count - 1 & Sorgente

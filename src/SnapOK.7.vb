@@ -197,8 +197,8 @@ ERR1:
             Drive = LineInput(1)
 			FileClose(1)
 		End If
-		If Dir(My.Application.Info.DirectoryPath & "\Dir1.ini") <> "" Then
-			FileOpen(1, My.Application.Info.DirectoryPath & "\Dir1.ini", OpenMode.Input)
+		If Dir(My.Application.Info.DirectoryPath & "\dir1.ini") <> "" Then
+			FileOpen(1, My.Application.Info.DirectoryPath & "\dir1.ini", OpenMode.Input)
             Cartella = LineInput(1)
 			FileClose(1)
 		End If
