@@ -241,9 +241,10 @@ Partial Friend Class SnapOK
 
     End Sub
     Private Sub CreaDefault()
+        TogliCommenti.CheckState = 0
+        Check3.CheckState = 0
         FileOpen(1, My.Application.Info.DirectoryPath & "\" & "Default.ini", OpenMode.Output)
         TogliComm = False
-        TogliCommenti.CheckState = 0
         PrintLine(1, "KO")
         Intestazione = False
         Check1.CheckState = 0
@@ -271,7 +272,6 @@ Partial Friend Class SnapOK
         SelProgetto = False
         Check2.CheckState = 0
         PrintLine(1, "KO")
-        Check3.CheckState = 0
         CopiaCodice = False
         PrintLine(1, "KO")
         FileClose(1)
