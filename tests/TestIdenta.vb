@@ -1,0 +1,160 @@
+' J14: "Identa HTML o ASP" (SnapOK) on folders of .asp and .htm files the tests make.
+Public Class TestIdenta
+    Private Shared ReadOnly Pagina As String() = {"<%", "option explicit", "%>", "<html>", "<body>", "<table>", "<tr>", "<td>uno</td>", "</tr>", "</table>", "</body>", "</html>"}
+
+    ''' <summary>A folder with a.asp (nested tags), b.htm and c.txt, which must not be listed.</summary>
+    Private Shared Function Sito() As String
+        Dim Cartella = NuovaCartella()
+        File.WriteAllLines(Path.Combine(Cartella, "a.asp"), Pagina)
+        File.WriteAllLines(Path.Combine(Cartella, "b.htm"), {"<div>", "<p>x</p>", "</div>"})
+        File.WriteAllText(Path.Combine(Cartella, "c.txt"), "altro")
+        Return Cartella
+    End Function
+
+    ''' <summary>The tool shown non-modal on a folder, with the viewers on PATH.</summary>
+    Private Shared Function Apri(Cartella As String) As ExportASP.SnapOK
+        Assert.NotNull(Visori)
+        Dim F = ExportASP.My.MyProject.Forms.SnapOK
+        F.Show()
+        F.Dir1.Path = Cartella
+        Return F
+    End Function
+
+    ''' <summary>True when a viewer was started on a file whose path holds Parte; then ends it.</summary>
+    Private Shared Function Visto(Parte As String) As Boolean
+        Threading.Thread.Sleep(500)
+        Dim Cerca = Process.Start(New ProcessStartInfo("pgrep", "-f " & Parte) With {.UseShellExecute = False})
+        Cerca.WaitForExit()
+        Process.Start(New ProcessStartInfo("pkill", "-f " & Parte) With {.UseShellExecute = False}).WaitForExit()
+        Return Cerca.ExitCode = 0
+    End Function
+
+    <Fact>
+    Public Sub Identa_ElencaAspEHtmDellaCartella_ChiusoRiappareIlPrincipaleERiapreLUltimaCartella()
+        Dim Frm = Carica(NuovoDatabase())
+        Dim A = Sito(), B = NuovaCartella()
+        File.WriteAllText(Path.Combine(B, "d.asp"), "<p>")
+        Dim ElencoA, ElencoB As String(), Selezionati As Integer, PrincipaleVisibile As Boolean = True
+        Using New Dialoghi(CType(Sub(F As Form)
+                                     Dim S = CType(F, ExportASP.SnapOK)
+                                     PrincipaleVisibile = Frm.Visible
+                                     S.Dir1.Path = A
+                                     ElencoA = S.File1.Items.Cast(Of String).ToArray()
+                                     S.mnuSeleziona_Click(S.mnuSeleziona, EventArgs.Empty)
+                                     Selezionati = S.File1.SelectedItems.Count
+                                     S.Dir1.Path = B
+                                     ElencoB = S.File1.Items.Cast(Of String).ToArray()
+                                     S.mnuend_Click(S.mnuend, EventArgs.Empty)
+                                 End Sub, Action(Of Form)))
+            Frm.MnuIdenta_Click(Frm.MnuIdenta, EventArgs.Empty)
+        End Using
+        Assert.False(PrincipaleVisibile)
+        Assert.True(Frm.Visible)
+        Assert.Equal({"a.asp", "b.htm"}, ElencoA)
+        Assert.Equal(0, Selezionati)
+        Assert.Equal({"d.asp"}, ElencoB)
+        ' At the next opening the last folder comes back from dir1.ini (a project folder, when
+        ' set, would take its place at Load).
+        File.Delete(Path.Combine(Programma, "PercorsoProgetto.ini"))
+        Using G As New ExportASP.SnapOK
+            G.Show()
+            Assert.Equal(B, G.Dir1.Path)
+            Assert.Equal({"d.asp"}, G.File1.Items.Cast(Of String).ToArray())
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Identa_RientraInAppoggioPoiLogNumeratiLettiInNotepad()
+        Dim A = Sito()
+        Dim F = Apri(A)
+        Using D As New Dialoghi()
+            F.mnuRiordina_Click(F.mnuRiordina, EventArgs.Empty)
+            ' as Command1 does after the indenting
+            F.mnuSeleziona_Click(F.mnuSeleziona, EventArgs.Empty)
+            F.mnusnap_Click(F.mnusnap, EventArgs.Empty)
+            F.MnuLettura_Click(F.mnuLettura, EventArgs.Empty)
+            Assert.Equal({"Lavoro Terminato", "Per visualizzare l'Identazione in maniera ottimizzata" & Chr(13) & "Selezionare il carattere TERMINAL - Normale"}, D.Messaggi)
+        End Using
+        F.Close()
+        Dim Appoggio = Path.Combine(A, "Appoggio")
+        Assert.Equal({"   <%", "   option explicit", "   %>", "   <html>", "   <body>", "      <table>", "         <tr>", "         <td>uno</td>", "      </tr>", "   </table>", "   </body>", "   </html>"}, File.ReadAllLines(Path.Combine(Appoggio, "a.asp")))
+        Assert.Equal("   <div>", File.ReadAllLines(Path.Combine(Appoggio, "b.htm"))(0))
+        Dim Log = File.ReadAllLines(Path.Combine(Appoggio, "a.log"))
+        Assert.Equal({"000002        option explicit", "000012        </html>"}, {Log(0), Log.Last()})
+        Assert.True(File.Exists(Path.Combine(Appoggio, "b.log")))
+        Assert.False(File.Exists(Path.Combine(Appoggio, "c.txt")))
+        Assert.True(Visto(Path.GetFileName(A) & ".Appoggio.a.log"))
+        Assert.True(Visto(Path.GetFileName(A) & ".Appoggio.b.log"))
+    End Sub
+
+    <Fact>
+    Public Sub DocumentazioneHtml_PagineIndiceEImmaginiInAppoggio_IndiceInExplorer()
+        Dim A = Sito()
+        Dim F = Apri(A)
+        Using D As New Dialoghi(DialogResult.Yes)
+            F.MnuHTML_Click(F.mnuHTML, EventArgs.Empty)
+            Assert.Equal({"Documentazione HTML riuscita." & Chr(13) & "Vuoi visualizzare l'indice?"}, D.Messaggi)
+        End Using
+        F.Close()
+        Dim Appoggio = Path.Combine(A, "Appoggio")
+        For Each Nome In {"a.Html", "b.Html", "Indice.Html", "p2.gif", "lorrovia.gif", "BLULETHR.GIF", "home.GIF"}
+            Assert.True(File.Exists(Path.Combine(Appoggio, Nome)), Nome)
+        Next
+        Dim Indice = File.ReadAllText(Path.Combine(Appoggio, "Indice.Html"))
+        Assert.Contains(">a.asp<br>", Indice)
+        Assert.Contains(">b.htm<br>", Indice)
+        Assert.Contains("&nbsp;a.asp", File.ReadAllText(Path.Combine(Appoggio, "a.Html")))
+        Assert.True(Visto(Path.GetFileName(A) & ".Appoggio.Indice.Html"))
+    End Sub
+
+    <Fact>
+    Public Sub Copia_CopiaISelezionatiInAppoggio_NonSovrascrive()
+        Dim A = Sito()
+        Directory.CreateDirectory(Path.Combine(A, "Appoggio"))
+        File.WriteAllText(Path.Combine(A, "Appoggio", "a.asp"), "vecchio")
+        Dim F = Apri(A)
+        Using New Dialoghi(DialogResult.Yes)
+            F.Copia.PerformClick()
+        End Using
+        F.Close()
+        Assert.Equal("vecchio", File.ReadAllText(Path.Combine(A, "Appoggio", "a.asp")))
+        Assert.Equal(File.ReadAllText(Path.Combine(A, "b.htm")), File.ReadAllText(Path.Combine(A, "Appoggio", "b.htm")))
+        Assert.False(File.Exists(Path.Combine(A, "Appoggio", "c.txt")))
+    End Sub
+
+    <Fact>
+    Public Sub Opzioni_InDefaultIniRiletteAllaRiapertura_RipristinaLeAzzera()
+        Dim F = Apri(NuovaCartella())
+        F.Text1.Text = "'* Intestazione"
+        F.TogliCommenti.CheckState = CheckState.Checked
+        F.Check1.CheckState = CheckState.Checked
+        F.Check2.CheckState = CheckState.Checked
+        F.Check3.CheckState = CheckState.Checked
+        F.Close()
+        Dim Ini = Path.Combine(Programma, "Default.ini")
+        Assert.Equal({"OK", "OK", "'* Intestazione", "OK", "OK"}, File.ReadAllLines(Ini))
+        Dim G = Apri(NuovaCartella())
+        Assert.Equal({True, True, True, True}, {G.TogliCommenti.Checked, G.Check1.Checked, G.Check2.Checked, G.Check3.Checked})
+        Assert.Equal("'* Intestazione", G.Text1.Text.Trim())
+        G.SSTab1.SelectedIndex = 1
+        G.Command2.PerformClick()
+        Assert.Equal({False, False, False, False}, {G.TogliCommenti.Checked, G.Check1.Checked, G.Check2.Checked, G.Check3.Checked})
+        G.Close()
+        Assert.Equal({"KO", "KO", "", "KO", "KO"}, File.ReadAllLines(Ini))
+    End Sub
+
+    <Fact>
+    Public Sub Aiuto_PannelloEPaginaVb6accessInExplorer()
+        Dim F = Apri(NuovaCartella())
+        F.mnuHelp_Click(F.MnuHelp, EventArgs.Empty)
+        Assert.Equal("Togli Help", F.MnuHelp.Text)
+        Assert.True(F.Frame1.Visible)
+        F.mnuHelp_Click(F.MnuHelp, EventArgs.Empty)
+        Assert.Equal("Help", F.MnuHelp.Text)
+        File.Delete(Path.Combine(Programma, "vb6access.htm"))
+        F.MnuHelpHtml_Click(F.MnuHelpHtml, EventArgs.Empty)
+        F.Close()
+        Assert.Contains("<title>vb6access</title>", File.ReadAllText(Path.Combine(Programma, "vb6access.htm")))
+        Assert.True(Visto(Programma & ".vb6access.htm"))
+    End Sub
+End Class
