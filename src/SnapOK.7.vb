@@ -218,8 +218,11 @@ ERR1:
 			MnuHelp.Text = "Togli Help"
 			Frame1.Refresh()
 			Frame1.Visible = True
+			Frame1.BringToFront()
 		Else
 			MnuHelp.Text = "Help"
+			Frame1.SendToBack()
+			Label3.SendToBack()
 			Timer1.Enabled = False
 		End If
 		
