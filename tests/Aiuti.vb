@@ -56,6 +56,37 @@ Friend Module Aiuti
         Return Frm
     End Function
 
+    ''' <summary>Answers the folder chooser (a FolderBrowserDialog) with Percorso.</summary>
+    Public Function Cartella(Percorso As String) As Action(Of Form)
+        Return Sub(F)
+                   CType(F.GetType().GetField("owner", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(F), FolderBrowserDialog).SelectedPath = Percorso
+                   F.Controls.OfType(Of Button)().First(Function(B) B.Text = "OK").PerformClick()
+               End Sub
+    End Function
+
+    ''' <summary>Ticks Ricerca for the named fields in the structure, as Griglia saves it.</summary>
+    Public Sub Ricerca(ParamArray Campi() As String)
+        Using Cn As New SqliteConnection("Data Source=" & Path.Combine(Programma, "DataBase", "Struttura.mdb"))
+            Cn.Open()
+            For Each C In Campi
+                Using Cmd As New SqliteCommand("UPDATE Campi SET Ricerca = -1 WHERE Campo = @c", Cn)
+                    Cmd.Parameters.AddWithValue("@c", C)
+                    Cmd.ExecuteNonQuery()
+                End Using
+            Next
+        End Using
+    End Sub
+
+    ''' <summary>True when a viewer was started on a file whose path matches Parte (a pattern:
+    ''' "." stands for either separator); then ends it.</summary>
+    Public Function Visto(Parte As String) As Boolean
+        Threading.Thread.Sleep(500)
+        Dim Cerca = Process.Start(New ProcessStartInfo("pgrep", "-f " & Parte) With {.UseShellExecute = False})
+        Cerca.WaitForExit()
+        Process.Start(New ProcessStartInfo("pkill", "-f " & Parte) With {.UseShellExecute = False}).WaitForExit()
+        Return Cerca.ExitCode = 0
+    End Function
+
     ''' <summary>Selects a table in Combo1, as the user does.</summary>
     Public Sub Scegli(Frm As ExportASP.FrmExportHtml, Tabella As String)
         Using New Dialoghi()

@@ -20,15 +20,6 @@ Public Class TestIdenta
         Return F
     End Function
 
-    ''' <summary>True when a viewer was started on a file whose path holds Parte; then ends it.</summary>
-    Private Shared Function Visto(Parte As String) As Boolean
-        Threading.Thread.Sleep(500)
-        Dim Cerca = Process.Start(New ProcessStartInfo("pgrep", "-f " & Parte) With {.UseShellExecute = False})
-        Cerca.WaitForExit()
-        Process.Start(New ProcessStartInfo("pkill", "-f " & Parte) With {.UseShellExecute = False}).WaitForExit()
-        Return Cerca.ExitCode = 0
-    End Function
-
     <Fact>
     Public Sub Identa_ElencaAspEHtmDellaCartella_ChiusoRiappareIlPrincipaleERiapreLUltimaCartella()
         Dim Frm = Carica(NuovoDatabase())

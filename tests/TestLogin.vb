@@ -16,15 +16,6 @@ Public Class TestLogin
                End Sub
     End Function
 
-    ''' <summary>Answers the folder chooser (a FolderBrowserDialog) with Percorso.</summary>
-    Private Shared Function Cartella(Percorso As String) As Action(Of Form)
-        Return Sub(F)
-                   Dim D As FolderBrowserDialog = GetType(CommonDialog).GetNestedType("DialogForm", Reflection.BindingFlags.NonPublic).GetField("owner", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(F)
-                   D.SelectedPath = Percorso
-                   F.DialogResult = DialogResult.OK
-               End Sub
-    End Function
-
     ''' <summary>The main form loaded, with no output folder chosen yet, as after a start.</summary>
     Private Shared Function Avvia() As ExportASP.FrmExportHtml
         Dim Frm = Carica(NuovoDatabase())
@@ -142,7 +133,7 @@ Public Class TestLogin
             Assert.Contains("Handles _Grigio_24.Click", Comandi)
             Assert.Equal(25, Comandi.Split({"End Sub"}, StringSplitOptions.None).Length - 1)
         Finally
-            Process.Start("pkill", "-f Notepad.exe").WaitForExit()
+            Assert.True(Visto(Programma & ".Comandi.txt"))
         End Try
     End Sub
 End Class

@@ -22,27 +22,6 @@ Public Class TestProgetto
         Finestre.ForEach(Sub(F) F.Hide())
     End Sub
 
-    ''' <summary>Answers the folder chooser with Percorso.</summary>
-    Private Shared Function Cartella(Percorso As String) As Action(Of Form)
-        Return Sub(F)
-                   CType(F.GetType().GetField("owner", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(F), FolderBrowserDialog).SelectedPath = Percorso
-                   F.Controls.OfType(Of Button)().First(Function(B) B.Text = "OK").PerformClick()
-               End Sub
-    End Function
-
-    ''' <summary>Ticks Ricerca for the named fields in the structure, as Griglia saves it.</summary>
-    Private Shared Sub Ricerca(ParamArray Campi() As String)
-        Using Cn As New SqliteConnection("Data Source=" & Path.Combine(Programma, "DataBase", "Struttura.mdb"))
-            Cn.Open()
-            For Each C In Campi
-                Using Cmd As New SqliteCommand("UPDATE Campi SET Ricerca = -1 WHERE Campo = @c", Cn)
-                    Cmd.Parameters.AddWithValue("@c", C)
-                    Cmd.ExecuteNonQuery()
-                End Using
-            Next
-        End Using
-    End Sub
-
     ''' <summary>A written page, its name in any case (the writers name some in capitals).</summary>
     Private Shared Function Pagina(Cartella As String, Nome As String) As String
         Return File.ReadAllText(Directory.GetFiles(Cartella).Single(Function(F) Path.GetFileName(F).Equals(Nome, StringComparison.OrdinalIgnoreCase)))
@@ -121,30 +100,9 @@ Public Class TestProgetto
     <Fact>
     Public Sub Aiuto_MostraHelpHtmlConExplorer()
         Dim Frm = Avvia(NuovoDatabase())
-        Assert.True(File.Exists(Path.Combine(Visori, "explorer.exe")))
         Frm.ToolStripMenuItem2.PerformClick()
-        Dim Visore As String = Nothing
-        For Prova = 1 To 50
-            Visore = Directory.GetDirectories("/proc").FirstOrDefault(Function(P) Path.GetFileName(P).All(AddressOf Char.IsDigit) AndAlso Comando(P).Contains("explorer.exe") AndAlso Comando(P).Contains("Help.html"))
-            If Visore IsNot Nothing Then Exit For
-            Threading.Thread.Sleep(200)
-        Next
-        Assert.NotNull(Visore)
-        Try
-            Dim Argomento = Comando(Visore).Split(ChrW(0)).Last(Function(A) A <> "")
-            Assert.True(File.Exists(Argomento.Replace("\", "/")), Argomento)
-        Finally
-            Process.GetProcessById(CInt(Path.GetFileName(Visore))).Kill()
-        End Try
+        Assert.True(Visto(Programma & ".Help.html"))
     End Sub
-
-    Private Shared Function Comando(Processo As String) As String
-        Try
-            Return File.ReadAllText(Path.Combine(Processo, "cmdline"))
-        Catch
-            Return ""
-        End Try
-    End Function
 
     <Fact>
     Public Sub SenzaCampiDiRicerca_AvvisaNoFermaSiScriveLoStesso()

@@ -13,33 +13,11 @@ Public Class TestStruttura
         End Using
     End Function
 
-    Private Shared Sub Ricerca(Campo As String)
-        Using Cn As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & Struttura), Cmd = Cn.CreateCommand()
-            Cn.Open()
-            Cmd.CommandText = "UPDATE Campi SET Ricerca = -1 WHERE Campo = @c"
-            Cmd.Parameters.AddWithValue("@c", Campo)
-            Cmd.ExecuteNonQuery()
-        End Using
-    End Sub
-
     Private Shared Function Privato(Oggetto As Object, Nome As String, ParamArray Argomenti() As Object) As Object
         Dim Membro = Oggetto.GetType().GetMember(Nome, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)(0)
         If TypeOf Membro Is Reflection.FieldInfo Then Return CType(Membro, Reflection.FieldInfo).GetValue(Oggetto)
         Return CType(Membro, Reflection.MethodInfo).Invoke(Oggetto, Argomenti)
     End Function
-
-    ''' <summary>Ends the viewer stand-in the program started on File (matched on its command line).</summary>
-    Private Shared Sub ChiudiVisore(File As String)
-        Dim Nome = IO.Path.GetFileName(File)
-        For Each D In Directory.GetDirectories("/proc")
-            Dim Riga = ""
-            Try
-                Riga = IO.File.ReadAllText(Path.Combine(D, "cmdline"))
-            Catch
-            End Try
-            If Riga.Contains(Visori) AndAlso Riga.Contains(Nome) Then Process.GetProcessById(CInt(Path.GetFileName(D))).Kill()
-        Next
-    End Sub
 
     <Fact>
     Public Sub CampiDiRicerca_GrigliaFiltraSalvaEChiedeAllaChiusura()
@@ -97,7 +75,7 @@ Public Class TestStruttura
         Dim Combo = Path.Combine(Path.GetDirectoryName(Db), "Combo_Clienti.txt")
         Using D As New Dialoghi()
             Frm.ScriviCombo.PerformClick()
-            ChiudiVisore(Combo)
+            Assert.True(Visto(Path.GetDirectoryName(Combo) & ".Combo_Clienti.txt"))
             Assert.StartsWith("Creazione ok !", D.Messaggi.Single())
         End Using
         Dim Righe = File.ReadAllLines(Combo)
@@ -114,7 +92,7 @@ Public Class TestStruttura
         Using New Dialoghi(Doc)
             Frm.DocumentaDatabaseInFormatoTestoToolStripMenuItem.PerformClick()
         End Using
-        ChiudiVisore(Doc)
+        Assert.True(Visto(Doc))
         Dim Testo = File.ReadAllText(Doc)
         Dim Ordini = Testo.Substring(Testo.IndexOf("TABELLA Ordini"))
         Assert.Contains("'    Nome                          |Testo               |50", Testo.Substring(0, Testo.IndexOf("TABELLA Ordini")))
@@ -129,7 +107,7 @@ Public Class TestStruttura
         Using New Dialoghi(Doc)
             Frm.DocumentaDatabaseInFormatoHTMLToolStripMenuItem.PerformClick()
         End Using
-        ChiudiVisore(Doc)
+        Assert.True(Visto(Doc))
         Dim Testo = File.ReadAllText(Doc)
         Assert.Matches("(?s)TABELLA Clienti.*>Fido</td>.*TABELLA Ordini.*>Numero</td>.*>Qta</td>", Testo)
         Assert.EndsWith("</html>", Testo.TrimEnd())
