@@ -141,6 +141,29 @@ Partial Friend Class ColoriNew
 
 
 	''' <summary>
+	''' Same steps as _Colori_235_Click, for the _Colori_0, _Colori_238 and _Colori_239 swatches.
+	''' </summary>
+	Private Sub _Colori_0_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _Colori_0.Click, _Colori_238.Click, _Colori_239.Click
+		Dim Colore As Object
+		Label4.BackColor = sender.BackColor
+		Label6.BackColor = sender.BackColor
+		Label8.BackColor = sender.BackColor
+		Colore = System.Drawing.ColorTranslator.ToOle(sender.BackColor)
+		If (Colore And &HFF000000) <> 0 Then
+			Colore = GetSysColor(Colore And &HFFFFFF)
+		End If
+		Label3.Text = "#" & Hex(Colore)
+		Me.BackColor = sender.BackColor
+		Tempo.Enabled = False
+		I = MsgBox("Vuoi selezionare questo colore" & vbCrLf & "RGB " & Label5.Text, vbYesNo + vbInformation, "Colore selezionato")
+		If I = 6 Then
+			Button2_Click(sender, e)
+		Else
+			Tempo.Enabled = True
+		End If
+	End Sub
+
+	''' <summary>
 	''' Same steps as _Colori_235_Click, for the _Grigio_0 swatch.
 	''' </summary>
 	Private Sub _Grigio_0_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _Grigio_0.Click

@@ -98,12 +98,12 @@ Public Class TestLogin
         Dim Tinta As Drawing.Color
         ' The pointer rests on the swatch, so the timer samples it, then the swatch is clicked.
         Dim Caselle = Colore(Frm, Sub(C)
-                                      Tinta = C._Colori_60.BackColor
-                                      Cursor.Position = C._Colori_60.PointToScreen(New Drawing.Point(10, 10))
+                                      Tinta = C._Colori_239.BackColor
+                                      Cursor.Position = C._Colori_239.PointToScreen(New Drawing.Point(10, 10))
                                       Dim Attesa As New Timer With {.Interval = 700, .Enabled = True}
                                       AddHandler Attesa.Tick, Sub()
                                                                   Attesa.Stop()
-                                                                  C._Colori_60.PerformClick()
+                                                                  C._Colori_239.PerformClick()
                                                               End Sub
                                   End Sub, "ButtonOK", DialogResult.Yes)
         Dim Html = String.Format("#{0:X2}{1:X2}{2:X2}", Tinta.R, Tinta.G, Tinta.B)
