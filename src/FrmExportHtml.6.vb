@@ -135,7 +135,7 @@ Partial Friend Class FrmExportHtml
 
         ' With no saved folder, the user picks one and it is stored in the ini for the next
         ' run.
-        If FileName = "" And PercorsoProgetto = "" Then
+        If PercorsoProgetto = "" Then
             FileName = fnShellBrowseForFolderVB()
 
             PercorsoProgetto = FileName

@@ -223,7 +223,7 @@ Partial Friend Class FrmExportHtml
         PrintLine(1, "                        <td width=""60%""><span class=""Stile1"">Inserimento Nuovo Record</span></td> ")
         PrintLine(1, "                    </div> ")
         PrintLine(1, "                    <td width=""30%""> ")
-        PrintLine(1, "                        <div align=""Left""><a href=""#"" style=""cursor:help"" onClick=""window.open('TelefoniHLP.asp','','width=250, height=200;toolbar=no,fullscreen=2')"">help</a></div> ")
+        PrintLine(1, "                        <div align=""Left""><a href=""#"" style=""cursor:help"" onClick=""window.open('" & UCase(Combo1.Text) & "HLP.Asp','','width=250, height=200;toolbar=no,fullscreen=2')"">help</a></div> ")
         PrintLine(1, "                    </td> ")
         PrintLine(1, "                </tr> ")
         PrintLine(1, "            </table> ")

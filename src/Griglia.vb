@@ -130,6 +130,8 @@ Errore1:
 
     Public Sub MySalva()
         On Error GoTo errore
+        ' A cell still in edit, such as a tick just clicked, is committed before the cells are read.
+        DataGridView1.EndEdit()
 
         ' Rows.Count includes the grid's new-row placeholder, so more than one row means at least
         ' one loaded field.

@@ -34,6 +34,7 @@ Public Class TestProgetto
                 Assert.Contains("href=""" & T & Tipo & ".Asp""", Menu)
             Next
             Assert.Contains("help della procedura " & T, Pagina(Cartella, T & "Hlp.Asp"))
+            Assert.Contains("window.open('" & T.ToUpper() & "HLP.Asp'", Pagina(Cartella, T & "Ins.Asp"))
         Next
         For Each Tipo In {"Lst", "Mod", "Ins", "Ric"}
             Assert.Contains("""Nome""", Pagina(Cartella, "Clienti" & Tipo & ".Asp"))
@@ -51,6 +52,9 @@ Public Class TestProgetto
         Ricerca("Nome", "Numero")
         File.Delete(Ini)
         Dim Prima = NuovaCartella(), Dopo = NuovaCartella()
+        Using New Dialoghi(Cartella(NuovaCartella()), DialogResult.Yes)
+            Frm.Command20.PerformClick()
+        End Using
         Using D As New Dialoghi(Cartella(Prima))
             Frm.ScriviTutto_Click(Frm.ScriviTutto, EventArgs.Empty)
             Assert.Equal({"Tutte le funzioni e procedure sono state create con successo"}, D.Messaggi)

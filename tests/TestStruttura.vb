@@ -41,7 +41,8 @@ Public Class TestStruttura
                         G.Button2.PerformClick()
                         Righe.Add(Dg.Rows.Count)
                         Privato(G, "DataGridView1_CellClick", Dg, New DataGridViewCellEventArgs(10, 9))
-                        Dg.Rows(9).Cells(10).Value = False
+                        Dg.CurrentCell = Dg.Rows(9).Cells(10) : Dg.BeginEdit(False)
+                        CType(Dg.CurrentCell, DataGridViewCheckBoxCell).EditingCellFormattedValue = False
                     Catch Ex As Exception
                         Errore = Ex
                     End Try
