@@ -1,6 +1,6 @@
 ' Stands in for FileListBox, DirListBox and DriveListBox of Microsoft.VisualBasic.Compatibility.VB6:
 ' list boxes showing the files of a folder that match a pattern, the folders to move through, and the
-' machine's drives (on Linux its root "/").
+' machine's one drive, its root "/".
 Namespace Global.Microsoft.VisualBasic.Compatibility.VB6
 
     Public Class FileListBox
@@ -114,15 +114,8 @@ Namespace Global.Microsoft.VisualBasic.Compatibility.VB6
 
         Public Sub New()
             DropDownStyle = ComboBoxStyle.DropDownList
-            If System.IO.Path.DirectorySeparatorChar = "/"c Then
-                Items.Add("/")
-            Else
-                For Each d In Directory.GetLogicalDrives()
-                    Items.Add(d.TrimEnd("\"c))
-                Next
-            End If
-            Dim current = Directory.GetDirectoryRoot(Directory.GetCurrentDirectory())
-            SelectedIndex = Math.Max(0, Items.IndexOf(current.TrimEnd("\"c)))
+            Items.Add("/")
+            SelectedIndex = 0
         End Sub
 
         ' Setting a drive this machine lacks is an error, as "Device unavailable".
