@@ -37,10 +37,10 @@ Partial Friend Class ColoriNew
             ' ToOle uses for ordinary colours.
             [Handles] = GetSysColor([Handles] And &HFFFFFF)
         End If
-        ' The digits come out in blue-green-red order, and Hex drops leading zeros. For example,
-        ' R=&H12, G=&H34, B=&H56 gives &H563412, shown as "#563412". Pure blue gives "#FF0000",
-        ' and pure red gives only "#FF".
-        Label3.Text = "#" & Hex([Handles])
+        ' FromOle and ToArgb put the digits in red-green-blue order, padded to six. For example,
+        ' R=&H12, G=&H34, B=&H56 gives &H563412, shown as "#123456". Pure blue gives "#0000FF",
+        ' and pure red gives "#FF0000".
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle([Handles]).ToArgb() And &HFFFFFF), 6)
 
         ' The form background previews the choice and keeps it after a No, until another swatch is
         ' clicked.
@@ -84,7 +84,7 @@ Partial Friend Class ColoriNew
         If ([Handles] And &HFF000000) <> 0 Then
             [Handles] = GetSysColor([Handles] And &HFFFFFF)
         End If
-        Label3.Text = "#" & Hex([Handles])
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle([Handles]).ToArgb() And &HFFFFFF), 6)
 
         Me.BackColor = _Colori_141.BackColor
         Tempo.Enabled = False
@@ -116,7 +116,7 @@ Partial Friend Class ColoriNew
         If ([Handles] And &HFF000000) <> 0 Then
             [Handles] = GetSysColor([Handles] And &HFFFFFF)
         End If
-        Label3.Text = "#" & Hex([Handles])
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle([Handles]).ToArgb() And &HFFFFFF), 6)
 
         Me.BackColor = _Colori_142.BackColor
         Tempo.Enabled = False
@@ -148,7 +148,7 @@ Partial Friend Class ColoriNew
         If ([Handles] And &HFF000000) <> 0 Then
             [Handles] = GetSysColor([Handles] And &HFFFFFF)
         End If
-        Label3.Text = "#" & Hex([Handles])
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle([Handles]).ToArgb() And &HFFFFFF), 6)
 
         Me.BackColor = _Colori_143.BackColor
         Tempo.Enabled = False
@@ -180,7 +180,7 @@ Partial Friend Class ColoriNew
         If ([Handles] And &HFF000000) <> 0 Then
             [Handles] = GetSysColor([Handles] And &HFFFFFF)
         End If
-        Label3.Text = "#" & Hex([Handles])
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle([Handles]).ToArgb() And &HFFFFFF), 6)
 
         Me.BackColor = _Colori_144.BackColor
         Tempo.Enabled = False
@@ -212,7 +212,7 @@ Partial Friend Class ColoriNew
         If ([Handles] And &HFF000000) <> 0 Then
             [Handles] = GetSysColor([Handles] And &HFFFFFF)
         End If
-        Label3.Text = "#" & Hex([Handles])
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle([Handles]).ToArgb() And &HFFFFFF), 6)
 
         Me.BackColor = _Colori_145.BackColor
         Tempo.Enabled = False
@@ -244,7 +244,7 @@ Partial Friend Class ColoriNew
         If ([Handles] And &HFF000000) <> 0 Then
             [Handles] = GetSysColor([Handles] And &HFFFFFF)
         End If
-        Label3.Text = "#" & Hex([Handles])
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle([Handles]).ToArgb() And &HFFFFFF), 6)
 
         Me.BackColor = _Colori_146.BackColor
         Tempo.Enabled = False
@@ -276,7 +276,7 @@ Partial Friend Class ColoriNew
         If ([Handles] And &HFF000000) <> 0 Then
             [Handles] = GetSysColor([Handles] And &HFFFFFF)
         End If
-        Label3.Text = "#" & Hex([Handles])
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle([Handles]).ToArgb() And &HFFFFFF), 6)
 
         Me.BackColor = _Colori_147.BackColor
         Tempo.Enabled = False
@@ -308,7 +308,7 @@ Partial Friend Class ColoriNew
         If ([Handles] And &HFF000000) <> 0 Then
             [Handles] = GetSysColor([Handles] And &HFFFFFF)
         End If
-        Label3.Text = "#" & Hex([Handles])
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle([Handles]).ToArgb() And &HFFFFFF), 6)
 
         Me.BackColor = _Colori_148.BackColor
         Tempo.Enabled = False
@@ -340,7 +340,7 @@ Partial Friend Class ColoriNew
         If ([Handles] And &HFF000000) <> 0 Then
             [Handles] = GetSysColor([Handles] And &HFFFFFF)
         End If
-        Label3.Text = "#" & Hex([Handles])
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle([Handles]).ToArgb() And &HFFFFFF), 6)
 
         Me.BackColor = _Colori_149.BackColor
         Tempo.Enabled = False
@@ -372,7 +372,7 @@ Partial Friend Class ColoriNew
         If ([Handles] And &HFF000000) <> 0 Then
             [Handles] = GetSysColor([Handles] And &HFFFFFF)
         End If
-        Label3.Text = "#" & Hex([Handles])
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle([Handles]).ToArgb() And &HFFFFFF), 6)
 
         Me.BackColor = _Colori_150.BackColor
         Tempo.Enabled = False
@@ -404,7 +404,7 @@ Partial Friend Class ColoriNew
         If ([Handles] And &HFF000000) <> 0 Then
             [Handles] = GetSysColor([Handles] And &HFFFFFF)
         End If
-        Label3.Text = "#" & Hex([Handles])
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle([Handles]).ToArgb() And &HFFFFFF), 6)
 
         Me.BackColor = _Colori_151.BackColor
         Tempo.Enabled = False
@@ -436,7 +436,7 @@ Partial Friend Class ColoriNew
         If ([Handles] And &HFF000000) <> 0 Then
             [Handles] = GetSysColor([Handles] And &HFFFFFF)
         End If
-        Label3.Text = "#" & Hex([Handles])
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle([Handles]).ToArgb() And &HFFFFFF), 6)
 
         Me.BackColor = _Colori_152.BackColor
         Tempo.Enabled = False
@@ -468,7 +468,7 @@ Partial Friend Class ColoriNew
         If ([Handles] And &HFF000000) <> 0 Then
             [Handles] = GetSysColor([Handles] And &HFFFFFF)
         End If
-        Label3.Text = "#" & Hex([Handles])
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle([Handles]).ToArgb() And &HFFFFFF), 6)
 
         Me.BackColor = _Colori_153.BackColor
         Tempo.Enabled = False
@@ -500,7 +500,7 @@ Partial Friend Class ColoriNew
         If ([Handles] And &HFF000000) <> 0 Then
             [Handles] = GetSysColor([Handles] And &HFFFFFF)
         End If
-        Label3.Text = "#" & Hex([Handles])
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle([Handles]).ToArgb() And &HFFFFFF), 6)
 
         Me.BackColor = _Colori_154.BackColor
         Tempo.Enabled = False
@@ -532,7 +532,7 @@ Partial Friend Class ColoriNew
         If ([Handles] And &HFF000000) <> 0 Then
             [Handles] = GetSysColor([Handles] And &HFFFFFF)
         End If
-        Label3.Text = "#" & Hex([Handles])
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle([Handles]).ToArgb() And &HFFFFFF), 6)
 
         Me.BackColor = _Colori_155.BackColor
         Tempo.Enabled = False
@@ -564,7 +564,7 @@ Partial Friend Class ColoriNew
         If ([Handles] And &HFF000000) <> 0 Then
             [Handles] = GetSysColor([Handles] And &HFFFFFF)
         End If
-        Label3.Text = "#" & Hex([Handles])
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle([Handles]).ToArgb() And &HFFFFFF), 6)
 
         Me.BackColor = _Colori_156.BackColor
         Tempo.Enabled = False
@@ -596,7 +596,7 @@ Partial Friend Class ColoriNew
         If ([Handles] And &HFF000000) <> 0 Then
             [Handles] = GetSysColor([Handles] And &HFFFFFF)
         End If
-        Label3.Text = "#" & Hex([Handles])
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle([Handles]).ToArgb() And &HFFFFFF), 6)
 
         Me.BackColor = _Colori_157.BackColor
         Tempo.Enabled = False
@@ -628,7 +628,7 @@ Partial Friend Class ColoriNew
         If ([Handles] And &HFF000000) <> 0 Then
             [Handles] = GetSysColor([Handles] And &HFFFFFF)
         End If
-        Label3.Text = "#" & Hex([Handles])
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle([Handles]).ToArgb() And &HFFFFFF), 6)
 
         Me.BackColor = _Colori_158.BackColor
         Tempo.Enabled = False

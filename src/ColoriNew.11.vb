@@ -27,7 +27,7 @@ Partial Class ColoriNew
             'colore RGB.
             A = GetSysColor(A And &HFFFFFF)
         End If
-        Label3.Text = "#" & Hex(A)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(A).ToArgb() And &HFFFFFF), 6)
         ' The whole form takes the candidate color before the modal prompt, so the user sees it
         ' while deciding. Nothing in this handler puts the old color back on No.
         Me.BackColor = _Colori_159.BackColor
@@ -71,7 +71,7 @@ Partial Class ColoriNew
             'colore RGB.
             A = GetSysColor(A And &HFFFFFF)
         End If
-        Label3.Text = "#" & Hex(A)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(A).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_160.BackColor
         ' The timer stays off while the modal prompt is open, for the same reason as in
         ' _Colori_159_Click.
@@ -105,7 +105,7 @@ Partial Class ColoriNew
             'colore RGB.
             A = GetSysColor(A And &HFFFFFF)
         End If
-        Label3.Text = "#" & Hex(A)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(A).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_161.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbNewLine & "RGB " & Label5.Text, vbInformation + vbYesNo, "Colore selezionato")
@@ -137,7 +137,7 @@ Partial Class ColoriNew
             'colore RGB.
             A = GetSysColor(A And &HFFFFFF)
         End If
-        Label3.Text = "#" & Hex(A)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(A).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_162.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbNewLine & "RGB " & Label5.Text, vbInformation + vbYesNo, "Colore selezionato")
@@ -169,7 +169,7 @@ Partial Class ColoriNew
             'colore RGB.
             A = GetSysColor(A And &HFFFFFF)
         End If
-        Label3.Text = "#" & Hex(A)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(A).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_163.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbNewLine & "RGB " & Label5.Text, vbInformation + vbYesNo, "Colore selezionato")
@@ -201,7 +201,7 @@ Partial Class ColoriNew
             'colore RGB.
             A = GetSysColor(A And &HFFFFFF)
         End If
-        Label3.Text = "#" & Hex(A)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(A).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_164.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbNewLine & "RGB " & Label5.Text, vbInformation + vbYesNo, "Colore selezionato")
@@ -233,7 +233,7 @@ Partial Class ColoriNew
             'colore RGB.
             A = GetSysColor(A And &HFFFFFF)
         End If
-        Label3.Text = "#" & Hex(A)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(A).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_165.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbNewLine & "RGB " & Label5.Text, vbInformation + vbYesNo, "Colore selezionato")
@@ -265,7 +265,7 @@ Partial Class ColoriNew
             'colore RGB.
             A = GetSysColor(A And &HFFFFFF)
         End If
-        Label3.Text = "#" & Hex(A)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(A).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_166.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbNewLine & "RGB " & Label5.Text, vbInformation + vbYesNo, "Colore selezionato")
@@ -297,7 +297,7 @@ Partial Class ColoriNew
             'colore RGB.
             A = GetSysColor(A And &HFFFFFF)
         End If
-        Label3.Text = "#" & Hex(A)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(A).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_167.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbNewLine & "RGB " & Label5.Text, vbInformation + vbYesNo, "Colore selezionato")
@@ -329,7 +329,7 @@ Partial Class ColoriNew
             'colore RGB.
             A = GetSysColor(A And &HFFFFFF)
         End If
-        Label3.Text = "#" & Hex(A)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(A).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_168.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbNewLine & "RGB " & Label5.Text, vbInformation + vbYesNo, "Colore selezionato")
@@ -361,7 +361,7 @@ Partial Class ColoriNew
             'colore RGB.
             A = GetSysColor(A And &HFFFFFF)
         End If
-        Label3.Text = "#" & Hex(A)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(A).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_169.BackColor
         ' The timer stays off while the modal prompt is open, for the same reason as in
         ' _Colori_159_Click.
@@ -395,7 +395,7 @@ Partial Class ColoriNew
             'colore RGB.
             A = GetSysColor(A And &HFFFFFF)
         End If
-        Label3.Text = "#" & Hex(A)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(A).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_170.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbNewLine & "RGB " & Label5.Text, vbInformation + vbYesNo, "Colore selezionato")
@@ -427,7 +427,7 @@ Partial Class ColoriNew
             'colore RGB.
             A = GetSysColor(A And &HFFFFFF)
         End If
-        Label3.Text = "#" & Hex(A)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(A).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_171.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbNewLine & "RGB " & Label5.Text, vbInformation + vbYesNo, "Colore selezionato")
@@ -459,7 +459,7 @@ Partial Class ColoriNew
             'colore RGB.
             A = GetSysColor(A And &HFFFFFF)
         End If
-        Label3.Text = "#" & Hex(A)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(A).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_172.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbNewLine & "RGB " & Label5.Text, vbInformation + vbYesNo, "Colore selezionato")
@@ -491,7 +491,7 @@ Partial Class ColoriNew
             'colore RGB.
             A = GetSysColor(A And &HFFFFFF)
         End If
-        Label3.Text = "#" & Hex(A)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(A).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_173.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbNewLine & "RGB " & Label5.Text, vbInformation + vbYesNo, "Colore selezionato")
@@ -523,7 +523,7 @@ Partial Class ColoriNew
             'colore RGB.
             A = GetSysColor(A And &HFFFFFF)
         End If
-        Label3.Text = "#" & Hex(A)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(A).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_174.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbNewLine & "RGB " & Label5.Text, vbInformation + vbYesNo, "Colore selezionato")
@@ -555,7 +555,7 @@ Partial Class ColoriNew
             'colore RGB.
             A = GetSysColor(A And &HFFFFFF)
         End If
-        Label3.Text = "#" & Hex(A)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(A).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_175.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbNewLine & "RGB " & Label5.Text, vbInformation + vbYesNo, "Colore selezionato")
@@ -587,7 +587,7 @@ Partial Class ColoriNew
             'colore RGB.
             A = GetSysColor(A And &HFFFFFF)
         End If
-        Label3.Text = "#" & Hex(A)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(A).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_176.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbNewLine & "RGB " & Label5.Text, vbInformation + vbYesNo, "Colore selezionato")
@@ -619,7 +619,7 @@ Partial Class ColoriNew
             'colore RGB.
             A = GetSysColor(A And &HFFFFFF)
         End If
-        Label3.Text = "#" & Hex(A)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(A).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_177.BackColor
         ' The timer stays off while the modal prompt is open, for the same reason as in
         ' _Colori_159_Click.

@@ -30,9 +30,9 @@ Partial Class ColoriNew
             Alfa = GetSysColor(Alfa And 16777215)
         Else
         End If
-        ' Hex prints the value in OLE byte order without leading zeros, so red shows as "#FF" and
-        ' blue as "#FF0000". The text is neither fixed-width nor in R-G-B order.
-        Label3.Text = "#" & Hex(Alfa)
+        ' FromOle and ToArgb put the value in R-G-B order, padded to six digits, so red shows as
+        ' "#FF0000" and blue as "#0000FF".
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Alfa).ToArgb() And &HFFFFFF), 6)
         ' The form colour changes before the modal box opens, so the preview is visible while the
         ' user decides.
         Me.BackColor = _Colori_178.BackColor
@@ -75,7 +75,7 @@ Partial Class ColoriNew
             Alfa = GetSysColor(Alfa And 16777215)
         Else
         End If
-        Label3.Text = "#" & Hex(Alfa)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Alfa).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_179.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " _
@@ -107,7 +107,7 @@ Partial Class ColoriNew
             Alfa = GetSysColor(Alfa And 16777215)
         Else
         End If
-        Label3.Text = "#" & Hex(Alfa)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Alfa).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_180.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " _
@@ -139,7 +139,7 @@ Partial Class ColoriNew
             Alfa = GetSysColor(Alfa And 16777215)
         Else
         End If
-        Label3.Text = "#" & Hex(Alfa)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Alfa).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_181.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " _
@@ -171,7 +171,7 @@ Partial Class ColoriNew
             Alfa = GetSysColor(Alfa And 16777215)
         Else
         End If
-        Label3.Text = "#" & Hex(Alfa)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Alfa).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_182.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " _
@@ -204,7 +204,7 @@ Partial Class ColoriNew
             Alfa = GetSysColor(Alfa And 16777215)
         Else
         End If
-        Label3.Text = "#" & Hex(Alfa)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Alfa).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_183.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " _
@@ -238,7 +238,7 @@ Partial Class ColoriNew
             Alfa = GetSysColor(Alfa And 16777215)
         Else
         End If
-        Label3.Text = "#" & Hex(Alfa)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Alfa).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_184.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " _
@@ -271,7 +271,7 @@ Partial Class ColoriNew
             Alfa = GetSysColor(Alfa And 16777215)
         Else
         End If
-        Label3.Text = "#" & Hex(Alfa)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Alfa).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_185.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " _
@@ -305,7 +305,7 @@ Partial Class ColoriNew
             Alfa = GetSysColor(Alfa And 16777215)
         Else
         End If
-        Label3.Text = "#" & Hex(Alfa)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Alfa).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_186.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " _
@@ -339,7 +339,7 @@ Partial Class ColoriNew
             Alfa = GetSysColor(Alfa And 16777215)
         Else
         End If
-        Label3.Text = "#" & Hex(Alfa)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Alfa).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_187.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " _
@@ -373,7 +373,7 @@ Partial Class ColoriNew
             Alfa = GetSysColor(Alfa And 16777215)
         Else
         End If
-        Label3.Text = "#" & Hex(Alfa)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Alfa).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_188.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " _
@@ -405,7 +405,7 @@ Partial Class ColoriNew
             Alfa = GetSysColor(Alfa And 16777215)
         Else
         End If
-        Label3.Text = "#" & Hex(Alfa)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Alfa).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_189.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " _
@@ -438,7 +438,7 @@ Partial Class ColoriNew
             Alfa = GetSysColor(Alfa And 16777215)
         Else
         End If
-        Label3.Text = "#" & Hex(Alfa)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Alfa).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_190.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " _
@@ -471,7 +471,7 @@ Partial Class ColoriNew
             Alfa = GetSysColor(Alfa And 16777215)
         Else
         End If
-        Label3.Text = "#" & Hex(Alfa)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Alfa).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_191.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " _
@@ -504,7 +504,7 @@ Partial Class ColoriNew
             Alfa = GetSysColor(Alfa And 16777215)
         Else
         End If
-        Label3.Text = "#" & Hex(Alfa)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Alfa).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_192.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " _
@@ -537,7 +537,7 @@ Partial Class ColoriNew
             Alfa = GetSysColor(Alfa And 16777215)
         Else
         End If
-        Label3.Text = "#" & Hex(Alfa)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Alfa).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_193.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " _
@@ -570,7 +570,7 @@ Partial Class ColoriNew
             Alfa = GetSysColor(Alfa And 16777215)
         Else
         End If
-        Label3.Text = "#" & Hex(Alfa)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Alfa).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_194.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " _
@@ -604,7 +604,7 @@ Partial Class ColoriNew
             Alfa = GetSysColor(Alfa And 16777215)
         Else
         End If
-        Label3.Text = "#" & Hex(Alfa)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Alfa).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_195.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " _
@@ -638,7 +638,7 @@ Partial Class ColoriNew
             Alfa = GetSysColor(Alfa And 16777215)
         Else
         End If
-        Label3.Text = "#" & Hex(Alfa)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Alfa).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_196.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " _

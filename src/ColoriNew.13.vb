@@ -30,7 +30,7 @@ Partial Class ColoriNew
         ' nonzero high byte marks a system color, whose index sits in the low 24 bits, and only
         ' then is B replaced by what GetSysColor returns for that index. B is declared Object, so
         ' the And above is bound at run time, which compiles only with Option Strict Off.
-        Label3.Text = "#" & Hex$(B)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex$(ColorTranslator.FromOle(B).ToArgb() And &HFFFFFF), 6)
         ' Nothing undoes this on No. The form keeps the previewed color until another swatch or
         ' other code changes it.
         Me.BackColor = _Colori_197.BackColor
@@ -74,7 +74,7 @@ Partial Class ColoriNew
         ' Se B contiene un Colore di Sistema al posto del RGB viene
         ' convertito nella tabella del sottostante API32
         If (B And &HFF000000) <> 0 Then B = GetSysColor(B And &HFFFFFF)
-        Label3.Text = "#" & Hex$(B)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex$(ColorTranslator.FromOle(B).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_198.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbCrLf & "RGB " & Label5.Text, vbInformation + vbYesNo, "Colore selezionato")
@@ -107,7 +107,7 @@ Partial Class ColoriNew
         ' Se B contiene un Colore di Sistema al posto del RGB viene
         ' convertito nella tabella del sottostante API32
         If (B And &HFF000000) <> 0 Then B = GetSysColor(B And &HFFFFFF)
-        Label3.Text = "#" & Hex$(B)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex$(ColorTranslator.FromOle(B).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_199.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbCrLf & "RGB " & Label5.Text, vbInformation + vbYesNo, "Colore selezionato")
@@ -140,7 +140,7 @@ Partial Class ColoriNew
         ' Se B contiene un Colore di Sistema al posto del RGB viene
         ' convertito nella tabella del sottostante API32
         If (B And &HFF000000) <> 0 Then B = GetSysColor(B And &HFFFFFF)
-        Label3.Text = "#" & Hex$(B)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex$(ColorTranslator.FromOle(B).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_200.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbCrLf & "RGB " & Label5.Text, vbInformation + vbYesNo, "Colore selezionato")
@@ -173,7 +173,7 @@ Partial Class ColoriNew
         ' Se B contiene un Colore di Sistema al posto del RGB viene
         ' convertito nella tabella del sottostante API32
         If (B And &HFF000000) <> 0 Then B = GetSysColor(B And &HFFFFFF)
-        Label3.Text = "#" & Hex$(B)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex$(ColorTranslator.FromOle(B).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_201.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbCrLf & "RGB " & Label5.Text, vbInformation + vbYesNo, "Colore selezionato")
@@ -206,7 +206,7 @@ Partial Class ColoriNew
         ' Se B contiene un Colore di Sistema al posto del RGB viene
         ' convertito nella tabella del sottostante API32
         If (B And &HFF000000) <> 0 Then B = GetSysColor(B And &HFFFFFF)
-        Label3.Text = "#" & Hex$(B)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex$(ColorTranslator.FromOle(B).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_202.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbCrLf & "RGB " & Label5.Text, vbInformation + vbYesNo, "Colore selezionato")
@@ -239,7 +239,7 @@ Partial Class ColoriNew
         ' Se B contiene un Colore di Sistema al posto del RGB viene
         ' convertito nella tabella del sottostante API32
         If (B And &HFF000000) <> 0 Then B = GetSysColor(B And &HFFFFFF)
-        Label3.Text = "#" & Hex$(B)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex$(ColorTranslator.FromOle(B).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_203.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbCrLf & "RGB " & Label5.Text, vbInformation + vbYesNo, "Colore selezionato")
@@ -272,7 +272,7 @@ Partial Class ColoriNew
         ' Se B contiene un Colore di Sistema al posto del RGB viene
         ' convertito nella tabella del sottostante API32
         If (B And &HFF000000) <> 0 Then B = GetSysColor(B And &HFFFFFF)
-        Label3.Text = "#" & Hex$(B)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex$(ColorTranslator.FromOle(B).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_204.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbCrLf & "RGB " & Label5.Text, vbInformation + vbYesNo, "Colore selezionato")
@@ -305,7 +305,7 @@ Partial Class ColoriNew
         ' Se B contiene un Colore di Sistema al posto del RGB viene
         ' convertito nella tabella del sottostante API32
         If (B And &HFF000000) <> 0 Then B = GetSysColor(B And &HFFFFFF)
-        Label3.Text = "#" & Hex$(B)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex$(ColorTranslator.FromOle(B).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_205.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbCrLf & "RGB " & Label5.Text, vbInformation + vbYesNo, "Colore selezionato")
@@ -338,7 +338,7 @@ Partial Class ColoriNew
         ' Se B contiene un Colore di Sistema al posto del RGB viene
         ' convertito nella tabella del sottostante API32
         If (B And &HFF000000) <> 0 Then B = GetSysColor(B And &HFFFFFF)
-        Label3.Text = "#" & Hex$(B)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex$(ColorTranslator.FromOle(B).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_206.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbCrLf & "RGB " & Label5.Text, vbInformation + vbYesNo, "Colore selezionato")
@@ -371,7 +371,7 @@ Partial Class ColoriNew
         ' Se B contiene un Colore di Sistema al posto del RGB viene
         ' convertito nella tabella del sottostante API32
         If (B And &HFF000000) <> 0 Then B = GetSysColor(B And &HFFFFFF)
-        Label3.Text = "#" & Hex$(B)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex$(ColorTranslator.FromOle(B).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_207.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbCrLf & "RGB " & Label5.Text, vbInformation + vbYesNo, "Colore selezionato")
@@ -404,7 +404,7 @@ Partial Class ColoriNew
         ' Se B contiene un Colore di Sistema al posto del RGB viene
         ' convertito nella tabella del sottostante API32
         If (B And &HFF000000) <> 0 Then B = GetSysColor(B And &HFFFFFF)
-        Label3.Text = "#" & Hex$(B)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex$(ColorTranslator.FromOle(B).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_208.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbCrLf & "RGB " & Label5.Text, vbInformation + vbYesNo, "Colore selezionato")
@@ -437,7 +437,7 @@ Partial Class ColoriNew
         ' Se B contiene un Colore di Sistema al posto del RGB viene
         ' convertito nella tabella del sottostante API32
         If (B And &HFF000000) <> 0 Then B = GetSysColor(B And &HFFFFFF)
-        Label3.Text = "#" & Hex$(B)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex$(ColorTranslator.FromOle(B).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_209.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbCrLf & "RGB " & Label5.Text, vbInformation + vbYesNo, "Colore selezionato")
@@ -470,7 +470,7 @@ Partial Class ColoriNew
         ' Se B contiene un Colore di Sistema al posto del RGB viene
         ' convertito nella tabella del sottostante API32
         If (B And &HFF000000) <> 0 Then B = GetSysColor(B And &HFFFFFF)
-        Label3.Text = "#" & Hex$(B)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex$(ColorTranslator.FromOle(B).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_210.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbCrLf & "RGB " & Label5.Text, vbInformation + vbYesNo, "Colore selezionato")
@@ -503,7 +503,7 @@ Partial Class ColoriNew
         ' Se B contiene un Colore di Sistema al posto del RGB viene
         ' convertito nella tabella del sottostante API32
         If (B And &HFF000000) <> 0 Then B = GetSysColor(B And &HFFFFFF)
-        Label3.Text = "#" & Hex$(B)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex$(ColorTranslator.FromOle(B).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_211.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbCrLf & "RGB " & Label5.Text, vbInformation + vbYesNo, "Colore selezionato")
@@ -536,7 +536,7 @@ Partial Class ColoriNew
         ' Se B contiene un Colore di Sistema al posto del RGB viene
         ' convertito nella tabella del sottostante API32
         If (B And &HFF000000) <> 0 Then B = GetSysColor(B And &HFFFFFF)
-        Label3.Text = "#" & Hex$(B)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex$(ColorTranslator.FromOle(B).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_212.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbCrLf & "RGB " & Label5.Text, vbInformation + vbYesNo, "Colore selezionato")
@@ -569,7 +569,7 @@ Partial Class ColoriNew
         ' Se B contiene un Colore di Sistema al posto del RGB viene
         ' convertito nella tabella del sottostante API32
         If (B And &HFF000000) <> 0 Then B = GetSysColor(B And &HFFFFFF)
-        Label3.Text = "#" & Hex$(B)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex$(ColorTranslator.FromOle(B).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_213.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbCrLf & "RGB " & Label5.Text, vbInformation + vbYesNo, "Colore selezionato")
@@ -602,7 +602,7 @@ Partial Class ColoriNew
         ' Se B contiene un Colore di Sistema al posto del RGB viene
         ' convertito nella tabella del sottostante API32
         If (B And &HFF000000) <> 0 Then B = GetSysColor(B And &HFFFFFF)
-        Label3.Text = "#" & Hex$(B)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex$(ColorTranslator.FromOle(B).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_214.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbCrLf & "RGB " & Label5.Text, vbInformation + vbYesNo, "Colore selezionato")
@@ -635,7 +635,7 @@ Partial Class ColoriNew
         ' Se B contiene un Colore di Sistema al posto del RGB viene
         ' convertito nella tabella del sottostante API32
         If (B And &HFF000000) <> 0 Then B = GetSysColor(B And &HFFFFFF)
-        Label3.Text = "#" & Hex$(B)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex$(ColorTranslator.FromOle(B).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_215.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbCrLf & "RGB " & Label5.Text, vbInformation + vbYesNo, "Colore selezionato")

@@ -25,9 +25,9 @@ Partial Class ColoriNew
         If (Color And &HFF000000) <> 0 Then
             Color = GetSysColor(Color And &HFFFFFF)
         End If
-        ' Hex prints the OLE value, which is laid out as &H00BBGGRR, and it drops leading zeros.
-        ' Pure red (255, 0, 0) gives "#FF" and pure blue (0, 0, 255) gives "#FF0000".
-        Label3.Text = "#" + Hex(Color)
+        ' The OLE value is laid out as &H00BBGGRR; FromOle and ToArgb turn it to RRGGBB, padded to
+        ' six digits. Pure red (255, 0, 0) gives "#FF0000" and pure blue (0, 0, 255) "#0000FF".
+        Label3.Text = "#" + Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Color).ToArgb() And &HFFFFFF), 6)
         ' The form background shows the candidate color behind the prompt and is not restored on
         ' No.
         Me.BackColor = _Colori_216.BackColor
@@ -64,7 +64,7 @@ Partial Class ColoriNew
         If (Color And &HFF000000) <> 0 Then
             Color = GetSysColor(Color And &HFFFFFF)
         End If
-        Label3.Text = "#" + Hex(Color)
+        Label3.Text = "#" + Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Color).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_217.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) + Chr(10) & "RGB " & Label5.Text, MsgBoxStyle.YesNo + MsgBoxStyle.Information, "Colore selezionato")
@@ -91,7 +91,7 @@ Partial Class ColoriNew
         If (Color And &HFF000000) <> 0 Then
             Color = GetSysColor(Color And &HFFFFFF)
         End If
-        Label3.Text = "#" + Hex(Color)
+        Label3.Text = "#" + Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Color).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_218.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) + Chr(10) & "RGB " & Label5.Text, MsgBoxStyle.YesNo + MsgBoxStyle.Information, "Colore selezionato")
@@ -118,7 +118,7 @@ Partial Class ColoriNew
         If (Color And &HFF000000) <> 0 Then
             Color = GetSysColor(Color And &HFFFFFF)
         End If
-        Label3.Text = "#" + Hex(Color)
+        Label3.Text = "#" + Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Color).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_219.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) + Chr(10) & "RGB " & Label5.Text, MsgBoxStyle.YesNo + MsgBoxStyle.Information, "Colore selezionato")
@@ -145,7 +145,7 @@ Partial Class ColoriNew
         If (Color And &HFF000000) <> 0 Then
             Color = GetSysColor(Color And &HFFFFFF)
         End If
-        Label3.Text = "#" + Hex(Color)
+        Label3.Text = "#" + Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Color).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_220.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) + Chr(10) & "RGB " & Label5.Text, MsgBoxStyle.YesNo + MsgBoxStyle.Information, "Colore selezionato")
@@ -172,7 +172,7 @@ Partial Class ColoriNew
         If (Color And &HFF000000) <> 0 Then
             Color = GetSysColor(Color And &HFFFFFF)
         End If
-        Label3.Text = "#" + Hex(Color)
+        Label3.Text = "#" + Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Color).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_221.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) + Chr(10) & "RGB " & Label5.Text, MsgBoxStyle.YesNo + MsgBoxStyle.Information, "Colore selezionato")
@@ -199,7 +199,7 @@ Partial Class ColoriNew
         If (Color And &HFF000000) <> 0 Then
             Color = GetSysColor(Color And &HFFFFFF)
         End If
-        Label3.Text = "#" + Hex(Color)
+        Label3.Text = "#" + Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Color).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_222.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) + Chr(10) & "RGB " & Label5.Text, MsgBoxStyle.YesNo + MsgBoxStyle.Information, "Colore selezionato")
@@ -226,7 +226,7 @@ Partial Class ColoriNew
         If (Color And &HFF000000) <> 0 Then
             Color = GetSysColor(Color And &HFFFFFF)
         End If
-        Label3.Text = "#" + Hex(Color)
+        Label3.Text = "#" + Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Color).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_223.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) + Chr(10) & "RGB " & Label5.Text, MsgBoxStyle.YesNo + MsgBoxStyle.Information, "Colore selezionato")
@@ -253,7 +253,7 @@ Partial Class ColoriNew
         If (Color And &HFF000000) <> 0 Then
             Color = GetSysColor(Color And &HFFFFFF)
         End If
-        Label3.Text = "#" + Hex(Color)
+        Label3.Text = "#" + Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Color).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_224.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) + Chr(10) & "RGB " & Label5.Text, MsgBoxStyle.YesNo + MsgBoxStyle.Information, "Colore selezionato")
@@ -280,7 +280,7 @@ Partial Class ColoriNew
         If (Color And &HFF000000) <> 0 Then
             Color = GetSysColor(Color And &HFFFFFF)
         End If
-        Label3.Text = "#" + Hex(Color)
+        Label3.Text = "#" + Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Color).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_225.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) + Chr(10) & "RGB " & Label5.Text, MsgBoxStyle.YesNo + MsgBoxStyle.Information, "Colore selezionato")
@@ -307,7 +307,7 @@ Partial Class ColoriNew
         If (Color And &HFF000000) <> 0 Then
             Color = GetSysColor(Color And &HFFFFFF)
         End If
-        Label3.Text = "#" + Hex(Color)
+        Label3.Text = "#" + Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Color).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_226.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) + Chr(10) & "RGB " & Label5.Text, MsgBoxStyle.YesNo + MsgBoxStyle.Information, "Colore selezionato")
@@ -334,7 +334,7 @@ Partial Class ColoriNew
         If (Color And &HFF000000) <> 0 Then
             Color = GetSysColor(Color And &HFFFFFF)
         End If
-        Label3.Text = "#" + Hex(Color)
+        Label3.Text = "#" + Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Color).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_227.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) + Chr(10) & "RGB " & Label5.Text, MsgBoxStyle.YesNo + MsgBoxStyle.Information, "Colore selezionato")
@@ -361,7 +361,7 @@ Partial Class ColoriNew
         If (Color And &HFF000000) <> 0 Then
             Color = GetSysColor(Color And &HFFFFFF)
         End If
-        Label3.Text = "#" + Hex(Color)
+        Label3.Text = "#" + Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Color).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_228.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) + Chr(10) & "RGB " & Label5.Text, MsgBoxStyle.YesNo + MsgBoxStyle.Information, "Colore selezionato")
@@ -388,7 +388,7 @@ Partial Class ColoriNew
         If (Color And &HFF000000) <> 0 Then
             Color = GetSysColor(Color And &HFFFFFF)
         End If
-        Label3.Text = "#" + Hex(Color)
+        Label3.Text = "#" + Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Color).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_229.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) + Chr(10) & "RGB " & Label5.Text, MsgBoxStyle.YesNo + MsgBoxStyle.Information, "Colore selezionato")
@@ -415,7 +415,7 @@ Partial Class ColoriNew
         If (Color And &HFF000000) <> 0 Then
             Color = GetSysColor(Color And &HFFFFFF)
         End If
-        Label3.Text = "#" + Hex(Color)
+        Label3.Text = "#" + Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Color).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_230.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) + Chr(10) & "RGB " & Label5.Text, MsgBoxStyle.YesNo + MsgBoxStyle.Information, "Colore selezionato")
@@ -442,7 +442,7 @@ Partial Class ColoriNew
         If (Color And &HFF000000) <> 0 Then
             Color = GetSysColor(Color And &HFFFFFF)
         End If
-        Label3.Text = "#" + Hex(Color)
+        Label3.Text = "#" + Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Color).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_231.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) + Chr(10) & "RGB " & Label5.Text, MsgBoxStyle.YesNo + MsgBoxStyle.Information, "Colore selezionato")
@@ -469,7 +469,7 @@ Partial Class ColoriNew
         If (Color And &HFF000000) <> 0 Then
             Color = GetSysColor(Color And &HFFFFFF)
         End If
-        Label3.Text = "#" + Hex(Color)
+        Label3.Text = "#" + Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Color).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_232.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) + Chr(10) & "RGB " & Label5.Text, MsgBoxStyle.YesNo + MsgBoxStyle.Information, "Colore selezionato")
@@ -496,7 +496,7 @@ Partial Class ColoriNew
         If (Color And &HFF000000) <> 0 Then
             Color = GetSysColor(Color And &HFFFFFF)
         End If
-        Label3.Text = "#" + Hex(Color)
+        Label3.Text = "#" + Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Color).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_233.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) + Chr(10) & "RGB " & Label5.Text, MsgBoxStyle.YesNo + MsgBoxStyle.Information, "Colore selezionato")
@@ -523,7 +523,7 @@ Partial Class ColoriNew
         If (Color And &HFF000000) <> 0 Then
             Color = GetSysColor(Color And &HFFFFFF)
         End If
-        Label3.Text = "#" + Hex(Color)
+        Label3.Text = "#" + Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Color).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_234.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) + Chr(10) & "RGB " & Label5.Text, MsgBoxStyle.YesNo + MsgBoxStyle.Information, "Colore selezionato")

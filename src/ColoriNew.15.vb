@@ -27,7 +27,7 @@ Partial Friend Class ColoriNew
 
         Green = 0
         ' For an ordinary colour, ToOle gives 0x00BBGGRR, so blue sits in the high digits. RGB(16,
-        ' 32, 48) becomes &H302010 and Label3 shows #302010. For a system colour it gives
+        ' 32, 48) becomes &H302010, and Label3 shows #102030. For a system colour it gives
         ' &H80000000 Or the system colour index.
         Colore = System.Drawing.ColorTranslator.ToOle(_Colori_235.BackColor)
         'Convert the backcolor to RGB value.
@@ -38,9 +38,9 @@ Partial Friend Class ColoriNew
             Colore = GetSysColor(Colore And &HFFFFFF)
 
         End If
-        ' Hex adds no leading zeros. Pure red is &HFF and shows as #FF, and pure blue is &HFF0000
-        ' and shows as #FF0000. The digits always follow the BBGGRR order of the value.
-        Label3.Text = "#" & Hex(Colore)
+        ' FromOle and ToArgb turn the value to RRGGBB, padded to six digits. Pure red is &HFF and
+        ' shows as #FF0000, and pure blue is &HFF0000 and shows as #0000FF.
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Colore).ToArgb() And &HFFFFFF), 6)
 
         ' The form background is set before the question so the colour shows behind the box.
         ' Answering No leaves it in place; the earlier colour is not restored.
@@ -88,7 +88,7 @@ Partial Friend Class ColoriNew
 		If (Colore And &HFF000000) <> 0 Then
 			Colore = GetSysColor(Colore And &HFFFFFF)
 		End If
-        Label3.Text = "#" & Hex(Colore)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Colore).ToArgb() And &HFFFFFF), 6)
 
 
         Me.BackColor = _Colori_236.BackColor
@@ -126,7 +126,7 @@ Partial Friend Class ColoriNew
 		If (Colore And &HFF000000) <> 0 Then
 			Colore = GetSysColor(Colore And &HFFFFFF)
 		End If
-        Label3.Text = "#" & Hex(Colore)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Colore).ToArgb() And &HFFFFFF), 6)
 
         Me.BackColor = _Colori_237.BackColor
         Tempo.Enabled = False
@@ -152,7 +152,7 @@ Partial Friend Class ColoriNew
 		If (Colore And &HFF000000) <> 0 Then
 			Colore = GetSysColor(Colore And &HFFFFFF)
 		End If
-		Label3.Text = "#" & Hex(Colore)
+		Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Colore).ToArgb() And &HFFFFFF), 6)
 		Me.BackColor = sender.BackColor
 		Tempo.Enabled = False
 		I = MsgBox("Vuoi selezionare questo colore" & vbCrLf & "RGB " & Label5.Text, vbYesNo + vbInformation, "Colore selezionato")
@@ -186,7 +186,7 @@ Partial Friend Class ColoriNew
 		If (Colore And &HFF000000) <> 0 Then
 			Colore = GetSysColor(Colore And &HFFFFFF)
 		End If
-        Label3.Text = "#" & Hex(Colore)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Colore).ToArgb() And &HFFFFFF), 6)
 
         Me.BackColor = _Grigio_0.BackColor
         Tempo.Enabled = False
@@ -223,7 +223,7 @@ Partial Friend Class ColoriNew
 		If (Colore And &HFF000000) <> 0 Then
 			Colore = GetSysColor(Colore And &HFFFFFF)
 		End If
-        Label3.Text = "#" & Hex(Colore)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Colore).ToArgb() And &HFFFFFF), 6)
 
         Me.BackColor = _Grigio_1.BackColor
         Tempo.Enabled = False
@@ -260,7 +260,7 @@ Partial Friend Class ColoriNew
 		If (Colore And &HFF000000) <> 0 Then
 			Colore = GetSysColor(Colore And &HFFFFFF)
 		End If
-        Label3.Text = "#" & Hex(Colore)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Colore).ToArgb() And &HFFFFFF), 6)
 
         Me.BackColor = _Grigio_2.BackColor
         Tempo.Enabled = False
@@ -297,7 +297,7 @@ Partial Friend Class ColoriNew
 		If (Colore And &HFF000000) <> 0 Then
 			Colore = GetSysColor(Colore And &HFFFFFF)
 		End If
-        Label3.Text = "#" & Hex(Colore)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Colore).ToArgb() And &HFFFFFF), 6)
 
         Me.BackColor = _Grigio_3.BackColor
         Tempo.Enabled = False
@@ -334,7 +334,7 @@ Partial Friend Class ColoriNew
 		If (Colore And &HFF000000) <> 0 Then
 			Colore = GetSysColor(Colore And &HFFFFFF)
 		End If
-        Label3.Text = "#" & Hex(Colore)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Colore).ToArgb() And &HFFFFFF), 6)
 
         Me.BackColor = _Grigio_4.BackColor
         Tempo.Enabled = False
@@ -371,7 +371,7 @@ Partial Friend Class ColoriNew
 		If (Colore And &HFF000000) <> 0 Then
 			Colore = GetSysColor(Colore And &HFFFFFF)
 		End If
-        Label3.Text = "#" & Hex(Colore)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Colore).ToArgb() And &HFFFFFF), 6)
 
         Me.BackColor = _Grigio_5.BackColor
         Tempo.Enabled = False
@@ -408,7 +408,7 @@ Partial Friend Class ColoriNew
 		If (Colore And &HFF000000) <> 0 Then
 			Colore = GetSysColor(Colore And &HFFFFFF)
 		End If
-        Label3.Text = "#" & Hex(Colore)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Colore).ToArgb() And &HFFFFFF), 6)
 
         Me.BackColor = _Grigio_6.BackColor
         Tempo.Enabled = False
@@ -445,7 +445,7 @@ Partial Friend Class ColoriNew
 		If (Colore And &HFF000000) <> 0 Then
 			Colore = GetSysColor(Colore And &HFFFFFF)
 		End If
-        Label3.Text = "#" & Hex(Colore)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Colore).ToArgb() And &HFFFFFF), 6)
 
         Me.BackColor = _Grigio_7.BackColor
         Tempo.Enabled = False
@@ -482,7 +482,7 @@ Partial Friend Class ColoriNew
 		If (Colore And &HFF000000) <> 0 Then
 			Colore = GetSysColor(Colore And &HFFFFFF)
 		End If
-        Label3.Text = "#" & Hex(Colore)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Colore).ToArgb() And &HFFFFFF), 6)
 
         Me.BackColor = _Grigio_8.BackColor
         Tempo.Enabled = False
@@ -519,7 +519,7 @@ Partial Friend Class ColoriNew
 		If (Colore And &HFF000000) <> 0 Then
 			Colore = GetSysColor(Colore And &HFFFFFF)
 		End If
-        Label3.Text = "#" & Hex(Colore)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Colore).ToArgb() And &HFFFFFF), 6)
 
         Me.BackColor = _Grigio_9.BackColor
         Tempo.Enabled = False
@@ -556,7 +556,7 @@ Partial Friend Class ColoriNew
 		If (Colore And &HFF000000) <> 0 Then
 			Colore = GetSysColor(Colore And &HFFFFFF)
 		End If
-        Label3.Text = "#" & Hex(Colore)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Colore).ToArgb() And &HFFFFFF), 6)
 
         Me.BackColor = _Grigio_10.BackColor
         Tempo.Enabled = False
@@ -593,7 +593,7 @@ Partial Friend Class ColoriNew
 		If (Colore And &HFF000000) <> 0 Then
 			Colore = GetSysColor(Colore And &HFFFFFF)
 		End If
-        Label3.Text = "#" & Hex(Colore)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Colore).ToArgb() And &HFFFFFF), 6)
 
         Me.BackColor = _Grigio_11.BackColor
         Tempo.Enabled = False
@@ -630,7 +630,7 @@ Partial Friend Class ColoriNew
 		If (Colore And &HFF000000) <> 0 Then
 			Colore = GetSysColor(Colore And &HFFFFFF)
 		End If
-        Label3.Text = "#" & Hex(Colore)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Colore).ToArgb() And &HFFFFFF), 6)
 
         Me.BackColor = _Grigio_12.BackColor
         Tempo.Enabled = False
@@ -667,7 +667,7 @@ Partial Friend Class ColoriNew
 		If (Colore And &HFF000000) <> 0 Then
 			Colore = GetSysColor(Colore And &HFFFFFF)
 		End If
-        Label3.Text = "#" & Hex(Colore)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Colore).ToArgb() And &HFFFFFF), 6)
 
         Me.BackColor = _Grigio_13.BackColor
         Tempo.Enabled = False
@@ -704,7 +704,7 @@ Partial Friend Class ColoriNew
 		If (Colore And &HFF000000) <> 0 Then
 			Colore = GetSysColor(Colore And &HFFFFFF)
 		End If
-        Label3.Text = "#" & Hex(Colore)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Colore).ToArgb() And &HFFFFFF), 6)
 
         Me.BackColor = _Grigio_14.BackColor
         Tempo.Enabled = False
@@ -741,7 +741,7 @@ Partial Friend Class ColoriNew
 		If (Colore And &HFF000000) <> 0 Then
 			Colore = GetSysColor(Colore And &HFFFFFF)
 		End If
-        Label3.Text = "#" & Hex(Colore)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Colore).ToArgb() And &HFFFFFF), 6)
 
         Me.BackColor = _Grigio_15.BackColor
         Tempo.Enabled = False

@@ -23,8 +23,8 @@ Partial Friend Class ColoriNew
         Dim green As Long = 0
         Dim red As Long = 0
 
-        ' ToOle packs an RGB color as &H00BBGGRR, so the hex string reads blue first. For a gray
-        ' all three bytes match, e.g. RGB(128,128,128) gives &H808080 and "#808080".
+        ' ToOle packs an RGB color as &H00BBGGRR; Label3 shows it back as RRGGBB. For a gray all
+        ' three bytes match, e.g. RGB(128,128,128) gives &H808080 and "#808080".
         Dim c As Object = System.Drawing.ColorTranslator.ToOle(_Grigio_16.BackColor)
         ' For a system color, ToOle returns a value with the high byte set and the color index in
         ' the low bits. The mask keeps only that index for GetSysColor.
@@ -33,7 +33,7 @@ Partial Friend Class ColoriNew
         End If
         ' Button2_Click treats a non-empty Label3 as "a color has been chosen", so Label3 must be
         ' filled before the confirm call below.
-        Label3.Text = "#" & Hex(c)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(c).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Grigio_16.BackColor
         ' The timer stays stopped while the question is open and restarts only on No. Yes leads to
         ' Button2_Click, which stops it and closes the form.
@@ -62,7 +62,7 @@ Partial Friend Class ColoriNew
         If (c And &HFF000000) <> 0 Then ' Test colore di sistema
             c = GetSysColor(c And &HFFFFFF) ' Ottiene il vero colore
         End If
-        Label3.Text = "#" & Hex(c)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(c).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Grigio_17.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbCrLf & "RGB " & Label5.Text, MsgBoxStyle.Information + MsgBoxStyle.YesNo, "Colore selezionato")
@@ -85,7 +85,7 @@ Partial Friend Class ColoriNew
         If (c And &HFF000000) <> 0 Then ' Test colore di sistema
             c = GetSysColor(c And &HFFFFFF) ' Ottiene il vero colore
         End If
-        Label3.Text = "#" & Hex(c)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(c).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Grigio_18.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbCrLf & "RGB " & Label5.Text, MsgBoxStyle.Information + MsgBoxStyle.YesNo, "Colore selezionato")
@@ -108,7 +108,7 @@ Partial Friend Class ColoriNew
         If (c And &HFF000000) <> 0 Then ' Test colore di sistema
             c = GetSysColor(c And &HFFFFFF) ' Ottiene il vero colore
         End If
-        Label3.Text = "#" & Hex(c)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(c).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Grigio_19.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbCrLf & "RGB " & Label5.Text, MsgBoxStyle.Information + MsgBoxStyle.YesNo, "Colore selezionato")
@@ -131,7 +131,7 @@ Partial Friend Class ColoriNew
         If (c And &HFF000000) <> 0 Then ' Test colore di sistema
             c = GetSysColor(c And &HFFFFFF) ' Ottiene il vero colore
         End If
-        Label3.Text = "#" & Hex(c)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(c).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Grigio_20.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbCrLf & "RGB " & Label5.Text, MsgBoxStyle.Information + MsgBoxStyle.YesNo, "Colore selezionato")
@@ -154,7 +154,7 @@ Partial Friend Class ColoriNew
         If (c And &HFF000000) <> 0 Then ' Test colore di sistema
             c = GetSysColor(c And &HFFFFFF) ' Ottiene il vero colore
         End If
-        Label3.Text = "#" & Hex(c)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(c).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Grigio_21.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbCrLf & "RGB " & Label5.Text, MsgBoxStyle.Information + MsgBoxStyle.YesNo, "Colore selezionato")
@@ -177,7 +177,7 @@ Partial Friend Class ColoriNew
         If (c And &HFF000000) <> 0 Then ' Test colore di sistema
             c = GetSysColor(c And &HFFFFFF) ' Ottiene il vero colore
         End If
-        Label3.Text = "#" & Hex(c)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(c).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Grigio_22.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbCrLf & "RGB " & Label5.Text, MsgBoxStyle.Information + MsgBoxStyle.YesNo, "Colore selezionato")
@@ -200,7 +200,7 @@ Partial Friend Class ColoriNew
         If (c And &HFF000000) <> 0 Then ' Test colore di sistema
             c = GetSysColor(c And &HFFFFFF) ' Ottiene il vero colore
         End If
-        Label3.Text = "#" & Hex(c)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(c).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Grigio_23.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbCrLf & "RGB " & Label5.Text, MsgBoxStyle.Information + MsgBoxStyle.YesNo, "Colore selezionato")
@@ -223,7 +223,7 @@ Partial Friend Class ColoriNew
         If (c And &HFF000000) <> 0 Then ' Test colore di sistema
             c = GetSysColor(c And &HFFFFFF) ' Ottiene il vero colore
         End If
-        Label3.Text = "#" & Hex(c)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(c).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Grigio_24.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbCrLf & "RGB " & Label5.Text, MsgBoxStyle.Information + MsgBoxStyle.YesNo, "Colore selezionato")
@@ -256,7 +256,7 @@ Partial Friend Class ColoriNew
             PrintLine(1, "        If (c And &HFF000000) <> 0 Then ' Test colore di sistema ")
             PrintLine(1, "            c = GetSysColor(c And &HFFFFFF) ' Ottiene il vero colore ")
             PrintLine(1, "        End If ")
-            PrintLine(1, "        Label3.Text = ""#"" & Hex(c) ")
+            PrintLine(1, "        Label3.Text = ""#"" & Microsoft.VisualBasic.Right(""00000"" & Hex(ColorTranslator.FromOle(c).ToArgb() And &HFFFFFF), 6) ")
             PrintLine(1, "        Me.BackColor = _Grigio_" & n & ".BackColor  ")
             PrintLine(1, "")
             PrintLine(1, "        Tempo.enabled = False ")

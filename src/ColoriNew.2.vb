@@ -76,7 +76,8 @@ Partial Friend Class ColoriNew
         ' example, &H80FF becomes "0080FF".
         Colore.Text = Microsoft.VisualBasic.Right("000000" & Hex(F), 6)
 		Label9.Text = Label9.Text & " - Hex #" & Colore.Text
-		Label3.Text = "#" & Colore.Text
+		' Label3 shows the code red first, as MyLogin and the pages take it: "0080FF" gives "#FF8000".
+		Label3.Text = "#" & Mid(Colore.Text, 5, 2) & Mid(Colore.Text, 3, 2) & Mid(Colore.Text, 1, 2)
         Label4.BackColor = System.Drawing.ColorTranslator.FromOle(F)
         Label6.BackColor = System.Drawing.ColorTranslator.FromOle(F)
         Label8.BackColor = System.Drawing.ColorTranslator.FromOle(F)
@@ -113,7 +114,7 @@ Partial Friend Class ColoriNew
 			' rather than the index.
 			ColoreDecimale = GetSysColor(ColoreDecimale And &HFFFFFF)
 		End If
-        Label3.Text = "#" & Hex(ColoreDecimale)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(ColoreDecimale).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_1.BackColor
 		' Timer ticks can still arrive while the message box is open, so the timer is stopped
 		' first. Otherwise live sampling would overwrite the swatches and labels while the user
@@ -145,7 +146,7 @@ Partial Friend Class ColoriNew
 		If ColoreDecimale And &HFF000000 Then
 			ColoreDecimale = GetSysColor(ColoreDecimale And &HFFFFFF)
 		End If
-        Label3.Text = "#" & Hex(ColoreDecimale)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(ColoreDecimale).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_2.BackColor
 		Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbNewLine & "RGB " & Label5.Text, MsgBoxStyle.YesNo + MsgBoxStyle.Information, "Colore selezionato")
@@ -172,7 +173,7 @@ Partial Friend Class ColoriNew
 		If ColoreDecimale And &HFF000000 Then
 			ColoreDecimale = GetSysColor(ColoreDecimale And &HFFFFFF)
 		End If
-        Label3.Text = "#" & Hex(ColoreDecimale)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(ColoreDecimale).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_3.BackColor
 		Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbNewLine & "RGB " & Label5.Text, MsgBoxStyle.YesNo + MsgBoxStyle.Information, "Colore selezionato")
@@ -199,7 +200,7 @@ Partial Friend Class ColoriNew
 		If ColoreDecimale And &HFF000000 Then
 			ColoreDecimale = GetSysColor(ColoreDecimale And &HFFFFFF)
 		End If
-        Label3.Text = "#" & Hex(ColoreDecimale)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(ColoreDecimale).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_4.BackColor
 		Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbNewLine & "RGB " & Label5.Text, MsgBoxStyle.YesNo + MsgBoxStyle.Information, "Colore selezionato")
@@ -226,7 +227,7 @@ Partial Friend Class ColoriNew
 		If ColoreDecimale And &HFF000000 Then
 			ColoreDecimale = GetSysColor(ColoreDecimale And &HFFFFFF)
 		End If
-        Label3.Text = "#" & Hex(ColoreDecimale)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(ColoreDecimale).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_5.BackColor
 		Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbNewLine & "RGB " & Label5.Text, MsgBoxStyle.YesNo + MsgBoxStyle.Information, "Colore selezionato")
@@ -253,7 +254,7 @@ Partial Friend Class ColoriNew
 		If ColoreDecimale And &HFF000000 Then
 			ColoreDecimale = GetSysColor(ColoreDecimale And &HFFFFFF)
 		End If
-        Label3.Text = "#" & Hex(ColoreDecimale)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(ColoreDecimale).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_6.BackColor
 		Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbNewLine & "RGB " & Label5.Text, MsgBoxStyle.YesNo + MsgBoxStyle.Information, "Colore selezionato")

@@ -20,9 +20,9 @@ Partial Friend Class ColoriNew
         ' A nonzero high byte marks a system colour. The mask keeps only its index, and
         ' GetSysColor swaps in the real colour so the hex code never shows the index form.
         If (Colore And &HFF000000) <> 0 Then Colore = GetSysColor(Colore And &HFFFFFF)
-        ' Hex does not pad with zeros and the bytes read blue, green, red. For example,
-        ' Color.FromArgb(255, 128, 0) gives ToOle &H0080FF, and the label shows "#80FF".
-        Label3.Text = "#" & Hex(Colore)
+        ' FromOle and ToArgb put the bytes in red, green, blue order, padded to six digits. For
+        ' example, Color.FromArgb(255, 128, 0) gives ToOle &H0080FF, and the label shows "#FF8000".
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Colore).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_7.BackColor
         ' MsgBox is modal but the message loop keeps running, so Tick events would still fire
         ' during the prompt without this.
@@ -51,7 +51,7 @@ Partial Friend Class ColoriNew
         R = 0 : GC = 0 : V = 0
         Colore = ColorTranslator.ToOle(_Colori_8.BackColor)
         If (Colore And &HFF000000) <> 0 Then Colore = GetSysColor(Colore And &HFFFFFF)
-        Label3.Text = "#" & Hex(Colore)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Colore).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_8.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbCrLf & "RGB " & Label5.Text, vbInformation + vbYesNo, "Colore selezionato")
@@ -73,7 +73,7 @@ Partial Friend Class ColoriNew
         R = 0 : GC = 0 : V = 0
         Colore = ColorTranslator.ToOle(_Colori_9.BackColor)
         If (Colore And &HFF000000) <> 0 Then Colore = GetSysColor(Colore And &HFFFFFF)
-        Label3.Text = "#" & Hex(Colore)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Colore).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_9.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbCrLf & "RGB " & Label5.Text, vbInformation + vbYesNo, "Colore selezionato")
@@ -95,7 +95,7 @@ Partial Friend Class ColoriNew
         R = 0 : GC = 0 : V = 0
         Colore = ColorTranslator.ToOle(_Colori_10.BackColor)
         If (Colore And &HFF000000) <> 0 Then Colore = GetSysColor(Colore And &HFFFFFF)
-        Label3.Text = "#" & Hex(Colore)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Colore).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_10.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbCrLf & "RGB " & Label5.Text, vbInformation + vbYesNo, "Colore selezionato")
@@ -117,7 +117,7 @@ Partial Friend Class ColoriNew
         R = 0 : GC = 0 : V = 0
         Colore = ColorTranslator.ToOle(_Colori_11.BackColor)
         If (Colore And &HFF000000) <> 0 Then Colore = GetSysColor(Colore And &HFFFFFF)
-        Label3.Text = "#" & Hex(Colore)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Colore).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_11.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbCrLf & "RGB " & Label5.Text, vbInformation + vbYesNo, "Colore selezionato")
@@ -139,7 +139,7 @@ Partial Friend Class ColoriNew
         R = 0 : GC = 0 : V = 0
         Colore = ColorTranslator.ToOle(_Colori_12.BackColor)
         If (Colore And &HFF000000) <> 0 Then Colore = GetSysColor(Colore And &HFFFFFF)
-        Label3.Text = "#" & Hex(Colore)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Colore).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_12.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbCrLf & "RGB " & Label5.Text, vbInformation + vbYesNo, "Colore selezionato")
@@ -161,7 +161,7 @@ Partial Friend Class ColoriNew
         R = 0 : GC = 0 : V = 0
         Colore = ColorTranslator.ToOle(_Colori_13.BackColor)
         If (Colore And &HFF000000) <> 0 Then Colore = GetSysColor(Colore And &HFFFFFF)
-        Label3.Text = "#" & Hex(Colore)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Colore).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_13.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbCrLf & "RGB " & Label5.Text, vbInformation + vbYesNo, "Colore selezionato")
@@ -183,7 +183,7 @@ Partial Friend Class ColoriNew
         R = 0 : GC = 0 : V = 0
         Colore = ColorTranslator.ToOle(_Colori_14.BackColor)
         If (Colore And &HFF000000) <> 0 Then Colore = GetSysColor(Colore And &HFFFFFF)
-        Label3.Text = "#" & Hex(Colore)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Colore).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_14.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbCrLf & "RGB " & Label5.Text, vbInformation + vbYesNo, "Colore selezionato")
@@ -205,7 +205,7 @@ Partial Friend Class ColoriNew
         R = 0 : GC = 0 : V = 0
         Colore = ColorTranslator.ToOle(_Colori_15.BackColor)
         If (Colore And &HFF000000) <> 0 Then Colore = GetSysColor(Colore And &HFFFFFF)
-        Label3.Text = "#" & Hex(Colore)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Colore).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_15.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbCrLf & "RGB " & Label5.Text, vbInformation + vbYesNo, "Colore selezionato")
@@ -227,7 +227,7 @@ Partial Friend Class ColoriNew
         R = 0 : GC = 0 : V = 0
         Colore = ColorTranslator.ToOle(_Colori_16.BackColor)
         If (Colore And &HFF000000) <> 0 Then Colore = GetSysColor(Colore And &HFFFFFF)
-        Label3.Text = "#" & Hex(Colore)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Colore).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_16.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbCrLf & "RGB " & Label5.Text, vbInformation + vbYesNo, "Colore selezionato")
@@ -249,7 +249,7 @@ Partial Friend Class ColoriNew
         R = 0 : GC = 0 : V = 0
         Colore = ColorTranslator.ToOle(_Colori_17.BackColor)
         If (Colore And &HFF000000) <> 0 Then Colore = GetSysColor(Colore And &HFFFFFF)
-        Label3.Text = "#" & Hex(Colore)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Colore).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_17.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbCrLf & "RGB " & Label5.Text, vbInformation + vbYesNo, "Colore selezionato")
@@ -271,7 +271,7 @@ Partial Friend Class ColoriNew
         R = 0 : GC = 0 : V = 0
         Colore = ColorTranslator.ToOle(_Colori_18.BackColor)
         If (Colore And &HFF000000) <> 0 Then Colore = GetSysColor(Colore And &HFFFFFF)
-        Label3.Text = "#" & Hex(Colore)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Colore).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_18.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbCrLf & "RGB " & Label5.Text, vbInformation + vbYesNo, "Colore selezionato")
@@ -293,7 +293,7 @@ Partial Friend Class ColoriNew
         R = 0 : GC = 0 : V = 0
         Colore = ColorTranslator.ToOle(_Colori_19.BackColor)
         If (Colore And &HFF000000) <> 0 Then Colore = GetSysColor(Colore And &HFFFFFF)
-        Label3.Text = "#" & Hex(Colore)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Colore).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_19.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbCrLf & "RGB " & Label5.Text, vbInformation + vbYesNo, "Colore selezionato")
@@ -315,7 +315,7 @@ Partial Friend Class ColoriNew
         R = 0 : GC = 0 : V = 0
         Colore = ColorTranslator.ToOle(_Colori_20.BackColor)
         If (Colore And &HFF000000) <> 0 Then Colore = GetSysColor(Colore And &HFFFFFF)
-        Label3.Text = "#" & Hex(Colore)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Colore).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_20.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbCrLf & "RGB " & Label5.Text, vbInformation + vbYesNo, "Colore selezionato")
@@ -337,7 +337,7 @@ Partial Friend Class ColoriNew
         R = 0 : GC = 0 : V = 0
         Colore = ColorTranslator.ToOle(_Colori_21.BackColor)
         If (Colore And &HFF000000) <> 0 Then Colore = GetSysColor(Colore And &HFFFFFF)
-        Label3.Text = "#" & Hex(Colore)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Colore).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_21.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbCrLf & "RGB " & Label5.Text, vbInformation + vbYesNo, "Colore selezionato")
@@ -359,7 +359,7 @@ Partial Friend Class ColoriNew
         R = 0 : GC = 0 : V = 0
         Colore = ColorTranslator.ToOle(_Colori_22.BackColor)
         If (Colore And &HFF000000) <> 0 Then Colore = GetSysColor(Colore And &HFFFFFF)
-        Label3.Text = "#" & Hex(Colore)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Colore).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_22.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbCrLf & "RGB " & Label5.Text, vbInformation + vbYesNo, "Colore selezionato")
@@ -381,7 +381,7 @@ Partial Friend Class ColoriNew
         R = 0 : GC = 0 : V = 0
         Colore = ColorTranslator.ToOle(_Colori_23.BackColor)
         If (Colore And &HFF000000) <> 0 Then Colore = GetSysColor(Colore And &HFFFFFF)
-        Label3.Text = "#" & Hex(Colore)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Colore).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_23.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbCrLf & "RGB " & Label5.Text, vbInformation + vbYesNo, "Colore selezionato")
@@ -403,7 +403,7 @@ Partial Friend Class ColoriNew
         R = 0 : GC = 0 : V = 0
         Colore = ColorTranslator.ToOle(_Colori_24.BackColor)
         If (Colore And &HFF000000) <> 0 Then Colore = GetSysColor(Colore And &HFFFFFF)
-        Label3.Text = "#" & Hex(Colore)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Colore).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_24.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbCrLf & "RGB " & Label5.Text, vbInformation + vbYesNo, "Colore selezionato")
@@ -425,7 +425,7 @@ Partial Friend Class ColoriNew
         R = 0 : GC = 0 : V = 0
         Colore = ColorTranslator.ToOle(_Colori_25.BackColor)
         If (Colore And &HFF000000) <> 0 Then Colore = GetSysColor(Colore And &HFFFFFF)
-        Label3.Text = "#" & Hex(Colore)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Colore).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_25.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbCrLf & "RGB " & Label5.Text, vbInformation + vbYesNo, "Colore selezionato")

@@ -37,9 +37,9 @@ Partial Friend Class ColoriNew
             ' the flagged value.
             S = GetSysColor(S And &HFFFFFF)
         End If
-        ' Hex prints the value as stored, unpadded and in the byte order above. &H563412 shows as
-        ' "#563412", and red alone (&H0000FF) shows as "#FF".
-        Label3.Text = "#" & Hex(S)
+        ' FromOle and ToArgb turn the byte order above round to red, green, blue, padded to six
+        ' digits. &H563412 shows as "#123456", and red alone (&H0000FF) shows as "#FF0000".
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(S).ToArgb() And &HFFFFFF), 6)
 
         ' This is set before the question so the whole preview is visible while the user decides.
         ' A No leaves the new background in place, and nothing here restores the previous one.
@@ -77,7 +77,7 @@ Partial Friend Class ColoriNew
         If (S And &HFF000000) <> 0 Then
             S = GetSysColor(S And &HFFFFFF)
         End If
-        Label3.Text = "#" & Hex(S)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(S).ToArgb() And &HFFFFFF), 6)
 
         Me.BackColor = _Colori_27.BackColor
         Tempo.Enabled = False
@@ -106,7 +106,7 @@ Partial Friend Class ColoriNew
         If (S And &HFF000000) <> 0 Then
             S = GetSysColor(S And &HFFFFFF)
         End If
-        Label3.Text = "#" & Hex(S)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(S).ToArgb() And &HFFFFFF), 6)
 
         Me.BackColor = _Colori_28.BackColor
 		Tempo.Enabled = False
@@ -135,7 +135,7 @@ Partial Friend Class ColoriNew
         If (S And &HFF000000) <> 0 Then
             S = GetSysColor(S And &HFFFFFF)
         End If
-        Label3.Text = "#" & Hex(S)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(S).ToArgb() And &HFFFFFF), 6)
 
         Me.BackColor = _Colori_29.BackColor
 		Tempo.Enabled = False
@@ -164,7 +164,7 @@ Partial Friend Class ColoriNew
         If (S And &HFF000000) <> 0 Then
             S = GetSysColor(S And &HFFFFFF)
         End If
-        Label3.Text = "#" & Hex(S)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(S).ToArgb() And &HFFFFFF), 6)
 
         Me.BackColor = _Colori_30.BackColor
 		Tempo.Enabled = False
@@ -194,7 +194,7 @@ Partial Friend Class ColoriNew
         If (S And &HFF000000) <> 0 Then
             S = GetSysColor(S And &HFFFFFF)
         End If
-        Label3.Text = "#" & Hex(S)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(S).ToArgb() And &HFFFFFF), 6)
 
         Me.BackColor = _Colori_31.BackColor
 		Tempo.Enabled = False
@@ -224,7 +224,7 @@ Partial Friend Class ColoriNew
         If (S And &HFF000000) <> 0 Then
             S = GetSysColor(S And &HFFFFFF)
         End If
-        Label3.Text = "#" & Hex(S)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(S).ToArgb() And &HFFFFFF), 6)
 
         Me.BackColor = _Colori_32.BackColor
 		Tempo.Enabled = False
@@ -254,7 +254,7 @@ Partial Friend Class ColoriNew
         If (S And &HFF000000) <> 0 Then
             S = GetSysColor(S And &HFFFFFF)
         End If
-        Label3.Text = "#" & Hex(S)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(S).ToArgb() And &HFFFFFF), 6)
 
         Me.BackColor = _Colori_33.BackColor
 		Tempo.Enabled = False
@@ -284,7 +284,7 @@ Partial Friend Class ColoriNew
         If (S And &HFF000000) <> 0 Then
             S = GetSysColor(S And &HFFFFFF)
         End If
-        Label3.Text = "#" & Hex(S)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(S).ToArgb() And &HFFFFFF), 6)
 
         Me.BackColor = _Colori_34.BackColor
 		Tempo.Enabled = False
@@ -314,7 +314,7 @@ Partial Friend Class ColoriNew
         If (S And &HFF000000) <> 0 Then
             S = GetSysColor(S And &HFFFFFF)
         End If
-        Label3.Text = "#" & Hex(S)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(S).ToArgb() And &HFFFFFF), 6)
 
         Me.BackColor = _Colori_35.BackColor
 		Tempo.Enabled = False
@@ -344,7 +344,7 @@ Partial Friend Class ColoriNew
         If (S And &HFF000000) <> 0 Then
             S = GetSysColor(S And &HFFFFFF)
         End If
-        Label3.Text = "#" & Hex(S)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(S).ToArgb() And &HFFFFFF), 6)
 
         Me.BackColor = _Colori_36.BackColor
 		Tempo.Enabled = False
@@ -374,7 +374,7 @@ Partial Friend Class ColoriNew
         If (S And &HFF000000) <> 0 Then
             S = GetSysColor(S And &HFFFFFF)
         End If
-        Label3.Text = "#" & Hex(S)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(S).ToArgb() And &HFFFFFF), 6)
 
         Me.BackColor = _Colori_37.BackColor
 		Tempo.Enabled = False
@@ -404,7 +404,7 @@ Partial Friend Class ColoriNew
         If (S And &HFF000000) <> 0 Then
             S = GetSysColor(S And &HFFFFFF)
         End If
-        Label3.Text = "#" & Hex(S)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(S).ToArgb() And &HFFFFFF), 6)
 
         Me.BackColor = _Colori_38.BackColor
 		Tempo.Enabled = False
@@ -434,7 +434,7 @@ Partial Friend Class ColoriNew
         If (S And &HFF000000) <> 0 Then
             S = GetSysColor(S And &HFFFFFF)
         End If
-        Label3.Text = "#" & Hex(S)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(S).ToArgb() And &HFFFFFF), 6)
 
         Me.BackColor = _Colori_39.BackColor
 		Tempo.Enabled = False
@@ -463,7 +463,7 @@ Partial Friend Class ColoriNew
         If (S And &HFF000000) <> 0 Then
             S = GetSysColor(S And &HFFFFFF)
         End If
-        Label3.Text = "#" & Hex(S)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(S).ToArgb() And &HFFFFFF), 6)
 
         Me.BackColor = _Colori_40.BackColor
 		Tempo.Enabled = False
@@ -492,7 +492,7 @@ Partial Friend Class ColoriNew
         If (S And &HFF000000) <> 0 Then
             S = GetSysColor(S And &HFFFFFF)
         End If
-        Label3.Text = "#" & Hex(S)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(S).ToArgb() And &HFFFFFF), 6)
 
         Me.BackColor = _Colori_41.BackColor
 		Tempo.Enabled = False
@@ -521,7 +521,7 @@ Partial Friend Class ColoriNew
         If (S And &HFF000000) <> 0 Then
             S = GetSysColor(S And &HFFFFFF)
         End If
-        Label3.Text = "#" & Hex(S)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(S).ToArgb() And &HFFFFFF), 6)
 
         Me.BackColor = _Colori_42.BackColor
 		Tempo.Enabled = False
@@ -550,7 +550,7 @@ Partial Friend Class ColoriNew
         If (S And &HFF000000) <> 0 Then
             S = GetSysColor(S And &HFFFFFF)
         End If
-        Label3.Text = "#" & Hex(S)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(S).ToArgb() And &HFFFFFF), 6)
 
         Me.BackColor = _Colori_43.BackColor
 		Tempo.Enabled = False
@@ -579,7 +579,7 @@ Partial Friend Class ColoriNew
         If (S And &HFF000000) <> 0 Then
             S = GetSysColor(S And &HFFFFFF)
         End If
-        Label3.Text = "#" & Hex(S)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(S).ToArgb() And &HFFFFFF), 6)
 
         Me.BackColor = _Colori_44.BackColor
 		Tempo.Enabled = False

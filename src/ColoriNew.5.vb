@@ -35,9 +35,9 @@ Partial Class ColoriNew
             ' GetSysColor.
             OldVal = GetSysColor(OldVal And &HFFFFFF)
         End If
-        ' Hex prints the OLE value with blue in the high byte and no leading zeros. For example,
-        ' R=255, G=128, B=0 gives &H0080FF, so the label reads "#80FF".
-        Me.Label3.Text = "#" & Hex(OldVal)
+        ' FromOle and ToArgb put red in the high byte, and the code is padded to six digits. For
+        ' example, R=255, G=128, B=0 gives &H0080FF, so the label reads "#FF8000".
+        Me.Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(OldVal).ToArgb() And &HFFFFFF), 6)
         ' Tinting the whole form as well as the labels makes the preview visible behind the
         ' question box.
         Me.BackColor = _Colori_45.BackColor
@@ -76,7 +76,7 @@ Partial Class ColoriNew
         If (OldVal And &HFF000000) <> 0 Then
             OldVal = GetSysColor(OldVal And &HFFFFFF)
         End If
-        Me.Label3.Text = "#" & Hex(OldVal)
+        Me.Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(OldVal).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_46.BackColor
         Me.Tempo.Enabled = False
         Me.I = MsgBox("Vuoi selezionare questo colore" & vbNewLine & "RGB " & Me.Label5.Text, MsgBoxStyle.Information + vbYesNo, "Colore selezionato")
@@ -107,7 +107,7 @@ Partial Class ColoriNew
         If (OldVal And &HFF000000) <> 0 Then
             OldVal = GetSysColor(OldVal And &HFFFFFF)
         End If
-        Me.Label3.Text = "#" & Hex(OldVal)
+        Me.Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(OldVal).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_47.BackColor
         Me.Tempo.Enabled = False
         Me.I = MsgBox("Vuoi selezionare questo colore" & vbNewLine & "RGB " & Me.Label5.Text, MsgBoxStyle.Information + vbYesNo, "Colore selezionato")
@@ -138,7 +138,7 @@ Partial Class ColoriNew
         If (OldVal And &HFF000000) <> 0 Then
             OldVal = GetSysColor(OldVal And &HFFFFFF)
         End If
-        Me.Label3.Text = "#" & Hex(OldVal)
+        Me.Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(OldVal).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_48.BackColor
         Me.Tempo.Enabled = False
         Me.I = MsgBox("Vuoi selezionare questo colore" & vbNewLine & "RGB " & Me.Label5.Text, MsgBoxStyle.Information + vbYesNo, "Colore selezionato")
@@ -169,7 +169,7 @@ Partial Class ColoriNew
         If (OldVal And &HFF000000) <> 0 Then
             OldVal = GetSysColor(OldVal And &HFFFFFF)
         End If
-        Me.Label3.Text = "#" & Hex(OldVal)
+        Me.Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(OldVal).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_49.BackColor
         Me.Tempo.Enabled = False
         Me.I = MsgBox("Vuoi selezionare questo colore" & vbNewLine & "RGB " & Me.Label5.Text, MsgBoxStyle.Information + vbYesNo, "Colore selezionato")
@@ -200,7 +200,7 @@ Partial Class ColoriNew
         If (OldVal And &HFF000000) <> 0 Then
             OldVal = GetSysColor(OldVal And &HFFFFFF)
         End If
-        Me.Label3.Text = "#" & Hex(OldVal)
+        Me.Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(OldVal).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_50.BackColor
         Me.Tempo.Enabled = False
         Me.I = MsgBox("Vuoi selezionare questo colore" & vbNewLine & "RGB " & Me.Label5.Text, MsgBoxStyle.Information + vbYesNo, "Colore selezionato")
@@ -231,7 +231,7 @@ Partial Class ColoriNew
         If (OldVal And &HFF000000) <> 0 Then
             OldVal = GetSysColor(OldVal And &HFFFFFF)
         End If
-        Me.Label3.Text = "#" & Hex(OldVal)
+        Me.Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(OldVal).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_51.BackColor
         Me.Tempo.Enabled = False
         Me.I = MsgBox("Vuoi selezionare questo colore" & vbNewLine & "RGB " & Me.Label5.Text, MsgBoxStyle.Information + vbYesNo, "Colore selezionato")
@@ -262,7 +262,7 @@ Partial Class ColoriNew
         If (OldVal And &HFF000000) <> 0 Then
             OldVal = GetSysColor(OldVal And &HFFFFFF)
         End If
-        Me.Label3.Text = "#" & Hex(OldVal)
+        Me.Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(OldVal).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_52.BackColor
         Me.Tempo.Enabled = False
         Me.I = MsgBox("Vuoi selezionare questo colore" & vbNewLine & "RGB " & Me.Label5.Text, MsgBoxStyle.Information + vbYesNo, "Colore selezionato")
@@ -293,7 +293,7 @@ Partial Class ColoriNew
         If (OldVal And &HFF000000) <> 0 Then
             OldVal = GetSysColor(OldVal And &HFFFFFF)
         End If
-        Me.Label3.Text = "#" & Hex(OldVal)
+        Me.Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(OldVal).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_53.BackColor
         Me.Tempo.Enabled = False
         Me.I = MsgBox("Vuoi selezionare questo colore" & vbNewLine & "RGB " & Me.Label5.Text, MsgBoxStyle.Information + vbYesNo, "Colore selezionato")
@@ -324,7 +324,7 @@ Partial Class ColoriNew
         If (OldVal And &HFF000000) <> 0 Then
             OldVal = GetSysColor(OldVal And &HFFFFFF)
         End If
-        Me.Label3.Text = "#" & Hex(OldVal)
+        Me.Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(OldVal).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_54.BackColor
         Me.Tempo.Enabled = False
         Me.I = MsgBox("Vuoi selezionare questo colore" & vbNewLine & "RGB " & Me.Label5.Text, MsgBoxStyle.Information + vbYesNo, "Colore selezionato")
@@ -355,7 +355,7 @@ Partial Class ColoriNew
         If (OldVal And &HFF000000) <> 0 Then
             OldVal = GetSysColor(OldVal And &HFFFFFF)
         End If
-        Me.Label3.Text = "#" & Hex(OldVal)
+        Me.Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(OldVal).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_55.BackColor
         Me.Tempo.Enabled = False
         Me.I = MsgBox("Vuoi selezionare questo colore" & vbNewLine & "RGB " & Me.Label5.Text, MsgBoxStyle.Information + vbYesNo, "Colore selezionato")
@@ -386,7 +386,7 @@ Partial Class ColoriNew
         If (OldVal And &HFF000000) <> 0 Then
             OldVal = GetSysColor(OldVal And &HFFFFFF)
         End If
-        Me.Label3.Text = "#" & Hex(OldVal)
+        Me.Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(OldVal).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_56.BackColor
         Me.Tempo.Enabled = False
         Me.I = MsgBox("Vuoi selezionare questo colore" & vbNewLine & "RGB " & Me.Label5.Text, MsgBoxStyle.Information + vbYesNo, "Colore selezionato")
@@ -417,7 +417,7 @@ Partial Class ColoriNew
         If (OldVal And &HFF000000) <> 0 Then
             OldVal = GetSysColor(OldVal And &HFFFFFF)
         End If
-        Me.Label3.Text = "#" & Hex(OldVal)
+        Me.Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(OldVal).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_57.BackColor
         Me.Tempo.Enabled = False
         Me.I = MsgBox("Vuoi selezionare questo colore" & vbNewLine & "RGB " & Me.Label5.Text, MsgBoxStyle.Information + vbYesNo, "Colore selezionato")
@@ -449,7 +449,7 @@ Partial Class ColoriNew
         If (OldVal And &HFF000000) <> 0 Then
             OldVal = GetSysColor(OldVal And &HFFFFFF)
         End If
-        Me.Label3.Text = "#" & Hex(OldVal)
+        Me.Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(OldVal).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_58.BackColor
         Me.Tempo.Enabled = False
         Me.I = MsgBox("Vuoi selezionare questo colore" & vbNewLine & "RGB " & Me.Label5.Text, MsgBoxStyle.Information + vbYesNo, "Colore selezionato")
@@ -480,7 +480,7 @@ Partial Class ColoriNew
         If (OldVal And &HFF000000) <> 0 Then
             OldVal = GetSysColor(OldVal And &HFFFFFF)
         End If
-        Me.Label3.Text = "#" & Hex(OldVal)
+        Me.Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(OldVal).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_59.BackColor
         Me.Tempo.Enabled = False
         Me.I = MsgBox("Vuoi selezionare questo colore" & vbNewLine & "RGB " & Me.Label5.Text, MsgBoxStyle.Information + vbYesNo, "Colore selezionato")
@@ -511,7 +511,7 @@ Partial Class ColoriNew
         If (OldVal And &HFF000000) <> 0 Then
             OldVal = GetSysColor(OldVal And &HFFFFFF)
         End If
-        Me.Label3.Text = "#" & Hex(OldVal)
+        Me.Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(OldVal).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_60.BackColor
         Me.Tempo.Enabled = False
         Me.I = MsgBox("Vuoi selezionare questo colore" & vbNewLine & "RGB " & Me.Label5.Text, MsgBoxStyle.Information + vbYesNo, "Colore selezionato")
@@ -542,7 +542,7 @@ Partial Class ColoriNew
         If (OldVal And &HFF000000) <> 0 Then
             OldVal = GetSysColor(OldVal And &HFFFFFF)
         End If
-        Me.Label3.Text = "#" & Hex(OldVal)
+        Me.Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(OldVal).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_61.BackColor
         Me.Tempo.Enabled = False
         Me.I = MsgBox("Vuoi selezionare questo colore" & vbNewLine & "RGB " & Me.Label5.Text, MsgBoxStyle.Information + vbYesNo, "Colore selezionato")
@@ -573,7 +573,7 @@ Partial Class ColoriNew
         If (OldVal And &HFF000000) <> 0 Then
             OldVal = GetSysColor(OldVal And &HFFFFFF)
         End If
-        Me.Label3.Text = "#" & Hex(OldVal)
+        Me.Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(OldVal).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_62.BackColor
         Me.Tempo.Enabled = False
         Me.I = MsgBox("Vuoi selezionare questo colore" & vbNewLine & "RGB " & Me.Label5.Text, MsgBoxStyle.Information + vbYesNo, "Colore selezionato")
@@ -604,7 +604,7 @@ Partial Class ColoriNew
         If (OldVal And &HFF000000) <> 0 Then
             OldVal = GetSysColor(OldVal And &HFFFFFF)
         End If
-        Me.Label3.Text = "#" & Hex(OldVal)
+        Me.Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(OldVal).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_63.BackColor
         Me.Tempo.Enabled = False
         Me.I = MsgBox("Vuoi selezionare questo colore" & vbNewLine & "RGB " & Me.Label5.Text, MsgBoxStyle.Information + vbYesNo, "Colore selezionato")

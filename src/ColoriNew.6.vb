@@ -27,7 +27,7 @@ Partial Friend Class ColoriNew
 		' high byte is clear is used as it stands.
 		If (vColor And &HFF000000) <> 0 Then vColor = GetSysColor(vColor And &HFFFFFF)
 		
-		Label3.Text = "#" & Hex(vColor)
+		Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(vColor).ToArgb() And &HFFFFFF), 6)
 		
 		Me.BackColor = _Colori_64.BackColor
 		
@@ -63,7 +63,7 @@ Partial Friend Class ColoriNew
 		
 		If (vColor And &HFF000000) <> 0 Then vColor = GetSysColor(vColor And &HFFFFFF)
 		
-		Label3.Text = "#" & Hex(vColor)
+		Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(vColor).ToArgb() And &HFFFFFF), 6)
 		
 		Me.BackColor = _Colori_65.BackColor
 		
@@ -93,7 +93,7 @@ Partial Friend Class ColoriNew
 		
 		If (vColor And &HFF000000) <> 0 Then vColor = GetSysColor(vColor And &HFFFFFF)
 		
-		Label3.Text = "#" & Hex(vColor)
+		Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(vColor).ToArgb() And &HFFFFFF), 6)
 		
 		Me.BackColor = _Colori_66.BackColor
 		
@@ -123,7 +123,7 @@ Partial Friend Class ColoriNew
 		
 		If (vColor And &HFF000000) <> 0 Then vColor = GetSysColor(vColor And &HFFFFFF)
 		
-		Label3.Text = "#" & Hex(vColor)
+		Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(vColor).ToArgb() And &HFFFFFF), 6)
 		
 		Me.BackColor = _Colori_67.BackColor
 		
@@ -153,7 +153,7 @@ Partial Friend Class ColoriNew
 		
 		If (vColor And &HFF000000) <> 0 Then vColor = GetSysColor(vColor And &HFFFFFF)
 		
-		Label3.Text = "#" & Hex(vColor)
+		Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(vColor).ToArgb() And &HFFFFFF), 6)
 		
 		Me.BackColor = _Colori_68.BackColor
 		
@@ -183,7 +183,7 @@ Partial Friend Class ColoriNew
 		
 		If (vColor And &HFF000000) <> 0 Then vColor = GetSysColor(vColor And &HFFFFFF)
 		
-		Label3.Text = "#" & Hex(vColor)
+		Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(vColor).ToArgb() And &HFFFFFF), 6)
 		
 		Me.BackColor = _Colori_69.BackColor
 		
@@ -213,7 +213,7 @@ Partial Friend Class ColoriNew
 		
 		If (vColor And &HFF000000) <> 0 Then vColor = GetSysColor(vColor And &HFFFFFF)
 		
-		Label3.Text = "#" & Hex(vColor)
+		Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(vColor).ToArgb() And &HFFFFFF), 6)
 		
 		Me.BackColor = _Colori_70.BackColor
 		
@@ -243,7 +243,7 @@ Partial Friend Class ColoriNew
 		
 		If (vColor And &HFF000000) <> 0 Then vColor = GetSysColor(vColor And &HFFFFFF)
 		
-		Label3.Text = "#" & Hex(vColor)
+		Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(vColor).ToArgb() And &HFFFFFF), 6)
 		
 		Me.BackColor = _Colori_71.BackColor
 		
@@ -273,7 +273,7 @@ Partial Friend Class ColoriNew
 		
 		If (vColor And &HFF000000) <> 0 Then vColor = GetSysColor(vColor And &HFFFFFF)
 		
-		Label3.Text = "#" & Hex(vColor)
+		Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(vColor).ToArgb() And &HFFFFFF), 6)
 		
 		Me.BackColor = _Colori_72.BackColor
 		
@@ -303,7 +303,7 @@ Partial Friend Class ColoriNew
 		
 		If (vColor And &HFF000000) <> 0 Then vColor = GetSysColor(vColor And &HFFFFFF)
 		
-		Label3.Text = "#" & Hex(vColor)
+		Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(vColor).ToArgb() And &HFFFFFF), 6)
 		
 		Me.BackColor = _Colori_73.BackColor
 		
@@ -333,7 +333,7 @@ Partial Friend Class ColoriNew
 		
 		If (vColor And &HFF000000) <> 0 Then vColor = GetSysColor(vColor And &HFFFFFF)
 		
-		Label3.Text = "#" & Hex(vColor)
+		Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(vColor).ToArgb() And &HFFFFFF), 6)
 		
 		Me.BackColor = _Colori_74.BackColor
 		
@@ -363,7 +363,7 @@ Partial Friend Class ColoriNew
 		
 		If (vColor And &HFF000000) <> 0 Then vColor = GetSysColor(vColor And &HFFFFFF)
 		
-		Label3.Text = "#" & Hex(vColor)
+		Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(vColor).ToArgb() And &HFFFFFF), 6)
 		
 		Me.BackColor = _Colori_75.BackColor
 		
@@ -393,7 +393,7 @@ Partial Friend Class ColoriNew
 		
 		If (vColor And &HFF000000) <> 0 Then vColor = GetSysColor(vColor And &HFFFFFF)
 		
-		Label3.Text = "#" & Hex(vColor)
+		Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(vColor).ToArgb() And &HFFFFFF), 6)
 		
 		Me.BackColor = _Colori_76.BackColor
 		
@@ -423,7 +423,7 @@ Partial Friend Class ColoriNew
 		
 		If (vColor And &HFF000000) <> 0 Then vColor = GetSysColor(vColor And &HFFFFFF)
 		
-		Label3.Text = "#" & Hex(vColor)
+		Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(vColor).ToArgb() And &HFFFFFF), 6)
 		
 		Me.BackColor = _Colori_77.BackColor
 		
@@ -453,7 +453,7 @@ Partial Friend Class ColoriNew
 		
 		If (vColor And &HFF000000) <> 0 Then vColor = GetSysColor(vColor And &HFFFFFF)
 		
-		Label3.Text = "#" & Hex(vColor)
+		Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(vColor).ToArgb() And &HFFFFFF), 6)
 		
 		Me.BackColor = _Colori_78.BackColor
 		
@@ -483,7 +483,7 @@ Partial Friend Class ColoriNew
 		
 		If (vColor And &HFF000000) <> 0 Then vColor = GetSysColor(vColor And &HFFFFFF)
 		
-		Label3.Text = "#" & Hex(vColor)
+		Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(vColor).ToArgb() And &HFFFFFF), 6)
 		
 		Me.BackColor = _Colori_79.BackColor
 		
@@ -513,7 +513,7 @@ Partial Friend Class ColoriNew
 		
 		If (vColor And &HFF000000) <> 0 Then vColor = GetSysColor(vColor And &HFFFFFF)
 		
-		Label3.Text = "#" & Hex(vColor)
+		Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(vColor).ToArgb() And &HFFFFFF), 6)
 		
 		Me.BackColor = _Colori_80.BackColor
 		
@@ -543,7 +543,7 @@ Partial Friend Class ColoriNew
 		
 		If (vColor And &HFF000000) <> 0 Then vColor = GetSysColor(vColor And &HFFFFFF)
 		
-		Label3.Text = "#" & Hex(vColor)
+		Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(vColor).ToArgb() And &HFFFFFF), 6)
 		
 		Me.BackColor = _Colori_81.BackColor
 		
@@ -573,7 +573,7 @@ Partial Friend Class ColoriNew
 		
 		If (vColor And &HFF000000) <> 0 Then vColor = GetSysColor(vColor And &HFFFFFF)
 		
-		Label3.Text = "#" & Hex(vColor)
+		Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(vColor).ToArgb() And &HFFFFFF), 6)
 		
 		Me.BackColor = _Colori_82.BackColor
 		

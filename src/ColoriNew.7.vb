@@ -34,9 +34,10 @@ Partial Friend Class ColoriNew
             OleColor = GetSysColor((OleColor And &HFFFFFF))
         End If
 
-        ' The value is laid out as 0x00BBGGRR and Hex adds no leading zeros. Red 255, green 0,
-        ' blue 0 gives "#FF", and red 0, green 0, blue 255 gives "#FF0000".
-        Label3.Text = "#" & Hex(OleColor)
+        ' The value is laid out as 0x00BBGGRR; FromOle and ToArgb turn it to red, green, blue,
+        ' padded to six digits. Red 255, green 0, blue 0 gives "#FF0000", and red 0, green 0, blue
+        ' 255 gives "#0000FF".
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(OleColor).ToArgb() And &HFFFFFF), 6)
 
         ' The form background takes the swatch color and keeps it whichever answer is given.
         Me.BackColor = _Colori_100.BackColor
@@ -78,7 +79,7 @@ Partial Friend Class ColoriNew
             OleColor = GetSysColor((OleColor And &HFFFFFF))
         End If
 
-        Label3.Text = "#" & Hex(OleColor)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(OleColor).ToArgb() And &HFFFFFF), 6)
 
         Me.BackColor = _Colori_101.BackColor
         Tempo.Enabled = False
@@ -111,7 +112,7 @@ Partial Friend Class ColoriNew
             OleColor = GetSysColor((OleColor And &HFFFFFF))
         End If
 
-        Label3.Text = "#" & Hex(OleColor)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(OleColor).ToArgb() And &HFFFFFF), 6)
 
         Me.BackColor = _Colori_83.BackColor
         Tempo.Enabled = False
@@ -144,7 +145,7 @@ Partial Friend Class ColoriNew
             OleColor = GetSysColor((OleColor And &HFFFFFF))
         End If
 
-        Label3.Text = "#" & Hex(OleColor)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(OleColor).ToArgb() And &HFFFFFF), 6)
 
         Me.BackColor = _Colori_84.BackColor
         Tempo.Enabled = False
@@ -177,7 +178,7 @@ Partial Friend Class ColoriNew
             OleColor = GetSysColor((OleColor And &HFFFFFF))
         End If
 
-        Label3.Text = "#" & Hex(OleColor)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(OleColor).ToArgb() And &HFFFFFF), 6)
 
         Me.BackColor = _Colori_85.BackColor
         Tempo.Enabled = False
@@ -210,7 +211,7 @@ Partial Friend Class ColoriNew
             OleColor = GetSysColor((OleColor And &HFFFFFF))
         End If
 
-        Label3.Text = "#" & Hex(OleColor)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(OleColor).ToArgb() And &HFFFFFF), 6)
 
         Me.BackColor = _Colori_86.BackColor
         Tempo.Enabled = False
@@ -243,7 +244,7 @@ Partial Friend Class ColoriNew
             OleColor = GetSysColor((OleColor And &HFFFFFF))
         End If
 
-        Label3.Text = "#" & Hex(OleColor)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(OleColor).ToArgb() And &HFFFFFF), 6)
 
         Me.BackColor = _Colori_87.BackColor
         Tempo.Enabled = False
@@ -276,7 +277,7 @@ Partial Friend Class ColoriNew
             OleColor = GetSysColor((OleColor And &HFFFFFF))
         End If
 
-        Label3.Text = "#" & Hex(OleColor)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(OleColor).ToArgb() And &HFFFFFF), 6)
 
         Me.BackColor = _Colori_88.BackColor
         Tempo.Enabled = False
@@ -309,7 +310,7 @@ Partial Friend Class ColoriNew
             OleColor = GetSysColor((OleColor And &HFFFFFF))
         End If
 
-        Label3.Text = "#" & Hex(OleColor)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(OleColor).ToArgb() And &HFFFFFF), 6)
 
         Me.BackColor = _Colori_89.BackColor
         Tempo.Enabled = False
@@ -342,7 +343,7 @@ Partial Friend Class ColoriNew
             OleColor = GetSysColor((OleColor And &HFFFFFF))
         End If
 
-        Label3.Text = "#" & Hex(OleColor)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(OleColor).ToArgb() And &HFFFFFF), 6)
 
         Me.BackColor = _Colori_90.BackColor
         Tempo.Enabled = False
@@ -375,7 +376,7 @@ Partial Friend Class ColoriNew
             OleColor = GetSysColor((OleColor And &HFFFFFF))
         End If
 
-        Label3.Text = "#" & Hex(OleColor)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(OleColor).ToArgb() And &HFFFFFF), 6)
 
         Me.BackColor = _Colori_91.BackColor
         Tempo.Enabled = False
@@ -408,7 +409,7 @@ Partial Friend Class ColoriNew
             OleColor = GetSysColor((OleColor And &HFFFFFF))
         End If
 
-        Label3.Text = "#" & Hex(OleColor)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(OleColor).ToArgb() And &HFFFFFF), 6)
 
         Me.BackColor = _Colori_92.BackColor
         Tempo.Enabled = False
@@ -441,7 +442,7 @@ Partial Friend Class ColoriNew
             OleColor = GetSysColor((OleColor And &HFFFFFF))
         End If
 
-        Label3.Text = "#" & Hex(OleColor)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(OleColor).ToArgb() And &HFFFFFF), 6)
 
         Me.BackColor = _Colori_93.BackColor
         Tempo.Enabled = False
@@ -474,7 +475,7 @@ Partial Friend Class ColoriNew
             OleColor = GetSysColor((OleColor And &HFFFFFF))
         End If
 
-        Label3.Text = "#" & Hex(OleColor)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(OleColor).ToArgb() And &HFFFFFF), 6)
 
         Me.BackColor = _Colori_94.BackColor
         Tempo.Enabled = False
@@ -507,7 +508,7 @@ Partial Friend Class ColoriNew
             OleColor = GetSysColor((OleColor And &HFFFFFF))
         End If
 
-        Label3.Text = "#" & Hex(OleColor)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(OleColor).ToArgb() And &HFFFFFF), 6)
 
         Me.BackColor = _Colori_95.BackColor
         Tempo.Enabled = False
@@ -540,7 +541,7 @@ Partial Friend Class ColoriNew
             OleColor = GetSysColor((OleColor And &HFFFFFF))
         End If
 
-        Label3.Text = "#" & Hex(OleColor)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(OleColor).ToArgb() And &HFFFFFF), 6)
 
         Me.BackColor = _Colori_96.BackColor
         Tempo.Enabled = False
@@ -573,7 +574,7 @@ Partial Friend Class ColoriNew
             OleColor = GetSysColor((OleColor And &HFFFFFF))
         End If
 
-        Label3.Text = "#" & Hex(OleColor)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(OleColor).ToArgb() And &HFFFFFF), 6)
 
         Me.BackColor = _Colori_97.BackColor
         Tempo.Enabled = False
@@ -606,7 +607,7 @@ Partial Friend Class ColoriNew
             OleColor = GetSysColor((OleColor And &HFFFFFF))
         End If
 
-        Label3.Text = "#" & Hex(OleColor)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(OleColor).ToArgb() And &HFFFFFF), 6)
 
         Me.BackColor = _Colori_98.BackColor
         Tempo.Enabled = False
@@ -639,7 +640,7 @@ Partial Friend Class ColoriNew
             OleColor = GetSysColor((OleColor And &HFFFFFF))
         End If
 
-        Label3.Text = "#" & Hex(OleColor)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(OleColor).ToArgb() And &HFFFFFF), 6)
 
         Me.BackColor = _Colori_99.BackColor
         Tempo.Enabled = False

@@ -33,8 +33,8 @@ Partial Friend Class ColoriNew
             lClrValue = GetSysColor(lClrValue And &HFFFFFF)
         End If
 
-        ' Hex writes no leading zeros, so the length of this text varies with the colour.
-        Label3.Text = "#" & Hex(lClrValue)
+        ' FromOle and ToArgb put the digits red first, and the padding keeps the code six digits.
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(lClrValue).ToArgb() And &HFFFFFF), 6)
 
         ' The form background keeps the swatch colour even when the user answers No; nothing here
         ' restores it.
@@ -75,7 +75,7 @@ Partial Friend Class ColoriNew
             lClrValue = GetSysColor(lClrValue And &HFFFFFF)
         End If
 
-        Label3.Text = "#" & Hex(lClrValue)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(lClrValue).ToArgb() And &HFFFFFF), 6)
 
         BackColor = _Colori_103.BackColor
         Tempo.Enabled = False
@@ -107,7 +107,7 @@ Partial Friend Class ColoriNew
             lClrValue = GetSysColor(lClrValue And &HFFFFFF)
         End If
 
-        Label3.Text = "#" & Hex(lClrValue)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(lClrValue).ToArgb() And &HFFFFFF), 6)
 
         BackColor = _Colori_104.BackColor
         Tempo.Enabled = False
@@ -139,7 +139,7 @@ Partial Friend Class ColoriNew
             lClrValue = GetSysColor(lClrValue And &HFFFFFF)
         End If
 
-        Label3.Text = "#" & Hex(lClrValue)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(lClrValue).ToArgb() And &HFFFFFF), 6)
 
         BackColor = _Colori_105.BackColor
         Tempo.Enabled = False
@@ -171,7 +171,7 @@ Partial Friend Class ColoriNew
             lClrValue = GetSysColor(lClrValue And &HFFFFFF)
         End If
 
-        Label3.Text = "#" & Hex(lClrValue)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(lClrValue).ToArgb() And &HFFFFFF), 6)
 
         BackColor = _Colori_106.BackColor
         Tempo.Enabled = False
@@ -203,7 +203,7 @@ Partial Friend Class ColoriNew
             lClrValue = GetSysColor(lClrValue And &HFFFFFF)
         End If
 
-        Label3.Text = "#" & Hex(lClrValue)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(lClrValue).ToArgb() And &HFFFFFF), 6)
 
         BackColor = _Colori_107.BackColor
         Tempo.Enabled = False
@@ -235,7 +235,7 @@ Partial Friend Class ColoriNew
             lClrValue = GetSysColor(lClrValue And &HFFFFFF)
         End If
 
-        Label3.Text = "#" & Hex(lClrValue)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(lClrValue).ToArgb() And &HFFFFFF), 6)
 
         BackColor = _Colori_108.BackColor
         Tempo.Enabled = False
@@ -267,7 +267,7 @@ Partial Friend Class ColoriNew
             lClrValue = GetSysColor(lClrValue And &HFFFFFF)
         End If
 
-        Label3.Text = "#" & Hex(lClrValue)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(lClrValue).ToArgb() And &HFFFFFF), 6)
 
         BackColor = _Colori_109.BackColor
         Tempo.Enabled = False
@@ -299,7 +299,7 @@ Partial Friend Class ColoriNew
             lClrValue = GetSysColor(lClrValue And &HFFFFFF)
         End If
 
-        Label3.Text = "#" & Hex(lClrValue)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(lClrValue).ToArgb() And &HFFFFFF), 6)
 
         BackColor = _Colori_110.BackColor
         Tempo.Enabled = False
@@ -331,7 +331,7 @@ Partial Friend Class ColoriNew
             lClrValue = GetSysColor(lClrValue And &HFFFFFF)
         End If
 
-        Label3.Text = "#" & Hex(lClrValue)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(lClrValue).ToArgb() And &HFFFFFF), 6)
 
         BackColor = _Colori_111.BackColor
         Tempo.Enabled = False
@@ -363,7 +363,7 @@ Partial Friend Class ColoriNew
             lClrValue = GetSysColor(lClrValue And &HFFFFFF)
         End If
 
-        Label3.Text = "#" & Hex(lClrValue)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(lClrValue).ToArgb() And &HFFFFFF), 6)
 
         BackColor = _Colori_112.BackColor
         Tempo.Enabled = False
@@ -395,7 +395,7 @@ Partial Friend Class ColoriNew
             lClrValue = GetSysColor(lClrValue And &HFFFFFF)
         End If
 
-        Label3.Text = "#" & Hex(lClrValue)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(lClrValue).ToArgb() And &HFFFFFF), 6)
 
         BackColor = _Colori_113.BackColor
         Tempo.Enabled = False
@@ -427,7 +427,7 @@ Partial Friend Class ColoriNew
             lClrValue = GetSysColor(lClrValue And &HFFFFFF)
         End If
 
-        Label3.Text = "#" & Hex(lClrValue)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(lClrValue).ToArgb() And &HFFFFFF), 6)
 
         BackColor = _Colori_114.BackColor
         Tempo.Enabled = False
@@ -459,7 +459,7 @@ Partial Friend Class ColoriNew
             lClrValue = GetSysColor(lClrValue And &HFFFFFF)
         End If
 
-        Label3.Text = "#" & Hex(lClrValue)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(lClrValue).ToArgb() And &HFFFFFF), 6)
 
         BackColor = _Colori_115.BackColor
         Tempo.Enabled = False
@@ -491,7 +491,7 @@ Partial Friend Class ColoriNew
             lClrValue = GetSysColor(lClrValue And &HFFFFFF)
         End If
 
-        Label3.Text = "#" & Hex(lClrValue)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(lClrValue).ToArgb() And &HFFFFFF), 6)
 
         BackColor = _Colori_116.BackColor
         Tempo.Enabled = False
@@ -523,7 +523,7 @@ Partial Friend Class ColoriNew
             lClrValue = GetSysColor(lClrValue And &HFFFFFF)
         End If
 
-        Label3.Text = "#" & Hex(lClrValue)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(lClrValue).ToArgb() And &HFFFFFF), 6)
 
         BackColor = _Colori_117.BackColor
         Tempo.Enabled = False
@@ -555,7 +555,7 @@ Partial Friend Class ColoriNew
             lClrValue = GetSysColor(lClrValue And &HFFFFFF)
         End If
 
-        Label3.Text = "#" & Hex(lClrValue)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(lClrValue).ToArgb() And &HFFFFFF), 6)
 
         BackColor = _Colori_118.BackColor
         Tempo.Enabled = False
@@ -587,7 +587,7 @@ Partial Friend Class ColoriNew
             lClrValue = GetSysColor(lClrValue And &HFFFFFF)
         End If
 
-        Label3.Text = "#" & Hex(lClrValue)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(lClrValue).ToArgb() And &HFFFFFF), 6)
 
         BackColor = _Colori_119.BackColor
         Tempo.Enabled = False
@@ -619,7 +619,7 @@ Partial Friend Class ColoriNew
             lClrValue = GetSysColor(lClrValue And &HFFFFFF)
         End If
 
-        Label3.Text = "#" & Hex(lClrValue)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(lClrValue).ToArgb() And &HFFFFFF), 6)
 
         BackColor = _Colori_120.BackColor
         Tempo.Enabled = False

@@ -25,7 +25,7 @@ Partial Class ColoriNew
         ' With the high byte set, the low bits are an index rather than an RGB value. GetSysColor
         ' swaps in the current value for that index, so the code shown is never the raw index.
         If (V And &HFF000000) <> 0 Then V = GetSysColor(V And &HFFFFFF)
-        Label3.Text = "#" & Hex$(V)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex$(ColorTranslator.FromOle(V).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_121.BackColor
         ' A modal MsgBox still pumps messages, so Tempo would keep ticking behind the prompt
         ' unless it is stopped first.
@@ -62,7 +62,7 @@ Partial Class ColoriNew
         R = 0
         V = ColorTranslator.ToOle(_Colori_122.BackColor)
         If (V And &HFF000000) <> 0 Then V = GetSysColor(V And &HFFFFFF)
-        Label3.Text = "#" & Hex$(V)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex$(ColorTranslator.FromOle(V).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_122.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " & Label5.Text, 68, "Colore selezionato")
@@ -90,7 +90,7 @@ Partial Class ColoriNew
         R = 0
         V = ColorTranslator.ToOle(_Colori_123.BackColor)
         If (V And &HFF000000) <> 0 Then V = GetSysColor(V And &HFFFFFF)
-        Label3.Text = "#" & Hex$(V)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex$(ColorTranslator.FromOle(V).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_123.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " & Label5.Text, 68, "Colore selezionato")
@@ -118,7 +118,7 @@ Partial Class ColoriNew
         R = 0
         V = ColorTranslator.ToOle(_Colori_124.BackColor)
         If (V And &HFF000000) <> 0 Then V = GetSysColor(V And &HFFFFFF)
-        Label3.Text = "#" & Hex$(V)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex$(ColorTranslator.FromOle(V).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_124.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " & Label5.Text, 68, "Colore selezionato")
@@ -146,7 +146,7 @@ Partial Class ColoriNew
         R = 0
         V = ColorTranslator.ToOle(_Colori_125.BackColor)
         If (V And &HFF000000) <> 0 Then V = GetSysColor(V And &HFFFFFF)
-        Label3.Text = "#" & Hex$(V)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex$(ColorTranslator.FromOle(V).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_125.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " & Label5.Text, 68, "Colore selezionato")
@@ -174,7 +174,7 @@ Partial Class ColoriNew
         R = 0
         V = ColorTranslator.ToOle(_Colori_126.BackColor)
         If (V And &HFF000000) <> 0 Then V = GetSysColor(V And &HFFFFFF)
-        Label3.Text = "#" & Hex$(V)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex$(ColorTranslator.FromOle(V).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_126.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " & Label5.Text, 68, "Colore selezionato")
@@ -202,7 +202,7 @@ Partial Class ColoriNew
         R = 0
         V = ColorTranslator.ToOle(_Colori_127.BackColor)
         If (V And &HFF000000) <> 0 Then V = GetSysColor(V And &HFFFFFF)
-        Label3.Text = "#" & Hex$(V)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex$(ColorTranslator.FromOle(V).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_127.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " & Label5.Text, 68, "Colore selezionato")
@@ -230,7 +230,7 @@ Partial Class ColoriNew
         R = 0
         V = ColorTranslator.ToOle(_Colori_128.BackColor)
         If (V And &HFF000000) <> 0 Then V = GetSysColor(V And &HFFFFFF)
-        Label3.Text = "#" & Hex$(V)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex$(ColorTranslator.FromOle(V).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_128.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " & Label5.Text, 68, "Colore selezionato")
@@ -258,7 +258,7 @@ Partial Class ColoriNew
         R = 0
         V = ColorTranslator.ToOle(_Colori_129.BackColor)
         If (V And &HFF000000) <> 0 Then V = GetSysColor(V And &HFFFFFF)
-        Label3.Text = "#" & Hex$(V)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex$(ColorTranslator.FromOle(V).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_129.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " & Label5.Text, 68, "Colore selezionato")
@@ -286,7 +286,7 @@ Partial Class ColoriNew
         R = 0
         V = ColorTranslator.ToOle(_Colori_130.BackColor)
         If (V And &HFF000000) <> 0 Then V = GetSysColor(V And &HFFFFFF)
-        Label3.Text = "#" & Hex$(V)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex$(ColorTranslator.FromOle(V).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_130.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " & Label5.Text, 68, "Colore selezionato")
@@ -314,7 +314,7 @@ Partial Class ColoriNew
         R = 0
         V = ColorTranslator.ToOle(_Colori_131.BackColor)
         If (V And &HFF000000) <> 0 Then V = GetSysColor(V And &HFFFFFF)
-        Label3.Text = "#" & Hex$(V)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex$(ColorTranslator.FromOle(V).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_131.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " & Label5.Text, 68, "Colore selezionato")
@@ -342,7 +342,7 @@ Partial Class ColoriNew
         R = 0
         V = ColorTranslator.ToOle(_Colori_132.BackColor)
         If (V And &HFF000000) <> 0 Then V = GetSysColor(V And &HFFFFFF)
-        Label3.Text = "#" & Hex$(V)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex$(ColorTranslator.FromOle(V).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_132.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " & Label5.Text, 68, "Colore selezionato")
@@ -370,7 +370,7 @@ Partial Class ColoriNew
         R = 0
         V = ColorTranslator.ToOle(_Colori_133.BackColor)
         If (V And &HFF000000) <> 0 Then V = GetSysColor(V And &HFFFFFF)
-        Label3.Text = "#" & Hex$(V)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex$(ColorTranslator.FromOle(V).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_133.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " & Label5.Text, 68, "Colore selezionato")
@@ -398,7 +398,7 @@ Partial Class ColoriNew
         R = 0
         V = ColorTranslator.ToOle(_Colori_134.BackColor)
         If (V And &HFF000000) <> 0 Then V = GetSysColor(V And &HFFFFFF)
-        Label3.Text = "#" & Hex$(V)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex$(ColorTranslator.FromOle(V).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_134.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " & Label5.Text, 68, "Colore selezionato")
@@ -426,7 +426,7 @@ Partial Class ColoriNew
         R = 0
         V = ColorTranslator.ToOle(_Colori_135.BackColor)
         If (V And &HFF000000) <> 0 Then V = GetSysColor(V And &HFFFFFF)
-        Label3.Text = "#" & Hex$(V)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex$(ColorTranslator.FromOle(V).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_135.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " & Label5.Text, 68, "Colore selezionato")
@@ -454,7 +454,7 @@ Partial Class ColoriNew
         R = 0
         V = ColorTranslator.ToOle(_Colori_136.BackColor)
         If (V And &HFF000000) <> 0 Then V = GetSysColor(V And &HFFFFFF)
-        Label3.Text = "#" & Hex$(V)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex$(ColorTranslator.FromOle(V).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_136.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " & Label5.Text, 68, "Colore selezionato")
@@ -482,7 +482,7 @@ Partial Class ColoriNew
         R = 0
         V = ColorTranslator.ToOle(_Colori_137.BackColor)
         If (V And &HFF000000) <> 0 Then V = GetSysColor(V And &HFFFFFF)
-        Label3.Text = "#" & Hex$(V)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex$(ColorTranslator.FromOle(V).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_137.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " & Label5.Text, 68, "Colore selezionato")
@@ -510,7 +510,7 @@ Partial Class ColoriNew
         R = 0
         V = ColorTranslator.ToOle(_Colori_138.BackColor)
         If (V And &HFF000000) <> 0 Then V = GetSysColor(V And &HFFFFFF)
-        Label3.Text = "#" & Hex$(V)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex$(ColorTranslator.FromOle(V).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_138.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " & Label5.Text, 68, "Colore selezionato")
@@ -538,7 +538,7 @@ Partial Class ColoriNew
         R = 0
         V = ColorTranslator.ToOle(_Colori_139.BackColor)
         If (V And &HFF000000) <> 0 Then V = GetSysColor(V And &HFFFFFF)
-        Label3.Text = "#" & Hex$(V)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex$(ColorTranslator.FromOle(V).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_139.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " & Label5.Text, 68, "Colore selezionato")

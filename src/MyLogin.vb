@@ -61,8 +61,7 @@ Partial Friend Class MyLogin
         NomeProgrammatore = TextBox2.Text
         AltezzaFrameTitolo = TextBox3.Text
         LarghezzaFrameLaterale = TextBox4.Text
-        ' The pages take it as an HTML colour, "#RRGGBB", built from the colour TextBox6 shows
-        ' (ColoriNew's hex text lists blue first).
+        ' The pages take it as an HTML colour, "#RRGGBB", built from the colour TextBox6 shows.
         If Len(TextBox6.Text) > 0 Then
             ColoreAlternativo = "#" & Microsoft.VisualBasic.Right("00000" & Hex(TextBox6.BackColor.ToArgb() And &HFFFFFF), 6)
         Else

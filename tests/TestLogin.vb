@@ -96,6 +96,10 @@ Public Class TestLogin
     Public Sub ColoriNew_ConfermaDelCampione_ArrivaAMyLoginEAlleRigheAlternate()
         Dim Frm = Avvia()
         Dim Tinta As Drawing.Color
+        ' Label3 shows the code of the timer's sample, then of one swatch of each group of handlers,
+        ' answered No.
+        Dim Campioni = {"_Colori_1", "_Colori_7", "_Colori_26", "_Colori_45", "_Colori_64", "_Colori_100", "_Colori_120", "_Colori_121", "_Colori_140", "_Colori_159", "_Colori_178", "_Colori_197", "_Colori_216", "_Colori_235", "_Grigio_0", "_Grigio_16"}
+        Dim Codici As New List(Of String), Attesi As New List(Of String)
         ' The pointer rests on the swatch, so the timer samples it, then the swatch is clicked.
         Dim Caselle = Colore(Frm, Sub(C)
                                       Tinta = C._Colori_239.BackColor
@@ -103,10 +107,20 @@ Public Class TestLogin
                                       Dim Attesa As New Timer With {.Interval = 700, .Enabled = True}
                                       AddHandler Attesa.Tick, Sub()
                                                                   Attesa.Stop()
+                                                                  Codici.Add(C.Label3.Text)
+                                                                  Attesi.Add(String.Format("#{0:X2}{1:X2}{2:X2}", Tinta.R, Tinta.G, Tinta.B))
+                                                                  For Each Nome In Campioni
+                                                                      Dim B = CType(C.Controls.Find(Nome, True)(0), Button)
+                                                                      B.PerformClick()
+                                                                      Codici.Add(C.Label3.Text)
+                                                                      Attesi.Add(String.Format("#{0:X2}{1:X2}{2:X2}", B.BackColor.R, B.BackColor.G, B.BackColor.B))
+                                                                  Next
                                                                   C._Colori_239.PerformClick()
                                                               End Sub
-                                  End Sub, "ButtonOK", DialogResult.Yes)
+                                  End Sub, "ButtonOK", Enumerable.Repeat(Of Object)(DialogResult.No, Campioni.Length).Concat(New Object() {DialogResult.Yes}).ToArray())
         Dim Html = String.Format("#{0:X2}{1:X2}{2:X2}", Tinta.R, Tinta.G, Tinta.B)
+        Assert.Equal(Attesi, Codici)
+        Assert.Equal(Html, Caselle(0).Text)
         Assert.Equal(Tinta.ToArgb(), Caselle(0).BackColor.ToArgb())
         Assert.Equal({CStr(Tinta.R), CStr(Tinta.G), CStr(Tinta.B)}, Caselle.Skip(1).Select(Function(T) T.Text).ToArray())
         Assert.Equal(Html, ExportASP.ColoreAlternativo)
