@@ -23,8 +23,9 @@ Public Class Griglia
     Private Sub Griglia_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' The table list is copied from FrmExportHtml.Combo1, so that form must already be filled
-        ' before this one loads.
-        For I = 0 To FrmExportHtml.Combo1.Items.Count - 1
+        ' before this one loads. When Button2 loads it again, the names already listed are not
+        ' added twice.
+        For I = Me.ComboBox1.Items.Count To FrmExportHtml.Combo1.Items.Count - 1
             Me.ComboBox1.Items.Add(FrmExportHtml.Combo1.Items.Item(I))
         Next
 
@@ -129,6 +130,7 @@ Errore1:
     End Sub
 
     Public Sub MySalva()
+        Dim Fallito As Boolean = False
         On Error GoTo errore
         ' A cell still in edit, such as a tick just clicked, is committed before the cells are read.
         DataGridView1.EndEdit()
@@ -146,7 +148,9 @@ Errore1:
                 ' each time lets grid rows be matched in any order.
                 RstStruttura.MoveFirst()
 
-                If Not DataGridView1.Rows(I).IsNewRow And (System.DBNull.Value.Equals(DataGridView1.Rows(I).Cells(1).Value) = False) Then
+                ' A row the user started in the new-row placeholder has no Id (Nothing): it is no
+                ' field of the structure.
+                If Not DataGridView1.Rows(I).IsNewRow And Not IsNothing(DataGridView1.Rows(I).Cells(1).Value) And (System.DBNull.Value.Equals(DataGridView1.Rows(I).Cells(1).Value) = False) Then
                     accro = "Id = " & DataGridView1.Rows(I).Cells(1).Value
 
                     RstStruttura.Find(accro, 0, SearchDirectionEnum.adSearchForward)
@@ -164,20 +168,23 @@ Errore1:
             RstStruttura.Close()
 
 
-            RecordsetSalvato = True
-            CellaModificata = False
+            RecordsetSalvato = Not Fallito
+            CellaModificata = Fallito
         End If
 
         Exit Sub
 errore:
         ' A failing statement is skipped and saving carries on, so one bad row does not stop the
-        ' rows after it.
+        ' rows after it; the edits then count as not saved.
+        Fallito = True
         Resume Next
 
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         MySalva()
+        ' Edits still unsaved mean a row could not be written: no success is shown.
+        If CellaModificata Then Label1.Text = "" : Exit Sub
         RecordsetSalvato = True
         Label1.Text = "SALVATAGGIO DATI EFFETTUATO CON SUCCESSO"
         Label1.Refresh()

@@ -137,9 +137,28 @@ Public Class TestStruttura
             G.DataGridView1.Rows(2).Cells(3).Value = True
             G.DataGridView1.Rows(6).Cells(9).Value = False
             G.DataGridView1.Rows(2).Cells(4).Value = "Altro"
+            ' A tick in the new-row placeholder starts a row without Id: no field of the structure.
+            G.DataGridView1.CurrentCell = G.DataGridView1.Rows(10).Cells(3) : G.DataGridView1.BeginEdit(False)
+            CType(G.DataGridView1.CurrentCell, DataGridViewCheckBoxCell).EditingCellFormattedValue = True
             G.MySalva()
         End Using
-        Assert.Equal({True, False, True, True}, {Flag("Note", "Ricerca"), Flag("Numero", "Index"), Flag("Id", "PrimaryKey"), Flag("Id", "Index")})
+        Assert.Equal({True, False, True, True, False}, {Flag("Note", "Ricerca"), Flag("Numero", "Index"), Flag("Id", "PrimaryKey"), Flag("Id", "Index"), Flag("Id", "Ricerca")})
+
+        ' A field gone from the structure since the grid was filled (another copy of the program
+        ' loaded a database) is not saved: Salva shows no success and closing asks again.
+        Using G As New ExportASP.Griglia, D As New Dialoghi(DialogResult.No)
+            G.Show()
+            Using Cn As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & Struttura), Cmd = Cn.CreateCommand()
+                Cn.Open()
+                Cmd.CommandText = "DELETE FROM Campi WHERE Campo = 'Qta'"
+                Cmd.ExecuteNonQuery()
+            End Using
+            G.DataGridView1.Rows(9).Cells(3).Value = True
+            G.Button1.PerformClick()
+            Assert.Equal("", G.Label1.Text)
+            G.Close()
+            Assert.StartsWith("Non hai ancora salvato", D.Messaggi.Single())
+        End Using
     End Sub
 
     <Fact>
