@@ -106,7 +106,7 @@ Partial Friend Class FrmExportHtml
         End If
         System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
         With CommonDialog1Save
-            .InitialDirectory = My.Application.Info.DirectoryPath & "\Documenti        "
+            .InitialDirectory = My.Application.Info.DirectoryPath & "\Documenti"
             ' This drops the leading NomeMDb and the separator after it. For example, with
             ' "C:\Dati" and "C:\Dati\Clienti.mdb" it gives "Clienti.mdb", then "clienti", so the
             ' suggested file is "Docclienti.txt".
@@ -115,17 +115,23 @@ Partial Friend Class FrmExportHtml
             .FileName = "Doc" & Stringa & ".txt"
 
             .Filter = "Text Files|*.Txt"
-            .ShowDialog()
+            ' A cancelled dialog writes nothing.
+            If .ShowDialog() <> DialogResult.OK Then
+                System.Windows.Forms.Cursor.Current = Cursors.Default
+                Exit Sub
+            End If
             strDBLocation = .FileName
         End With
 
         If Err.Number Then
             System.Windows.Forms.Cursor.Current = Cursors.Default
+            Exit Sub
         End If
         Dim k As Integer
         ' File number 1 stays open until FileClose(1), so no other code may use that number
-        ' meanwhile.
+        ' meanwhile. A file that cannot be opened is neither written nor shown.
         FileOpen(1, strDBLocation, OpenMode.Output)
+        If Err.Number Then Exit Sub
         k = 1
         PrintLine(1, "DataBase   :   " & PathDataAziendale & Space(100))
         PrintLine(1, NomeMDb)

@@ -34,7 +34,7 @@ Partial Friend Class FrmExportHtml
             End If
             Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
 
-            .InitialDirectory = My.Application.Info.DirectoryPath & "\Documenti        "
+            .InitialDirectory = My.Application.Info.DirectoryPath & "\Documenti"
             ' Skips a prefix of MyPercorsoDatabase as long as NomeMDb plus one separator. If
             ' NomeMDb has 10 characters, the text from character 12 on is kept, lowercased and
             ' stripped of ".mdb" to build the default name "Doc<name>.Html".
@@ -42,7 +42,11 @@ Partial Friend Class FrmExportHtml
             Stringa = Replace(LCase(Stringa), ".mdb", "")
             .FileName = "Doc" & Stringa & ".Html"
             .Filter = "*.Html|"
-            .ShowDialog()
+            ' A cancelled dialog writes nothing.
+            If .ShowDialog() <> DialogResult.OK Then
+                Cursor.Current = System.Windows.Forms.Cursors.Default
+                Exit Sub
+            End If
             strDBLocation = .FileName
         End With
         ' File number 1 stays open for the whole export and must be closed at the end before the
@@ -77,6 +81,7 @@ Partial Friend Class FrmExportHtml
             PrintLine(1, "<!-- ######## INTESTAZIONE COLONNE   #############-->")
             PrintLine(1, "<table border=""0"" width=""45%"">")
             'intestazione colonne
+            PrintLine(1, " <tr>")
             PrintLine(1, "     <td bgcolor=""#3366FF"" width=""269"">")
             PrintLine(1, "     <font face=""Arial Black"" color=""#FFFF00"" align=""Center"">NOME CAMPO</font></td>")
             PrintLine(1, "     <td bgcolor=""#3366FF"" align=""center"" width=""126"">")
@@ -102,9 +107,9 @@ Partial Friend Class FrmExportHtml
                 A = A + 1
                 If A = 3 Then A = 1
             Next i1
+            PrintLine(1, "     </table>")
         Next I 'Ciclo tutta la collection nella tabella      
         PrintLine(1, "</div>")
-        PrintLine(1, "     </table>")
         PrintLine(1, "<br><hr>")
         PrintLine(1, "<p><br> Elaborazione database Aziendale<br>Applicazione by Mario Rossi <br> Email: mario.rossi@mail.example</p>")
         PrintLine(1, " <br>   script MnuEsporta_Click() frmExportHTML")

@@ -99,6 +99,14 @@ Public Class TestStruttura
         Assert.Contains("'    Nome                          |Testo               |50", Testo.Substring(0, Testo.IndexOf("TABELLA Ordini")))
         Assert.Contains("'    Qta                           |Byte                |1", Ordini)
         Assert.DoesNotContain("Nome", Ordini)
+        ' cancelling the save dialog writes nothing and shows nothing
+        Dim Proposto = Path.Combine(Programma, "Docditta.txt")
+        File.Delete(Proposto)
+        Using New Dialoghi()
+            Frm.DocumentaDatabaseInFormatoTestoToolStripMenuItem.PerformClick()
+        End Using
+        Assert.False(Visto("Docditta.txt"))
+        Assert.False(File.Exists(Proposto))
     End Sub
 
     <Fact>
@@ -112,6 +120,17 @@ Public Class TestStruttura
         Dim Testo = File.ReadAllText(Doc)
         Assert.Matches("(?s)TABELLA Clienti.*>Fido</td>.*TABELLA Ordini.*>Numero</td>.*>Qta</td>", Testo)
         Assert.EndsWith("</html>", Testo.TrimEnd())
+        ' each table is closed before the next one opens, and its header is a row
+        Assert.All(Testo.Split({"<table"}, StringSplitOptions.None).Skip(1), Sub(T) Assert.Contains("</table>", T))
+        Assert.Equal(2, Text.RegularExpressions.Regex.Matches(Testo, "<tr>\s*<td bgcolor=""#3366FF""").Count)
+        ' cancelling the save dialog writes nothing and shows nothing
+        Dim Proposto = Path.Combine(Programma, "Docditta.Html")
+        File.Delete(Proposto)
+        Using New Dialoghi()
+            Frm.DocumentaDatabaseInFormatoHTMLToolStripMenuItem.PerformClick()
+        End Using
+        Assert.False(Visto("Docditta.Html"))
+        Assert.False(File.Exists(Proposto))
     End Sub
 
     <Fact>
