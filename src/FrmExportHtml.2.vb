@@ -161,6 +161,7 @@ Partial Friend Class FrmExportHtml
     End Sub
     Private Sub Command20_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command20.Click
         Dim NumeroCampi As Integer
+        Dim Errore As String = ""
         ' The destination folder is asked for only once, and later clicks reuse it for the life of
         ' the form.
         If FileName = "" Then
@@ -177,9 +178,9 @@ Partial Friend Class FrmExportHtml
             ' Each checked table advances the bar by six steps in the loop below.
             ProgressBar2.Maximum = List1.Items.Count + 50
 
-            ' From here on errors are ignored, so a failure in one generator does not stop the
-            ' remaining pages or tables.
-            On Error Resume Next
+            ' From here on a failure in one generator does not stop the remaining pages or tables;
+            ' the error is kept and shown instead of the success message.
+            On Error GoTo ErroreScrittura
             For NumeroCampi = 0 To List1.Items.Count - 1
                 If List1.GetItemChecked(NumeroCampi) Then
                     ' The field lists are cleared before the table is selected so they are rebuilt
@@ -204,8 +205,16 @@ Partial Friend Class FrmExportHtml
             Next NumeroCampi
             ProgressBar2.Value = 0
 
-            MsgBox("Scrittura eseguita con successo", MsgBoxStyle.Information, "OK!")
+            If Errore <> "" Then
+                MsgBox(Errore, MsgBoxStyle.Critical, "KO")
+            Else
+                MsgBox("Scrittura eseguita con successo", MsgBoxStyle.Information, "OK!")
+            End If
         End If
+        Exit Sub
+ErroreScrittura:
+        Errore = Err.Number & " / " & Err.Description
+        Resume Next
     End Sub
 
     Private Sub Command3_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)

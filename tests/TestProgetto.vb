@@ -72,8 +72,14 @@ Public Class TestProgetto
 
     <Fact>
     Public Sub EsportaElenco_ChiedeLaCartellaEScriveLeTabelleSpuntate()
-        Dim Frm = Avvia(NuovoDatabase())
+        Dim Db = NuovoDatabase()
+        Using Cn As New SqliteConnection("Data Source=" & Db), Cmd As New SqliteCommand("CREATE TABLE [Entrate/Uscite] (Id COUNTER PRIMARY KEY, Importo DOUBLE)", Cn)
+            Cn.Open()
+            Cmd.ExecuteNonQuery()
+        End Using
+        Dim Frm = Avvia(Db)
         Frm.List1.SetItemChecked(1, False)
+        Frm.List1.SetItemChecked(2, False)
         Dim Uscita = NuovaCartella()
         Using D As New Dialoghi(Cartella(Uscita), DialogResult.Yes)
             Frm.Command20.PerformClick()
@@ -83,6 +89,13 @@ Public Class TestProgetto
             Assert.NotEmpty(Pagina(Uscita, Nome))
         Next
         Assert.DoesNotContain(Directory.GetFiles(Uscita), Function(F) Path.GetFileName(F).StartsWith("Ordini", StringComparison.OrdinalIgnoreCase))
+        ' a table whose pages cannot be written: the export reports the error, not success
+        Frm.List1.SetItemChecked(1, True)
+        Using D As New Dialoghi(DialogResult.Yes)
+            Frm.Command20.PerformClick()
+            Assert.Equal(2, D.Messaggi.Count)
+            Assert.NotEqual("Scrittura eseguita con successo", D.Messaggi.Last())
+        End Using
     End Sub
 
     <Fact>
