@@ -89,6 +89,9 @@ Partial Friend Class FrmExportHtml
 			' adds "Nome" to both lists.
 			sTemp = LineInput(35)
 				
+			' On a line without ">" the Mid below fails and is skipped, so the name is cleared first
+			' and the previous line's name is not reused.
+			NomeCampo = ""
 			ContaCampo = InStr(1, sTemp, ">")
 			NomeCampo = Mid(sTemp, 1, ContaCampo - 1)
 			

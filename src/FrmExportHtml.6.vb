@@ -16,9 +16,6 @@ Partial Friend Class FrmExportHtml
 
     Private Sub ScriviCombo_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ScriviCombo.Click
 
-        ' Output mode truncates any existing Combo_ file for this table.
-        FileOpen(1, PercorsoAziendale & "\Combo_" & Combo1.Text & ".txt", OpenMode.Output)
-
         'Modifica 13/02/2014
         dbConnect = New ADODB.Connection
         dbConnect.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0"
@@ -32,6 +29,9 @@ Partial Friend Class FrmExportHtml
             'Modifica 13/02/2014
             .Open("Select " & Text2.Text & ", " & Text3.Text & " from " & Combo1.Text, dbConnect, CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockOptimistic)
             'fine modifica
+            ' Output mode truncates any existing Combo_ file for this table. It is opened only
+            ' once the query has run, so a failed query leaves no file open.
+            FileOpen(1, PercorsoAziendale & "\Combo_" & Combo1.Text & ".txt", OpenMode.Output)
             PrintLine(1, "<!-- ********************************************  -->")
             PrintLine(1, "<!-- Scritto da Luca Bianchi in data " & Today & " -->")
             PrintLine(1, "'<!--   <script ScriviCombo() frmExportHTML>  -->")
@@ -45,6 +45,8 @@ Partial Friend Class FrmExportHtml
                 PrintLine(1, " " & "<option value=""" & .Fields(0).Value & """" & ">" & .Fields(1).Value & "</option>")
                 .MoveNext()
             End While
+            .Close()
+            dbConnect.Close()
             PrintLine(1, " </select>")
             FileClose(1)
             ' Notepad is started only after FileClose, so the file it opens is complete.

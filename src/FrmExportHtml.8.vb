@@ -3,11 +3,13 @@ Imports VB = Microsoft.VisualBasic
 Partial Friend Class FrmExportHtml
 	Inherits System.Windows.Forms.Form
 	
+	' The rows read by ApriFile, kept after it returns.
+	Private Riga(,) As Object
+	
 	Private Sub ApriFile()
 		
 		Dim Cont As Integer
 		Dim Posizione As Integer
-		Dim Riga(,) As Object
 		
 		If DataAziendale <> "" And PercorsoAziendale <> "" Then
 			
