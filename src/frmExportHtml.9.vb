@@ -107,9 +107,9 @@ Partial Friend Class FrmExportHtml
         PrintLine(1, "'   viene richiamato da Index.html ")
         PrintLine(1, "'************************************************* ")
 
-        PrintLine(1, Space(10) & "<!--*****************************************-->")
-        PrintLine(1, Space(10) & "<!--   <script ScriviGlobalAsa() frmExportHTML>  -->")
-        PrintLine(1, Space(10) & "<!--*****************************************-->")
+        PrintLine(1, Space(10) & "'<!--*****************************************-->")
+        PrintLine(1, Space(10) & "'<!--   <script ScriviGlobalAsa() frmExportHTML>  -->")
+        PrintLine(1, Space(10) & "'<!--*****************************************-->")
 
 
         PrintLine(1, "Dim nome_ut ")
@@ -132,11 +132,11 @@ Partial Friend Class FrmExportHtml
         PrintLine(1, "     sc = ""driver={Microsoft Access Driver (*.mdb)};dbq="" ")
 
         PrintLine(1, "     Set cn = Server.CreateObject(""ADODB.Connection"") ")
-        PrintLine(1, "     cn.Open sc & Server.MapPath((Session(""StringaConnessione""))   ")
+        PrintLine(1, "     cn.Open Session(""StringaConnessione"")   ")
 
         PrintLine(1, "    ' cn.Open sc & Server.MapPath(string)  ")
         PrintLine(1, "     Set rs = Server.CreateObject(""ADODB.Recordset"") ")
-        PrintLine(1, "     session(""PercorsoDatabase"") =  Server.MapPath((Session(""StringaConnessione"")) ")
+        PrintLine(1, "     session(""PercorsoDatabase"") =  Server.MapPath(""" & ServerMapPath & """) ")
         PrintLine(1, "'************************************** ")
         PrintLine(1, "  ")
         PrintLine(1, "dim Stringa ")
@@ -159,7 +159,7 @@ Partial Friend Class FrmExportHtml
         PrintLine(1, "'**************** end CRIPTAZIONE PASSWORD ********************************************")
         PrintLine(1, "  do while not rs.eof ")
 
-        PrintLine(1, "    if rs(""" & CampoNomeUser & """) = nome_ut and Stringa1 = rs(""" & CampoNomePassword & """) then ")
+        PrintLine(1, "    if rs(""" & CampoNomeUser & """) = nome_ut and pass = rs(""" & CampoNomePassword & """) then ")
         PrintLine(1, "   Session(""Livello"") = rs(""" & LivelloNomePassword & """) ")
         PrintLine(1, "'******************************************************************************")
         PrintLine(1, "'            TROVA IL CAMPO uNIVOCO E SOSTITUISCI 'ID'  COL NOME CAMPO")

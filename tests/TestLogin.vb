@@ -66,8 +66,15 @@ Public Class TestLogin
         Assert.Contains("SRC=""ClientiLst.Asp""", File.ReadAllText(Path.Combine(Uscita, "Index.html")))
         Assert.Contains("Ditta.MDB", File.ReadAllText(Path.Combine(Uscita, "Global.Asa")))
         Assert.Contains("ClientiLst.Asp", File.ReadAllText(Path.Combine(Uscita, "IndiceTabella.Html")))
+        ' the login page Global.Asa's writer leaves when no login table is set
+        Dim Login = File.ReadAllText(Path.Combine(Uscita, "Login.html"))
+        Assert.Contains(Space(10) & "'<!--   <script ScriviGlobalAsa() frmExportHTML>  -->", Login)
+        Assert.Contains("cn.Open Session(""StringaConnessione"") ", Login)
+        Assert.Contains("session(""PercorsoDatabase"") =  Server.MapPath(""Ditta.MDB"") ", Login)
+        Assert.Contains("= nome_ut and pass = rs(", Login)
         Dim KO = File.ReadAllLines(Path.Combine(Uscita, "KO.asp"))
         Assert.Equal("<%@language=""VBscript"" %>", KO(0))
+        Assert.Contains("<%", KO)
         Assert.Contains("response.Write(""<center><a href=""""javascript:history.back()"""">TORNA INDIETRO</a></center>"")", KO)
         Assert.True(File.Exists(Path.Combine(Uscita, "Ok.asp")))
     End Sub
