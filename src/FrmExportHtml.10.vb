@@ -24,7 +24,7 @@ Partial Friend Class FrmExportHtml
         If Len(Trim(CampoNomeUser)) > 0 And Len(Trim(CampoNomePassword)) > 0 Then
             PrintLine(1, "<%")
             PrintLine(1, " Function Identifica()")
-            PrintLine(1, " If Session(" & Chr(34) & "Identificato" & Chr(34) & ") = " & Chr(34) & "False" & Chr(34) & " then")
+            PrintLine(1, " If Session(" & Chr(34) & "Identificato" & Chr(34) & ") = " & Chr(34) & "False" & Chr(34) & " or Session(" & Chr(34) & "Identificato" & Chr(34) & ") = " & Chr(34) & Chr(34) & " then")
             PrintLine(1, " Session(" & Chr(34) & "FormChiama" & Chr(34) & ") = " & Chr(34) & NomeProc & "Left.asp" & Chr(34))
             PrintLine(1, "     response.redirect(" & Chr(34) & "Login.html" & Chr(34) & ")")
             PrintLine(1, " else")
