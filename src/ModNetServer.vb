@@ -214,7 +214,7 @@ VerificaIndexErrore:
         PrintLine(1, "     End If ")
         PrintLine(1, "     If UBound(arDateTime) > 0 Then ")
         PrintLine(1, "         If IsDate(arDateTime(1)) Then ' Is time ")
-        PrintLine(1, "             EW_UnFormatDateTime = EW_UnFormatDateTime & "" & Chr(34) &   arDateTime(1) ")
+        PrintLine(1, "             EW_UnFormatDateTime = EW_UnFormatDateTime & "" "" & arDateTime(1) ")
         PrintLine(1, "         End If ")
         PrintLine(1, "     End If ")
         PrintLine(1, " Else ")
@@ -489,9 +489,10 @@ VerificaIndexErrore:
         PrintLine(1, "         sIISVer = Trim(Mid(sServerVersion, i+1)) ")
         PrintLine(1, "     End If ")
         PrintLine(1, " End If ")
-        ' Version is compared as text; an empty sIISVer, from a non-IIS server or no slash in the
-        ' string, also takes the CDONTS branch.
-        PrintLine(1, " If sIISVer <= ""5.0"" Then ")
+        ' Version is compared as text padded to a two-digit major, so "10.0" sorts after "5.0";
+        ' an empty sIISVer, from a non-IIS server or no slash in the string, also takes the CDONTS
+        ' branch.
+        PrintLine(1, " If Right(""0"" & sIISVer, 4) <= ""05.0"" Then ")
         PrintLine(1, "     ' NT / 2000 using CDONTS ")
         PrintLine(1, "     Set objMail = Server.CreateObject(""CDONTS.NewMail"") ")
         PrintLine(1, "     objMail.From = sFrEmail ")
@@ -518,7 +519,7 @@ VerificaIndexErrore:
         PrintLine(1, "     iSmtpServerPort = 25 ")
         ' sSmtpServer is fixed to localhost above, so the explicit port configuration applies only
         ' when the version text is below "6.0" unless that value is changed.
-        PrintLine(1, "     If (sIISVer < ""6.0"") Or (sSmtpServer <> """" And LCase(sSmtpServer) <> ""localhost"") Then ' XP or not localhost ")
+        PrintLine(1, "     If (Right(""0"" & sIISVer, 4) < ""06.0"") Or (sSmtpServer <> """" And LCase(sSmtpServer) <> ""localhost"") Then ' XP or not localhost ")
         PrintLine(1, "         ' Set up Configuration ")
         PrintLine(1, "         Set objConfig = CreateObject(""CDO.Configuration"") ")
         PrintLine(1, "         objConfig.Fields(""http://schemas.microsoft.com/cdo/configuration/sendusing"") = 2 ' cdoSendUsingMethod = cdoSendUsingPort ")

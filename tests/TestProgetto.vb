@@ -61,6 +61,9 @@ Public Class TestProgetto
         End Using
         Assert.Equal(Prima, File.ReadAllLines(Ini)(0))
         ControllaProgetto(Prima)
+        Dim Funzioni = Pagina(Prima, "MyFunction.Asp")
+        Assert.Contains("EW_UnFormatDateTime = EW_UnFormatDateTime & "" "" & arDateTime(1) ", Funzioni)
+        Assert.Contains(" If Right(""0"" & sIISVer, 4) <= ""05.0"" Then ", Funzioni)
 
         Using D As New Dialoghi(DialogResult.No, Cartella(Dopo))
             Frm.Button2.PerformClick()
