@@ -66,14 +66,16 @@ Module ModNetServer
             ' is ignored.
             If rs.Fields(K).Properties("ISAUTOINCREMENT").Value = True And rs.Fields(K).Name = Campo Then
                 VerificaCampoAutoIncrement = True
-                Exit Function
+                Exit For
             End If
             ' Stops at the first column named Campo, so later columns are never inspected; if no
             ' column has that name the result stays False.
             If rs.Fields(K).Name = Campo Then
-                Exit Function
+                Exit For
             End If
         Next
+        rs.Close()
+        cn.Close()
 
         Exit Function
 ErroreCampoAutoIncrement:
