@@ -77,6 +77,7 @@ Partial Friend Class FrmExportHtml
 		PrintLine(1, Space(10) & "' Inserimento")
 		PrintLine(1, Space(10) & "'<!-- ********************************************  -->")
 		PrintLine(1, Space(10) & "")
+		PrintLine(1, Space(10) & " If Request.QueryString(""sTipoOperazione"") = ""Inserimento"" Then")
 		PrintLine(1, Space(10) & " Rs.AddNew")
 		PrintLine(1, Space(10) & "")
 		For i = 0 To List3.Items.Count - 1
@@ -89,21 +90,24 @@ Partial Friend Class FrmExportHtml
 		PrintLine(1, Space(10) & "'<!-- ********************************************  -->")
 		PrintLine(1, Space(10) & "")
 		PrintLine(1, Space(10) & "")
-		' This block writes to the same record AddNew created, and nothing moves the cursor. The
-		' single Rs.Update in the closing section commits both blocks together.
+		PrintLine(1, Space(10) & " ElseIf Request.QueryString(""sTipoOperazione"") = ""Modifica"" Then")
+		' The page inserts only for sTipoOperazione=Inserimento; for Modifica this block writes the
+		' non-empty values into the current record instead. The single Rs.Update in the closing
+		' section commits either, and runs only when an operation was asked for.
 		For i = 0 To List3.Items.Count - 1
 			PrintLine(1, Space(10) & "    if len(trim(" & VB6.GetItemString(List3, i) & ")) > 0 then ")
 			PrintLine(1, Space(10) & "    Rs(""" & VB6.GetItemString(List3, i) & """) =  " & VB6.GetItemString(List3, i))
 			PrintLine(1, Space(10) & "'        Rs.Update")
 			PrintLine(1, Space(10) & "    End If")
 		Next 
+		PrintLine(1, Space(10) & " End If")
 		PrintLine(1, Space(10) & "")
 		PrintLine(1, Space(10) & "")
 		PrintLine(1, Space(10) & "'<!-- ********************************************  -->")
 		PrintLine(1, Space(10) & "' Chiusura Recordset e Connessione ")
 		PrintLine(1, Space(10) & "'<!-- ********************************************  -->")
 		PrintLine(1, Space(10) & "")
-		PrintLine(1, Space(10) & "  Rs.Update")
+		PrintLine(1, Space(10) & "  If Request.QueryString(""sTipoOperazione"") <> """" Then Rs.Update")
 		PrintLine(1, Space(10) & "  Rs.Close    ' Chiusura Recordset")
 		PrintLine(1, Space(10) & "  Cn.Close    ' chiusura Connessione ")
 		PrintLine(1, Space(10) & "")
@@ -112,8 +116,9 @@ Partial Friend Class FrmExportHtml
 		PrintLine(1, Space(10) & "'<!-- ********************************************  -->")
 		PrintLine(1, Space(10) & "'  Form Dati ")
 		PrintLine(1, Space(10) & "'<!-- ********************************************  -->")
-		PrintLine(1, Space(10) & "")
+		PrintLine(1, Space(10) & "%>")
 		PrintLine(1, Space(10) & "<form  method=""GET"" name=""...FormModifica..."" action=""...ModificaSocio.asp...""  > ")
+		PrintLine(1, Space(10) & "<input type=""hidden"" name=""sTipoOperazione"" value=""Modifica""> ")
 		PrintLine(1, Space(10) & "")
 		PrintLine(1, Space(10) & "    <Center> ")
 		PrintLine(1, Space(10) & "  <TABLE BORDER=""1""  align=""center"" > ")
@@ -129,7 +134,7 @@ Partial Friend Class FrmExportHtml
 		PrintLine(1, Space(10) & "  </TABLE> ")
 		PrintLine(1, Space(10) & "  </center>  ")
 		PrintLine(1, Space(10) & "</FORM> ")
-		PrintLine(1, Space(10) & "%>")
+		PrintLine(1, Space(10) & "<%")
 		PrintLine(1, Space(10) & "")
 		PrintLine(1, Space(10) & "'*********************************************************************************")
 		PrintLine(1, Space(10) & "'                                                                                '")
@@ -139,7 +144,7 @@ Partial Friend Class FrmExportHtml
 		PrintLine(1, Space(10) & "'            Generato il " & Now & "                                     '")
 		PrintLine(1, Space(10) & "'                                                                                '")
 		PrintLine(1, Space(10) & "'*********************************************************************************")
-		PrintLine(1, Space(10) & "")
+		PrintLine(1, Space(10) & "%>")
 		FileClose(1)
 	End Sub
 End Class

@@ -102,6 +102,16 @@ Public Class TestProgetto
         Assert.DoesNotContain("Dim Qta", Clienti)
         Assert.Contains("Qta = Request.Form(""Qta"")", Ordini)
         Assert.DoesNotContain("Dim Fido", Ordini)
+        ' the form stands outside the script block, which opens again for the closing comment
+        Dim Codice = Clienti.Substring(0, Clienti.IndexOf("<form "))
+        Assert.True(Codice.LastIndexOf("%>") > Codice.LastIndexOf("<%"))
+        Dim Coda = Clienti.Substring(Clienti.IndexOf("</FORM>"))
+        Assert.True(Coda.IndexOf("<%") > 0 AndAlso Coda.IndexOf("<%") < Coda.IndexOf("%>"))
+        Assert.EndsWith("%>", Coda.TrimEnd())
+        ' a record is added only when asked, and Modifica writes into the current one
+        Assert.Contains(" If Request.QueryString(""sTipoOperazione"") = ""Inserimento"" Then" & vbCrLf & Space(10) & " Rs.AddNew", Clienti)
+        Assert.Contains(" ElseIf Request.QueryString(""sTipoOperazione"") = ""Modifica"" Then", Clienti)
+        Assert.Contains("If Request.QueryString(""sTipoOperazione"") <> """" Then Rs.Update", Clienti)
     End Sub
 
     <Fact>
