@@ -61,6 +61,9 @@ Public Class TestProgetto
         End Using
         Assert.Equal(Prima, File.ReadAllLines(Ini)(0))
         ControllaProgetto(Prima)
+        Dim Funzioni = Pagina(Prima, "MyFunction.Asp")
+        Assert.Contains("EW_UnFormatDateTime = EW_UnFormatDateTime & "" "" & arDateTime(1) ", Funzioni)
+        Assert.Contains(" If Right(""0"" & sIISVer, 4) <= ""05.0"" Then ", Funzioni)
 
         Using D As New Dialoghi(DialogResult.No, Cartella(Dopo))
             Frm.Button2.PerformClick()
@@ -112,6 +115,16 @@ Public Class TestProgetto
         Assert.DoesNotContain("Dim Qta", Clienti)
         Assert.Contains("Qta = Request.Form(""Qta"")", Ordini)
         Assert.DoesNotContain("Dim Fido", Ordini)
+        ' the form stands outside the script block, which opens again for the closing comment
+        Dim Codice = Clienti.Substring(0, Clienti.IndexOf("<form "))
+        Assert.True(Codice.LastIndexOf("%>") > Codice.LastIndexOf("<%"))
+        Dim Coda = Clienti.Substring(Clienti.IndexOf("</FORM>"))
+        Assert.True(Coda.IndexOf("<%") > 0 AndAlso Coda.IndexOf("<%") < Coda.IndexOf("%>"))
+        Assert.EndsWith("%>", Coda.TrimEnd())
+        ' a record is added only when asked, and Modifica writes into the current one
+        Assert.Contains(" If Request.QueryString(""sTipoOperazione"") = ""Inserimento"" Then" & vbCrLf & Space(10) & " Rs.AddNew", Clienti)
+        Assert.Contains(" ElseIf Request.QueryString(""sTipoOperazione"") = ""Modifica"" Then", Clienti)
+        Assert.Contains("If Request.QueryString(""sTipoOperazione"") <> """" Then Rs.Update", Clienti)
     End Sub
 
     <Fact>
