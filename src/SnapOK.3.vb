@@ -82,7 +82,7 @@ Partial Friend Class SnapOK
 		End If
 		I = MsgBox("Confermi l'importazione e copia " & Chr(13) & "dei nuovi Form/moduli/Classi appena rigenerati ed identati?", MsgBoxStyle.YesNo + MsgBoxStyle.Information, "Conferma la sovrapposizione sugli originali?")
 		If I <> 6 Then Exit Sub
-		' Creates the working folder if missing so FileCopy always has a target.
+		' Creates the working folder if missing; a new, empty one gives nothing to copy.
 		If Dir(Dir1.Path & "\Appoggio", FileAttribute.Directory) = "" Then MkDir(Dir1.Path & "\Appoggio")
 		Progress.Visible = True
 		Progress.Value = 0
@@ -100,11 +100,11 @@ Partial Friend Class SnapOK
 				' Each processed file is deselected, so a second run copies only files the user
 				' selects again.
 				File1.SetSelected(I, False)
-				' A file is copied only when no file of that name is already in Appoggio; an
-				' existing copy is never replaced.
-				If Dir(Dir1.Path & "\Appoggio\" & GetItemString(File1, I)) = "" Then
-					Destinazione = Dir1.Path & "\Appoggio\" & GetItemString(File1, I)
-					Sorgente = Dir1.Path & "\" & GetItemString(File1, I)
+				' A file is copied only when its regenerated copy is in Appoggio, and that copy
+				' replaces the original.
+				If Dir(Dir1.Path & "\Appoggio\" & GetItemString(File1, I)) <> "" Then
+					Destinazione = Dir1.Path & "\" & GetItemString(File1, I)
+					Sorgente = Dir1.Path & "\Appoggio\" & GetItemString(File1, I)
 					FileCopy(Sorgente, Destinazione)
 				End If
 			End If

@@ -99,17 +99,19 @@ Public Class TestIdenta
     End Sub
 
     <Fact>
-    Public Sub Copia_CopiaISelezionatiInAppoggio_NonSovrascrive()
+    Public Sub Copia_IRientratiInAppoggioSostituisconoGliOriginali()
         Dim A = Sito()
         Directory.CreateDirectory(Path.Combine(A, "Appoggio"))
-        File.WriteAllText(Path.Combine(A, "Appoggio", "a.asp"), "vecchio")
+        File.WriteAllText(Path.Combine(A, "Appoggio", "a.asp"), "rientrato")
         Dim F = Apri(A)
         Using New Dialoghi(DialogResult.Yes)
             F.Copia.PerformClick()
         End Using
         F.Close()
-        Assert.Equal("vecchio", File.ReadAllText(Path.Combine(A, "Appoggio", "a.asp")))
-        Assert.Equal(File.ReadAllText(Path.Combine(A, "b.htm")), File.ReadAllText(Path.Combine(A, "Appoggio", "b.htm")))
+        ' b.htm has no regenerated copy in Appoggio, so it stays as it is.
+        Assert.Equal("rientrato", File.ReadAllText(Path.Combine(A, "a.asp")))
+        Assert.Equal({"<div>", "<p>x</p>", "</div>"}, File.ReadAllLines(Path.Combine(A, "b.htm")))
+        Assert.False(File.Exists(Path.Combine(A, "Appoggio", "b.htm")))
         Assert.False(File.Exists(Path.Combine(A, "Appoggio", "c.txt")))
     End Sub
 
