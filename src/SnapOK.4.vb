@@ -184,7 +184,9 @@ Partial Friend Class SnapOK
                                 PrintLine(2, New Object(){SRiga & Space(Len(SRiga) + Len(Vettore)) & "  " & TextLine})
                                 PrintLine(2, New Object(){Space(Len(SRiga) + Len(Vettore)) & "*" & Space(99) & "*"})
                                 PrintLine(2, New Object(){Space(Len(SRiga) + Len(Vettore)) & StrDup(101, "*")})
-                            ElseIf LCase(Mid(TextLine, 1, 3)) = "if " Then 
+                            ElseIf LCase(Mid(TextLine, 1, 3)) = "if " And Not IfSuUnaRiga(TextLine) Then 
+                                ' Only a block If gets here: a single-line If opens no block and goes
+                                ' out as a plain line below.
                                 Criterio = Criterio & "03"
                                 ' Each opener adds one 3-character level. The opening marker is
                                 ' printed, then replaced by a rail plus two spaces for the lines
@@ -300,7 +302,7 @@ Partial Friend Class SnapOK
                                 Vettore = Vettore & Chr(201) & Chr(205) & ">"
                                 PrintLine(2, New Object(){SRiga & Vettore & TextLine})
                                 Vettore = Mid(Vettore, 1, Len(Vettore) - 3) & Chr(186) & Space(2)
-                            ElseIf LCase(Mid(TextLine, 1, 4)) = "loop" Or LCase(Mid(TextLine, 1, 5)) = "whend" Then 
+                            ElseIf LCase(Mid(TextLine, 1, 4)) = "loop" Or LCase(Mid(TextLine, 1, 4)) = "wend" Then 
                                 Vettore = Mid(Vettore, 1, Len(Vettore) - 3) & Chr(200) & Chr(205) & ">"
                                 PrintLine(2, New Object(){SRiga & Vettore & TextLine})
                                 If Len(Vettore) >= 3 Then Vettore = Mid(Vettore, 1, Len(Vettore) - 3)

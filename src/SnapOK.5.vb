@@ -69,6 +69,10 @@ Partial Friend Class SnapOK
 							System.Windows.Forms.Application.DoEvents()
 							'UPGRADE_WARNING: Couldn't resolve default property of object TextLine. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"'
 							T = InStr(LCase(TextLine), LCase(Db2.Fields("Myitem").Value))
+							' A word inside a longer one ("next" in "rs.MoveNext", "if " in "ElseIf") is
+							' no keyword, and a single-line If opens no block.
+							If T > 1 AndAlso Mid(LCase(TextLine), T - 1, 1) Like "[a-z0-9_]" AndAlso LCase(Db2.Fields("Myitem").Value) Like "[a-z]*" Then T = 0
+							If T > 0 And LCase(Db2.Fields("Myitem").Value) = "if " And IfSuUnaRiga(TextLine) Then T = 0
 							If T > 0 Then
 								Identico = True
 								If Db2.Fields("posiziona").Value > 0 Then

@@ -203,7 +203,9 @@ Partial Friend Class SnapOK
                             PrintLine(2, Space(Len(SRiga) + Len(Vettore)) & TextLine)
                             PrintLine(2, Space(Len(SRiga) + Len(Vettore)) & "'*                                                                                                                *")
                             PrintLine(2, Space(Len(SRiga) + Len(Vettore)) & "'******************************************************************************************************************")
-                        ElseIf LCase(Mid(TextLine, 1, 3)) = "if " Then
+                        ElseIf LCase(Mid(TextLine, 1, 3)) = "if " And Not IfSuUnaRiga(TextLine) Then
+                            ' Only a block If gets here: a single-line If opens no block and goes out
+                            ' as a plain line below.
                             Criterio = Criterio & "03"
                             Vettore = Vettore & Space(5)
                             PrintLine(2, "")
@@ -229,11 +231,11 @@ Partial Friend Class SnapOK
                                 Vettore = Space(5)
                             End If
                             ' Same numbers: 11 becomes 10, so End If lines up with its If at 15.
-                            ' Vettore is then cut by 6 to 4 and padded back to at least 6.
+                            ' Vettore is then cut by 5, back to its width before the If, and padded to at least 6.
                             PrintLine(2, SRiga & Vettore & TextLine)
                             PrintLine(2, "")
                             If Len(Vettore) >= 6 Then
-                                Vettore = Mid(Vettore, 1, Len(Vettore) - 6)
+                                Vettore = Mid(Vettore, 1, Len(Vettore) - 5)
                             End If
                             If Len(Vettore) < 6 Then Vettore = Vettore & Space(6 - Len(Vettore))
 
@@ -260,7 +262,7 @@ Partial Friend Class SnapOK
                             PrintLine(2, SRiga & Vettore & TextLine)
                             PrintLine(2, "")
                             If Len(Vettore) >= 6 Then
-                                Vettore = Mid(Vettore, 1, Len(Vettore) - 6)
+                                Vettore = Mid(Vettore, 1, Len(Vettore) - 5)
                             End If
                             If Len(Vettore) < 6 Then Vettore = Vettore & Space(6 - Len(Vettore))
 
@@ -276,7 +278,7 @@ Partial Friend Class SnapOK
                             PrintLine(2, Space(Len(SRiga) + Len(Vettore)) & "'*****************************************************************************************************")
                         ElseIf LCase(Mid(TextLine, 1, 12)) = "end property" Then 'Qundo manca del tutto la End sub
                             Criterio = Criterio & "12"
-                            If Len(Trim(Vettore)) <> 0 Then
+                            If Len(Vettore) > 6 Then
                                 PrintLine(2, Space(Len(SRiga)) & "######  Errore generico - Manca uno o più elementi di chiusura ENDIF - Loop, Next ... ect")
                             End If
                             Vettore = Space(Len(Vettore))
@@ -297,7 +299,7 @@ Partial Friend Class SnapOK
                             PrintLine(2, SRiga & Vettore & TextLine)
                             PrintLine(2, "")
                             If Len(Vettore) >= 6 Then
-                                Vettore = Mid(Vettore, 1, Len(Vettore) - 6)
+                                Vettore = Mid(Vettore, 1, Len(Vettore) - 5)
                             End If
                             If Len(Vettore) < 6 Then Vettore = Vettore & Space(6 - Len(Vettore))
                         ElseIf LCase(Mid(TextLine, 1, 5)) = "with " Then
@@ -315,7 +317,7 @@ Partial Friend Class SnapOK
                             PrintLine(2, SRiga & Vettore & TextLine)
                             PrintLine(2, "")
                             If Len(Vettore) >= 6 Then
-                                Vettore = Mid(Vettore, 1, Len(Vettore) - 6)
+                                Vettore = Mid(Vettore, 1, Len(Vettore) - 5)
                                 If Len(Vettore) < 6 Then Vettore = Vettore & Space(6 - Len(Vettore))
 
                             Else
@@ -346,12 +348,14 @@ Partial Friend Class SnapOK
                             PrintLine(2, SRiga & Vettore & TextLine)
                             PrintLine(2, "")
                             If Len(Vettore) >= 6 Then
-                                Vettore = Mid(Vettore, 1, Len(Vettore) - 6)
+                                Vettore = Mid(Vettore, 1, Len(Vettore) - 5)
                             End If
                             If Len(Vettore) < 6 Then Vettore = Vettore & Space(6 - Len(Vettore))
                         ElseIf LCase(Mid(TextLine, 1, 7)) = "end sub" Then 'Quando manca del tutto la End sub
                             Criterio = Criterio & "08"
-                            If Len(Trim(Vettore)) <> 0 Then
+                            ' Vettore holds only spaces: 5 after a Sub head (3 after a Property), 6
+                            ' once a block has closed, and more while one is still open.
+                            If Len(Vettore) > 6 Then
                                 PrintLine(2, Space(Len(SRiga)) & "######  Errore generico - Manca uno o più elementi di chiusura ENDIF - Loop, Next ... ect")
                             End If
                             Vettore = Space(Len(Vettore))
@@ -363,7 +367,7 @@ Partial Friend Class SnapOK
                             Vettore = ""
                         ElseIf LCase(Mid(TextLine, 1, 12)) = "end function" Then 'Quando manca del tutto la End sub
                             Criterio = Criterio & "10"
-                            If Len(Trim(Vettore)) <> 0 Then
+                            If Len(Vettore) > 6 Then
                                 PrintLine(2, Space(Len(SRiga)) & "######  Errore generico - Manca uno o più elementi di chiusura ENDIF - Loop, Next ... ect")
                             End If
                             Vettore = Space(Len(Vettore))
@@ -378,7 +382,7 @@ Partial Friend Class SnapOK
                             PrintLine(2, "")
                             PrintLine(2, SRiga & Vettore & TextLine)
                             Vettore = Mid(Vettore, 1, Len(Vettore) - 5) & Space(6)
-                        ElseIf LCase(Mid(TextLine, 1, 4)) = "loop" Or LCase(Mid(TextLine, 1, 5)) = "whend" Then
+                        ElseIf LCase(Mid(TextLine, 1, 4)) = "loop" Or LCase(Mid(TextLine, 1, 4)) = "wend" Then
                             If Len(Vettore) >= 6 Then
                                 Vettore = Mid(Vettore, 1, Len(Vettore) - 6) & Space(5)
                             Else
@@ -387,7 +391,7 @@ Partial Friend Class SnapOK
                             PrintLine(2, SRiga & Vettore & TextLine)
                             PrintLine(2, "")
                             If Len(Vettore) >= 6 Then
-                                Vettore = Mid(Vettore, 1, Len(Vettore) - 6)
+                                Vettore = Mid(Vettore, 1, Len(Vettore) - 5)
                             End If
                             If Len(Vettore) < 6 Then Vettore = Vettore & Space(6 - Len(Vettore))
                         ElseIf LCase(Mid(TextLine, 1, 7)) = "exit do" Then

@@ -136,6 +136,19 @@ ERR1:
 		ErroreVal = bVal
 	End Function
 	
+	''' <summary>
+	''' True for a single-line If, whose statement follows its Then on the same line, e.g.
+	''' "If a > 0 Then b = 1". A block If has nothing after its Then but a comment or the "%>" that
+	''' closes an ASP script block; a line with no Then counts as a block If.
+	''' </summary>
+	Private Function IfSuUnaRiga(ByVal Riga As String) As Boolean
+		Dim Dopo As Integer
+		Dim Resto As String
+		Dopo = InStr(1, Riga & " ", " then ", CompareMethod.Text)
+		Resto = LTrim(Mid(Riga & " ", Dopo + 6))
+		IfSuUnaRiga = Dopo > 0 And Len(Resto) > 0 And Mid(Resto, 1, 1) <> "'" And Mid(Resto, 1, 2) <> "%>"
+	End Function
+	
 	Private Sub Frame1_Click()
 		MnuHelp.Text = "Help"
 		Timer1.Enabled = False

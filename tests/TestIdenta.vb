@@ -57,6 +57,8 @@ Public Class TestIdenta
     <Fact>
     Public Sub Identa_RientraInAppoggioPoiLogNumeratiLettiInNotepad()
         Dim A = Sito()
+        ' A single-line If, a While...Wend, nested Ifs, rs.MoveNext and an ElseIf.
+        File.WriteAllLines(Path.Combine(A, "e.asp"), {"<%", "option explicit", "Sub Prova(a)", "If a > 0 Then Response.Write ""si""", "While a < 3", "a = a + 1", "Wend", "If a > 1 Then", "If a > 2 Then", "rs.MoveNext", "ElseIf a = 2 Then", "Response.Write ""due""", "End If", "End If", "End Sub", "%>"})
         Dim F = Apri(A)
         Using D As New Dialoghi()
             F.mnuRiordina_Click(F.mnuRiordina, EventArgs.Empty)
@@ -76,6 +78,13 @@ Public Class TestIdenta
         Assert.False(File.Exists(Path.Combine(Appoggio, "c.txt")))
         Assert.True(Visto(Path.GetFileName(A) & ".Appoggio.a.log"))
         Assert.True(Visto(Path.GetFileName(A) & ".Appoggio.b.log"))
+        Assert.True(Visto(Path.GetFileName(A) & ".Appoggio.e.log"))
+        Assert.Equal({3, 3, 6, 6, 9, 9, 6, 9, 12, 12, 12, 12, 9, 6, 3, 3}, File.ReadAllLines(Path.Combine(Appoggio, "e.asp")).Select(Function(R) R.Length - R.TrimStart().Length))
+        ' The log closes the While's rail at Wend and opens none at the single-line If, so no
+        ' missing-closer warning comes before End Sub.
+        Log = File.ReadAllLines(Path.Combine(Appoggio, "e.log"))
+        Assert.Equal({"000004        If a > 0 Then Response.Write ""si""", "000007        " & Chr(200) & Chr(205) & ">Wend"}, {Log(6), Log(9)})
+        Assert.DoesNotContain(Log, Function(R) R.Contains("######"))
     End Sub
 
     <Fact>
