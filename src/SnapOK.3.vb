@@ -255,6 +255,7 @@ Inizio:
 	End Sub
 	
 	Public Sub MnuLettura_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuLettura.Click
+		Dim Registro As String
 Inizio: 
 		Destinazione = ""
 		MsgBox("Per visualizzare l'Identazione in maniera ottimizzata" & Chr(13) & "Selezionare il carattere TERMINAL - Normale", MsgBoxStyle.Information, "Lettura Ottimizzata")
@@ -271,9 +272,12 @@ Inizio:
 					' Regenerates only when the source file still exists in the project folder;
 					' otherwise this item is skipped.
 					If Dir(Dir1.Path & "\" & GetItemString(File1, I)) <> "" Then
+						Registro = Destinazione
 						mnusnap_Click(mnusnap, New System.EventArgs())
 						' Restarts the whole scan after regenerating, which shows the message
-						' again and reopens every selected log found on the way.
+						' again and reopens every selected log found on the way. When mnusnap
+						' could not write the log (it has shown why), the reading stops here.
+						If Dir(Registro) = "" Then Exit Sub
 						GoTo Inizio
 					End If
 				End If

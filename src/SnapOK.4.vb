@@ -343,16 +343,16 @@ Partial Friend Class SnapOK
 		Exit Sub
 ErrHandler: 
 		' Error 55 closes both channels and continues after the failing statement. Any error other
-		' than 55 or 76 closes both channels and leaves the Sub, skipping the label and progress
-		' bar reset.
+		' than 55 or 76 closes both channels, clears the label and progress bars, shows the error
+		' and leaves the Sub.
 		If Err.Number = 55 Then 
 			FileClose(1)
 			FileClose(2)
 			Resume Next
-		ElseIf Err.Number = 76 Then 
+		ElseIf Err.Number = 76 And InStr(1, Destinazione, Dir1.Path & "\Appoggio\", CompareMethod.Text) <> 1 Then 
             ' This scans back to the last backslash so only the file name is kept under
             ' Dir1.Path\Appoggio. The Resume below then retries the same statement with the new
-            ' path.
+            ' path. A path already there is not retried, as the folder is missing itself.
             For B = Len(Destinazione) To 1 Step - 1
                 If Mid(Destinazione, B, 1) = "\" Then
                     Destinazione = Dir1.Path & "\Appoggio\" & Mid(Destinazione, B + 1, Len(Destinazione))
@@ -363,5 +363,9 @@ ErrHandler:
 		End If
 		FileClose(1)
 		FileClose(2)
+		Label2.Text = ""
+		Me.Progress.Visible = False
+		ProgressBar1.Visible = False
+		MsgBox(Err.Number & " " & Err.Description, MsgBoxStyle.Critical, "Errore")
 	End Sub
 End Class

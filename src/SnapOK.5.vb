@@ -6,7 +6,8 @@ Partial Friend Class SnapOK
 #End Region 
 	
 	Sub mnuRiordina_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuRiordina.Click
-		' Any error jumps to Fine, which skips the remaining files and the completion message.
+		' Any error jumps to Fine, which skips the remaining files and the completion message,
+		' closes the files and shows the error.
 		On Error GoTo Fine
 		Dim BaseDati As ADODB.Connection
 		BaseDati = New ADODB.Connection
@@ -122,9 +123,14 @@ Partial Friend Class SnapOK
 				
 			End If
 		Next 
+		Db2.Close()
+		BaseDati.Close()
 		mnuSeleziona_Click(mnuSeleziona, New System.EventArgs())
 		MsgBox("Lavoro Terminato", MsgBoxStyle.Information, "OK!")
+		Exit Sub
 Fine: 
-		
+		FileClose(1)
+		FileClose(2)
+		MsgBox(Err.Number & " " & Err.Description, MsgBoxStyle.Critical, "Errore")
 	End Sub
 End Class

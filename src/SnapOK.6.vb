@@ -511,10 +511,11 @@ Errore:
             FileClose(1)
             FileClose(2)
             Resume Next
-        ElseIf Err.Number = 76 Then
+        ElseIf Err.Number = 76 And InStr(1, Destinazione, Dir1.Path & "\Appoggio\", CompareMethod.Text) <> 1 Then
             ' Error 76 (path not found): the name after the last backslash is kept and moved under
             ' Dir1.Path\Appoggio, then Resume runs the failing statement again. For example,
-            ' MiaDir\form1.txt becomes Dir1.Path\Appoggio\form1.txt.
+            ' MiaDir\form1.txt becomes Dir1.Path\Appoggio\form1.txt. A path already there is not
+            ' retried, as the folder is missing itself.
             For B = Len(Destinazione) To 1 Step -1
                 If Mid(Destinazione, B, 1) = "\" Then
                     Destinazione = Dir1.Path & "\Appoggio\" & Mid(Destinazione, B + 1, Len(Destinazione))
@@ -524,10 +525,14 @@ Errore:
             Resume
         End If
 
-        ' Any other error closes both file numbers and leaves the sub, so files after the failing
-        ' one are not processed.
+        ' Any other error closes both file numbers, hides the progress bars, shows the error and
+        ' leaves the sub, so files after the failing one are not processed.
         FileClose(1)
         FileClose(2)
+        Label2.Text = ""
+        ProgressBar1.Visible = False
+        Progress.Visible = False
+        MsgBox(Err.Number & " " & Err.Description, MsgBoxStyle.Critical, "Errore")
 
     End Sub
 End Class

@@ -85,6 +85,32 @@ Public Class TestIdenta
         Log = File.ReadAllLines(Path.Combine(Appoggio, "e.log"))
         Assert.Equal({"000004        If a > 0 Then Response.Write ""si""", "000007        " & Chr(200) & Chr(205) & ">Wend"}, {Log(6), Log(9)})
         Assert.DoesNotContain(Log, Function(R) R.Contains("######"))
+
+        ' A file named Appoggio where the work folder goes: each step shows its error and
+        ' leaves no file open, so the steps run again once it is gone.
+        A = Sito()
+        File.WriteAllText(Path.Combine(A, "Appoggio"), "")
+        F = Apri(A)
+        Using D As New Dialoghi()
+            ' a.asp fails and b.htm stays selected for the log and the reading.
+            F.mnuRiordina_Click(F.mnuRiordina, EventArgs.Empty)
+            F.mnusnap_Click(F.mnusnap, EventArgs.Empty)
+            F.MnuLettura_Click(F.mnuLettura, EventArgs.Empty)
+            Assert.Equal(4, D.Messaggi.Count)
+            Assert.Equal("Per visualizzare l'Identazione in maniera ottimizzata" & Chr(13) & "Selezionare il carattere TERMINAL - Normale", D.Messaggi(2))
+            Assert.All({D.Messaggi(0), D.Messaggi(1), D.Messaggi(3)}, Sub(M) Assert.StartsWith("76 ", M))
+            Assert.False(F.ProgressBar1.Visible)
+            File.Delete(Path.Combine(A, "Appoggio"))
+            D.Messaggi.Clear()
+            F.Dir1.Path = A
+            F.mnuRiordina_Click(F.mnuRiordina, EventArgs.Empty)
+            F.mnuSeleziona_Click(F.mnuSeleziona, EventArgs.Empty)
+            F.mnusnap_Click(F.mnusnap, EventArgs.Empty)
+            Assert.Equal({"Lavoro Terminato"}, D.Messaggi)
+        End Using
+        F.Close()
+        Assert.True(File.Exists(Path.Combine(A, "Appoggio", "a.asp")))
+        Assert.True(File.Exists(Path.Combine(A, "Appoggio", "b.log")))
     End Sub
 
     <Fact>
