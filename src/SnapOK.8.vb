@@ -28,8 +28,10 @@ Partial Friend Class SnapOK
 		Dim OledbDB As Object
 		Dim ConLink As Object
 		Dim X As Object
+		On Error GoTo ExitErrorSub
 		' First pass: count the selected files. The work folder is created only when at least one
-		' file is selected, and the count is shown as the total in Label2.
+		' file is selected, and the count is shown as the total in Label2; with none selected
+		' nothing is written.
 		For I = 0 To File1.Items.Count - 1
 			If File1.GetSelected(CInt(I)) Then
 				ContaRiga = ContaRiga + 1
@@ -46,6 +48,9 @@ Partial Friend Class SnapOK
 				FileClose(7)
 			End If
 			Indice = Dir1.Path & "\Appoggio"
+		Else
+			MsgBox("Devi prima selezionare il progetto", MsgBoxStyle.Critical, "Nessun progetto selezionato")
+			Exit Sub
 		End If
 		For I = 0 To File1.Items.Count - 1
 			If File1.GetSelected(CInt(I)) Then
@@ -136,9 +141,9 @@ Partial Friend Class SnapOK
 					PrintLine(2, "  <B><FONT FACE=" & Chr(34) & "Arial" & Chr(34) & " SIZE=2><P>Grandezza form</B></FONT></TD>")
 					PrintLine(2, "  </TR>")
 					Stringa = FileDateTime(Dir1.Path & "\" & VB6.GetItemString(File1, CInt(I)))
-					G = InStr(1, CStr(Stringa), " ", CompareMethod.Binary)
+					G = InStr(1, CStr(Stringa) & " ", " ", CompareMethod.Binary)
 					' Only the text before the first space of the timestamp string is kept, the
-					' date part.
+					' date part; a midnight timestamp has no time part and is kept whole.
 					Mdata = Mid(CStr(Stringa), 1, CInt(G - 1))
 					MySize = FileLen(Dir1.Path & "\" & VB6.GetItemString(File1, CInt(I)))
 					PrintLine(2, "  <TR><TD WIDTH=" & Chr(34) & "33%" & Chr(34) & " VALIGN=" & Chr(34) & "TOP" & Chr(34) & ">")
@@ -400,5 +405,8 @@ ExitErrorSub:
 		End If
 		FileClose(1)
 		FileClose(2)
+		Label2.Text = ""
+		Progress.Visible = False
+		MsgBox(Err.Number & " " & Err.Description, MsgBoxStyle.Critical, "Errore")
 	End Sub
 End Class

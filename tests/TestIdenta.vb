@@ -131,6 +131,30 @@ Public Class TestIdenta
         Assert.Contains(">b.htm<br>", Indice)
         Assert.Contains("&nbsp;a.asp", File.ReadAllText(Path.Combine(Appoggio, "a.Html")))
         Assert.True(Visto(Path.GetFileName(A) & ".Appoggio.Indice.Html"))
+
+        ' With no file selected nothing is written, and the user is told.
+        A = Sito()
+        F = Apri(A)
+        F.mnuSeleziona_Click(F.mnuSeleziona, EventArgs.Empty)
+        Using D As New Dialoghi()
+            F.MnuHTML_Click(F.mnuHTML, EventArgs.Empty)
+            Assert.Equal({"Devi prima selezionare il progetto"}, D.Messaggi)
+        End Using
+        Assert.False(Directory.Exists(Path.Combine(A, "Appoggio")))
+        ' A file named Appoggio where the pages go: the error is shown and no file stays open,
+        ' so the pages are written once it is gone.
+        File.WriteAllText(Path.Combine(A, "Appoggio"), "")
+        F.mnuSeleziona_Click(F.mnuSeleziona, EventArgs.Empty)
+        Using D As New Dialoghi(DialogResult.OK, DialogResult.No)
+            F.MnuHTML_Click(F.mnuHTML, EventArgs.Empty)
+            Assert.Single(D.Messaggi)
+            Assert.StartsWith("76 ", D.Messaggi(0))
+            File.Delete(Path.Combine(A, "Appoggio"))
+            F.MnuHTML_Click(F.mnuHTML, EventArgs.Empty)
+            Assert.Equal("Documentazione HTML riuscita." & Chr(13) & "Vuoi visualizzare l'indice?", D.Messaggi(1))
+        End Using
+        F.Close()
+        Assert.True(File.Exists(Path.Combine(A, "Appoggio", "a.Html")))
     End Sub
 
     <Fact>
