@@ -216,7 +216,9 @@ ERR1:
 			FileClose(1)
 		End If
 		' The drive must be set before the folder. Changing Drive1 moves Dir1 to the drive root,
-		' which the saved folder then overrides.
+		' which the saved folder then overrides. A saved drive or folder that is no longer there
+		' is passed over, and the lists stay where they are.
+		On Error Resume Next
 		If Len(Drive) > 0 Then Drive1.Drive = Drive
 		If Len(Cartella) > 0 Then Dir1.Path = Cartella
 	End Sub

@@ -205,8 +205,9 @@ Partial Friend Class SnapOK
             Text1.Text = ""
             ' Header text is every line up to the first one that is exactly "OK" or "KO". Blank
             ' lines are dropped, and that ending line is the project-selection flag. A header line
-            ' reading just "OK" or "KO" would end the text early.
-            Do
+            ' reading just "OK" or "KO" would end the text early, and a file that ends before the
+            ' flag ends it there.
+            Do Until fDoc.AtEndOfStream
                 Stringa = fDoc.ReadLine
                 If Stringa <> "OK" And Stringa <> "KO" Then
                     If Len(Trim(Stringa)) > 0 Then
@@ -281,6 +282,9 @@ Partial Friend Class SnapOK
         ' Questa procedura scrive sul file Default.ini
 
         On Error Resume Next
+        ' While LeggiDefault is still reading the file (fDoc open), the boxes it ticks must not
+        ' rewrite it with what is not read yet.
+        If Not fDoc Is Nothing Then Exit Sub
         ' Closes number 1 first in case it is still open, so FileOpen does not fail on it.
         FileClose(1)
         ' Line order must match LeggiDefault: comments flag, header flag, header text, project

@@ -52,6 +52,19 @@ Public Class TestIdenta
             Assert.Equal(B, G.Dir1.Path)
             Assert.Equal({"d.asp"}, G.File1.Items.Cast(Of String).ToArray())
         End Using
+        ' A saved folder since deleted, or a saved drive no longer there, is passed over.
+        Dim C = NuovaCartella()
+        Directory.Delete(C)
+        File.WriteAllText(Path.Combine(Programma, "dir1.ini"), C)
+        File.WriteAllText(Path.Combine(Programma, "drive1.ini"), "E:")
+        Try
+            Using G As New ExportASP.SnapOK
+                G.Show()
+                Assert.NotEqual(C, G.Dir1.Path)
+            End Using
+        Finally
+            File.Delete(Path.Combine(Programma, "drive1.ini"))
+        End Try
     End Sub
 
     <Fact>
@@ -193,6 +206,18 @@ Public Class TestIdenta
         Assert.Equal({False, False, False, False}, {G.TogliCommenti.Checked, G.Check1.Checked, G.Check2.Checked, G.Check3.Checked})
         G.Close()
         Assert.Equal({"KO", "KO", "", "KO", "KO"}, File.ReadAllLines(Ini))
+        ' The boxes ticked while the file is read back do not rewrite it.
+        File.WriteAllLines(Ini, {"OK", "OK", "'* Intestazione", "OK", "KO"})
+        G = Apri(NuovaCartella())
+        Assert.Equal({"OK", "OK", "'* Intestazione", "OK", "KO"}, File.ReadAllLines(Ini))
+        Assert.Equal({True, True, True, False}, {G.TogliCommenti.Checked, G.Check1.Checked, G.Check2.Checked, G.Check3.Checked})
+        G.Close()
+        ' A file cut short within the header text opens with the text it holds.
+        File.WriteAllLines(Ini, {"KO", "OK", "'* Intestazione"})
+        G = Apri(NuovaCartella())
+        Assert.Equal("'* Intestazione", G.Text1.Text.Trim())
+        G.Close()
+        File.Delete(Ini)
     End Sub
 
     <Fact>
