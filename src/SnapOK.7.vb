@@ -238,6 +238,7 @@ ERR1:
 			MnuHelp.Text = "Help"
 			Frame1.SendToBack()
 			Label3.SendToBack()
+			Frame1.Visible = False
 			Timer1.Enabled = False
 		End If
 		

@@ -552,6 +552,7 @@ Partial Friend Class SnapOK
         Me.Frame1.Size = New System.Drawing.Size(775, 501)
         Me.Frame1.TabIndex = 2
         Me.Frame1.TabStop = False
+        Me.Frame1.Visible = False
         '
         'Picture1
         '
