@@ -153,13 +153,13 @@ Partial Friend Class SnapOK
     End Sub
     Private Function Cerca(ByVal MiaDir As String, ByVal Sorgente As String) As String
 
-        For B = Len(Destinazione) To 1 Step -1
-            If Mid(Destinazione, B, 1) = "\" Then
+        For B = Len(Sorgente) To 1 Step -1
+            If Mid(Sorgente, B, 1) = "\" Then
                 Sorgente = Dir1.Path & "\" & "Appoggio\" & Mid(Sorgente, B + 1, Len(Sorgente))
                 Exit For
             End If
         Next B
-
+        Cerca = Sorgente
 
     End Function
 
