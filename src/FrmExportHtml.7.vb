@@ -166,11 +166,11 @@ Partial Friend Class FrmExportHtml
         While Not Rs.EOF
             If Rs.Fields("contatore").Value = False Then
                 If Rs.Fields("Tipo").Value <> "Boolean" Then
-                    PrintLine(1, "                         if len(s" & Rs.Fields("Campo").Value & ") > 0 then ")
-                    PrintLine(1, "                         rs.fields(""" & Rs.Fields("Campo").Value & Chr(34) & ").value =  s" & Rs.Fields("Campo").Value & "  ")
+                    PrintLine(1, "                         if len(s" & Replace(Rs.Fields("Campo").Value, " ", "") & ") > 0 then ")
+                    PrintLine(1, "                         rs.fields(""" & Rs.Fields("Campo").Value & Chr(34) & ").value =  s" & Replace(Rs.Fields("Campo").Value, " ", "") & "  ")
                     PrintLine(1, "                         end if ")
                 Else
-                    PrintLine(1, "                         if len(s" & Rs.Fields("Campo").Value & ") > 0 then    ' nel caso di check / boolean ")
+                    PrintLine(1, "                         if len(s" & Replace(Rs.Fields("Campo").Value, " ", "") & ") > 0 then    ' nel caso di check / boolean ")
                     PrintLine(1, "                         rs.fields(""" & Rs.Fields("Campo").Value & Chr(34) & ").value =  true ")
                     PrintLine(1, "                         end if ")
                 End If
@@ -266,7 +266,7 @@ Partial Friend Class FrmExportHtml
                     PrintLine(1, "                            " & Rs.Fields("campo").Value & "&nbsp; ")
                     PrintLine(1, "                        </td> ")
                     PrintLine(1, "                        <td claSS=""MiniBlu""  width=""50%""> ")
-                    PrintLine(1, "                            <input name=""s" & Rs.Fields("campo").Value & Chr(34) & " type=" & Chr(34) & "checkbox" & Chr(34) & "  value=" & Chr(34) & "1" & Chr(34) & "> ")
+                    PrintLine(1, "                            <input name=""s" & Replace(Rs.Fields("campo").Value, " ", "") & Chr(34) & " type=" & Chr(34) & "checkbox" & Chr(34) & "  value=" & Chr(34) & "1" & Chr(34) & "> ")
                     PrintLine(1, "                        </td> ")
                     PrintLine(1, "                        </tr> ")
                 ElseIf LCase(Rs.Fields("tipo").Value) = "memo" Then
@@ -275,7 +275,7 @@ Partial Friend Class FrmExportHtml
                     PrintLine(1, "                            " & Rs.Fields("campo").Value & "&nbsp; ")
                     PrintLine(1, "                          </td> ")
                     PrintLine(1, "                          <td claSS=""MiniBlu""  width=""50%""> ")
-                    PrintLine(1, "                            <textarea name=" & Chr(34) & "s" & Rs.Fields("campo").Value & Chr(34) & " cols=" & Chr(34) & "150" & Chr(34) & " rows=" & Chr(34) & "20" & Chr(34) & "></textarea> ")
+                    PrintLine(1, "                            <textarea name=" & Chr(34) & "s" & Replace(Rs.Fields("campo").Value, " ", "") & Chr(34) & " cols=" & Chr(34) & "150" & Chr(34) & " rows=" & Chr(34) & "20" & Chr(34) & "></textarea> ")
                     PrintLine(1, "                          </td> ")
                     PrintLine(1, "                        </tr> ")
                 Else
@@ -284,7 +284,7 @@ Partial Friend Class FrmExportHtml
                     PrintLine(1, "                                " & Rs.Fields("campo").Value & "&nbsp; ")
                     PrintLine(1, "                            </td> ")
                     PrintLine(1, "                            <td claSS=""MiniBlu""  width=""50%""> ")
-                    PrintLine(1, "                                <input class=""flat"" type=""text"" value="""" name=""s" & Rs.Fields("campo").Value & Chr(34) & "> ")
+                    PrintLine(1, "                                <input class=""flat"" type=""text"" value="""" name=""s" & Replace(Rs.Fields("campo").Value, " ", "") & Chr(34) & "> ")
                     PrintLine(1, "                            </td> ")
                     PrintLine(1, "                        </tr> ")
                 End If
@@ -313,11 +313,11 @@ Partial Friend Class FrmExportHtml
         PrintLine(1, "                                //or = || ")
         PrintLine(1, "                                var k = window.confirm('sei sicuro di modificare i valori in base dati'); ")
         PrintLine(1, "                                if (k) { ")
-        PrintLine(1, "                                    if (myForm.s.value=="""")  { ")
+        PrintLine(1, "                                    //if (myForm.s.value=="""")  { ")
         PrintLine(1, "                                       // alert(""il campo  deve essere valorizzati""); ")
         PrintLine(1, "                                        //myForm.s.focus(); ")
         PrintLine(1, "                                        //document.pageForm.s.focus();   ")
-        PrintLine(1, "                                        } ")
+        PrintLine(1, "                                        //} ")
         PrintLine(1, "                                            myForm.submit();             ")
         PrintLine(1, "                                } ")
         PrintLine(1, "                            } ")
@@ -334,7 +334,7 @@ Partial Friend Class FrmExportHtml
         PrintLine(1, "                                <div align=""center""> ")
         PrintLine(1, "                                    <p> ")
         PrintLine(1, " <!--                                       <input type=""submit"" value=""Inserisci submit"">     -->                     ")
-        PrintLine(1, "                                        <input  name=""submit"" type=""submit"" value=""Inserisci submit"" onclick=""javaScript:sSottometti(this.form,'insert');"">  ")
+        PrintLine(1, "                                        <input  name=""Inserisci"" type=""button"" value=""Inserisci submit"" onclick=""javaScript:sSottometti(this.form,'insert');"">  ")
         PrintLine(1, " <!--                                        <input class=""mioBottone"" type=""button"" value=""inserisci"" name=""button1"" onclick=""javaScript:sSottometti(this.form,'insert');"">")
         PrintLine(1, "&nbsp;&nbsp;&nbsp;   -->")
         PrintLine(1, "                                    </p> ")
@@ -361,6 +361,6 @@ ERR_INSASP:
 
         Err.Clear()
 
-        Resume Next
+        FileClose(1)
     End Sub
 End Class

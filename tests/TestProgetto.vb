@@ -132,22 +132,37 @@ Public Class TestProgetto
         Dim Db = NuovoDatabase()
         Using Cn As New SqliteConnection("Data Source=" & Db)
             Cn.Open()
-            Using Cmd As New SqliteCommand("CREATE TABLE Voci (Testo TEXT(20), Valore LONG)", Cn)
+            Using Cmd As New SqliteCommand("CREATE TABLE Voci (Testo TEXT(20), Valore LONG); CREATE TABLE Articoli (Codice TEXT(10) PRIMARY KEY, [Nome Articolo] TEXT(50))", Cn)
                 Cmd.ExecuteNonQuery()
             End Using
         End Using
         Dim Frm = Avvia(Db)
-        Ricerca("Nome", "Cliente", "Valore")
+        Ricerca("Nome", "Cliente", "Valore", "Nato", "Nome Articolo")
         Dim Uscita = NuovaCartella()
         File.WriteAllText(Ini, Uscita & vbCrLf)
-        Using New Dialoghi(DialogResult.Yes)
-            Frm.ScriviTutto_Click(Frm.ScriviTutto, EventArgs.Empty)
-        End Using
-        ' counter key Id, plain key Numero, no key at all in Voci
+        ' with a login set, as MyLogin sets it
+        Dim Utente = ExportASP.ModNetServer.CampoNomeUser, Parola = ExportASP.ModNetServer.CampoNomePassword
+        ExportASP.ModNetServer.CampoNomeUser = "Nome" : ExportASP.ModNetServer.CampoNomePassword = "Note"
+        Try
+            Using New Dialoghi(DialogResult.Yes)
+                Frm.ScriviTutto_Click(Frm.ScriviTutto, EventArgs.Empty)
+            End Using
+        Finally
+            ExportASP.ModNetServer.CampoNomeUser = Utente : ExportASP.ModNetServer.CampoNomePassword = Parola
+        End Try
+        ' counter key Id, plain key Numero, no key at all in Voci, a text key Codice in Articoli
         Assert.Contains("Find ""Id = """, Pagina(Uscita, "ClientiMod.Asp"))
         Assert.Contains("Find ""Numero = """, Pagina(Uscita, "OrdiniMod.Asp"))
         Assert.Contains("sIdModifica=<%=Server.URLEncode(Rs(""Id"")", Pagina(Uscita, "ClientiLst.Asp"))
         Assert.Contains("inserisci al posto del testo ID", Pagina(Uscita, "VociLst.Asp"))
+        ' a field name with a space: one variable, one form field, both without the space
+        Dim Ins = Pagina(Uscita, "ArticoliIns.Asp")
+        Assert.Contains("if len(sNomeArticolo) > 0 then", Ins)
+        Assert.Contains("name=""sNomeArticolo""", Ins)
+        Assert.DoesNotContain("sNome Articolo", Ins)
+        ' only a confirmed insert submits the form
+        Assert.Contains("type=""button"" value=""Inserisci submit""", Ins)
+        Assert.DoesNotContain("name=""submit""", Ins)
         Assert.DoesNotContain("Dim sId", Pagina(Uscita, "ClientiIns.Asp"))
         Assert.Contains("Dim sNumero", Pagina(Uscita, "OrdiniIns.Asp"))
         ' the search page offers the table's own search, key and index fields only
