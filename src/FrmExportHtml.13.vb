@@ -32,11 +32,21 @@ Partial Friend Class FrmExportHtml
         PrintLine(1, "Set Conn = Server.CreateObject(""ADODB.Connection"")")
         PrintLine(1, "Set rs = Server.CreateObject(""ADODB.Recordset"") ")
         PrintLine(1, "Conn.open(Session(""StringaConnessione""))")
+        'Seleziona e scrive il campo Primary Key
+        Dim Campo As String
+        Dim RsDelete As New ADODB.Recordset
+        RsDelete.Open("SELECT Campi.Campo, Campi.PrimaryKey, Campi.Index FROM Tabelle INNER JOIN Campi ON Tabelle.id = Campi.IdTabella WHERE (Tabelle.NomeTabella=""" & Replace(Combo1.Text, """", """""") & """ and Campi.PrimaryKey =True ) OR (Tabelle.NomeTabella=""" & Replace(Combo1.Text, """", """""") & """  AND Campi.Index)=True ORDER BY Campi.PrimaryKey  ", DBStruttura, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
+        Campo = "ID"
+        If RsDelete.RecordCount > 0 Then Campo = RsDelete.Fields("Campo").Value
 
         PrintLine(1, "   if sTypeOperation <> """" and sTypeOperation = ""delete"" then ")
         PrintLine(1, "     if sIdDelete <> """" then")
-        PrintLine(1, "         sql=""delete * from " & UCase(Combo1.Text) & " where id="" & CLng(sIdDelete)")
-        PrintLine(1, "         Conn.Execute(sql)")
+        If Len(Trim(CampoNomeUser)) > 0 And Len(Trim(CampoNomePassword)) > 0 Then PrintLine(1, "         Identifica")
+        PrintLine(1, "         sql=""delete * from " & UCase(Combo1.Text) & " where [" & Campo & "] = ?""")
+        PrintLine(1, "         Set CmdDelete = Server.CreateObject(""ADODB.Command"")")
+        PrintLine(1, "         Set CmdDelete.ActiveConnection = Conn")
+        PrintLine(1, "         CmdDelete.CommandText = sql")
+        PrintLine(1, "         CmdDelete.Execute , Array(sIdDelete)")
         PrintLine(1, "         response.write(""<script>alert('Cancellazione effettuata\ncon successo!!')</script>"")")
         PrintLine(1, "         sql=""""")
         PrintLine(1, "     end if")
@@ -126,7 +136,7 @@ Partial Friend Class FrmExportHtml
         If Len(Trim(CampoNomeUser)) > 0 And Len(Trim(CampoNomePassword)) > 0 Then
             PrintLine(1, "<%")
             PrintLine(1, " Function Identifica()")
-            PrintLine(1, " If Session(""Identificato"") = ""False"" then")
+            PrintLine(1, " If Session(""Identificato"") = ""False"" or Session(""Identificato"") = """" then")
             PrintLine(1, " Session(""FormChiama"") = """ & UCase(Combo1.Text) & "Lst.Asp""")
             PrintLine(1, "     response.redirect(""Login.html"")")
             PrintLine(1, " else")
@@ -202,6 +212,7 @@ Partial Friend Class FrmExportHtml
         PrintLine(1, "'                        Inserimento row Tabella")
         PrintLine(1, "'******************************************************************")
         PrintLine(1, "                         For i=1 to rs.PageSize ")
+        PrintLine(1, "                         If rs.EOF Then Exit For")
         PrintLine(1, "                         If Conta = 0 then")
         PrintLine(1, "                           Conta = 1 %>")
         PrintLine(1, "                             <tr bgcolor=""#FFFFFF"">")
@@ -209,12 +220,6 @@ Partial Friend Class FrmExportHtml
         PrintLine(1, "                           Conta = 0 %>")
         PrintLine(1, "                             <tr bgcolor=""" & ColoreAlternativo & """>")
         PrintLine(1, "                           <% End If %>")
-        'Seleziona e scrive il campo Primary Key
-        Dim Campo As String
-        Dim RsDelete As New ADODB.Recordset
-        RsDelete.Open("SELECT Campi.Campo, Campi.PrimaryKey, Campi.Index FROM Tabelle INNER JOIN Campi ON Tabelle.id = Campi.IdTabella WHERE (Tabelle.NomeTabella=""" & Replace(Combo1.Text, """", """""") & """ and Campi.PrimaryKey =True ) OR (Tabelle.NomeTabella=""" & Replace(Combo1.Text, """", """""") & """  AND Campi.Index)=True ORDER BY Campi.PrimaryKey  ", DBStruttura, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
-        Campo = ""
-        If RsDelete.RecordCount > 0 Then Campo = RsDelete.Fields("Campo").Value
         For I = 0 To List2.Items.Count - 1
             PrintLine(1, "                                 <td align=""center""><span class=""Stile4"">&nbsp;<%=Server.HTMLEncode(rs(""" & VB6.GetItemString(List2, I) & """) & """")%></span></td>")
         Next

@@ -155,6 +155,13 @@ Public Class TestProgetto
         Assert.Contains("Find ""Numero = """, Pagina(Uscita, "OrdiniMod.Asp"))
         Assert.Contains("sIdModifica=<%=Server.URLEncode(Rs(""Id"")", Pagina(Uscita, "ClientiLst.Asp"))
         Assert.Contains("inserisci al posto del testo ID", Pagina(Uscita, "VociLst.Asp"))
+        ' the delete takes the key the links send, as a parameter, after the login check
+        Dim Lst = Pagina(Uscita, "ArticoliLst.Asp")
+        Assert.Contains("sql=""delete * from ARTICOLI where [Codice] = ?""", Lst)
+        Assert.Contains("CmdDelete.Execute , Array(sIdDelete)", Lst)
+        Assert.InRange(Lst.IndexOf("Identifica"), 0, Lst.IndexOf("delete * from"))
+        Assert.Contains("If Session(""Identificato"") = ""False"" or Session(""Identificato"") = """" then", Lst)
+        Assert.Contains("where [Id] = ?", Pagina(Uscita, "ClientiLst.Asp"))
         ' a field name with a space: one variable, one form field, both without the space
         Dim Ins = Pagina(Uscita, "ArticoliIns.Asp")
         Assert.Contains("if len(sNomeArticolo) > 0 then", Ins)
