@@ -31,6 +31,10 @@ Partial Friend Class FrmExportHtml
         PrintLine(1, "       Conn.open(Session(""StringaConnessione""))  ")
         PrintLine(1, "       Set rs = Server.CreateObject(""ADODB.Recordset"")   ")
         PrintLine(1, "       dim Stringa  ")
+        PrintLine(1, "       dim Operazione, Valore, CmdRicerca  ")
+        PrintLine(1, "       Operazione = request.QueryString(""" & "Operazione" & """)  ")
+        PrintLine(1, "       if Operazione <> "">"" and Operazione <> ""<"" and Operazione <> ""<>"" and Operazione <> ""Like"" then Operazione = ""=""  ")
+        PrintLine(1, "       Valore = request.QueryString(""" & "MyValore" & """)  ")
         PrintLine(1, "   '******************************************************************************************** ")
 
         ' Apre il database principale
@@ -59,14 +63,14 @@ Partial Friend Class FrmExportHtml
                 PrintLine(1, "    '    ******** il campo e' " & RsDBStruttura.Fields("Tipo").Value)
 
                 If LCase(RsDBStruttura.Fields("Tipo").Value) = "testo" Then
-                    PrintLine(1, "        stringa = ""Select * from " & Combo1.Text & " where "" & request.QueryString(""" & "Campo" & """) & "" "" & request.QueryString(""" & "Operazione" & """) & chr(34) & request.QueryString(""" & "MyValore" & """) & chr(34)")
+                    PrintLine(1, "        stringa = ""Select * from " & Combo1.Text & " where [" & RsDBStruttura.Fields("Campo").Value & "] "" & Operazione & "" ?""")
                     PrintLine(1, "        sql =   request.QueryString(""" & "Campo" & """) & "" "" & request.QueryString(""" & "Operazione" & """) & chr(34) & request.QueryString(""" & "MyValore" & """) & chr(34)")
                 Else
                     If LCase(RsDBStruttura.Fields("Tipo").Value) = "date" Then
-                        PrintLine(1, "        stringa = ""Select * from " & Combo1.Text & " where "" & request.QueryString(""" & "Campo" & """) & "" "" & request.QueryString(""" & "Operazione" & """)    & Chr(35)   &  request.QueryString(""" & "MyValore" & """) & #")
-                        PrintLine(1, "        sql =   request.QueryString(""" & "Campo" & """) & "" "" & request.QueryString(""" & "Operazione" & """)    & Chr(35)   &  request.QueryString(""" & "MyValore" & """) & #")
+                        PrintLine(1, "        stringa = ""Select * from " & Combo1.Text & " where [" & RsDBStruttura.Fields("Campo").Value & "] "" & Operazione & "" ?""")
+                        PrintLine(1, "        sql =   request.QueryString(""" & "Campo" & """) & "" "" & request.QueryString(""" & "Operazione" & """)    & Chr(35)   &  request.QueryString(""" & "MyValore" & """) & Chr(35)")
                     Else
-                        PrintLine(1, "        stringa = ""Select * from " & Combo1.Text & " where "" & request.QueryString(""" & "Campo" & """) & "" "" & request.QueryString(""" & "Operazione" & """) & request.QueryString(""" & "MyValore" & """)")
+                        PrintLine(1, "        stringa = ""Select * from " & Combo1.Text & " where [" & RsDBStruttura.Fields("Campo").Value & "] "" & Operazione & "" ?""")
                         PrintLine(1, "        sql =   request.QueryString(""" & "Campo" & """) & "" "" & request.QueryString(""" & "Operazione" & """) & request.QueryString(""" & "MyValore" & """)")
                     End If
                 End If
@@ -80,8 +84,8 @@ Partial Friend Class FrmExportHtml
         PrintLine(1, "        end if  ")
         PrintLine(1, "  ")
         PrintLine(1, "           if request.QueryString(""" & "Operazione" & """) = ""Like"" then  ")
-        PrintLine(1, "           stringa = stringa & ""%""  ")
-        PrintLine(1, "           sql = sql & ""%""  ")
+        PrintLine(1, "           Valore = Valore & ""%""  ")
+        PrintLine(1, "           sql = Left(sql, Len(sql) - 1) & ""%"" & Right(sql, 1)  ")
         PrintLine(1, "           end if  ")
         PrintLine(1, "  ")
         PrintLine(1, "        'RESPONSE.Write(""Stringa 1 parte "" & STRINGA & ""<BR>"")  ")
@@ -94,7 +98,11 @@ Partial Friend Class FrmExportHtml
         PrintLine(1, "          stringa = ""Select * from " & Combo1.Text & """ ")
         PrintLine(1, "       end if ")
         PrintLine(1, "   Set rs = Server.CreateObject(""ADODB.Recordset"")   ")
-        PrintLine(1, "       rs.open Stringa, Conn,3,3  ")
+        PrintLine(1, "   Set CmdRicerca = Server.CreateObject(""ADODB.Command"")  ")
+        PrintLine(1, "   Set CmdRicerca.ActiveConnection = Conn  ")
+        PrintLine(1, "   CmdRicerca.CommandText = Stringa  ")
+        PrintLine(1, "   if InStr(Stringa, ""?"") > 0 then CmdRicerca.Parameters.Append CmdRicerca.CreateParameter("""", 200, 1, Len(Valore) + 1, Valore)  ")
+        PrintLine(1, "       rs.open CmdRicerca, , 3, 3  ")
         PrintLine(1, "       IF ERR.NUMBER > 0 or rs.eof then  ")
         PrintLine(1, "                    response.write(Err.description & ""<br>"")  ")
         PrintLine(1, "                    response.write(""Record Non Trovato"" & ""<br>"")  ")

@@ -170,6 +170,14 @@ Public Class TestProgetto
         ' only a confirmed insert submits the form
         Assert.Contains("type=""button"" value=""Inserisci submit""", Ins)
         Assert.DoesNotContain("name=""submit""", Ins)
+        ' the search runs with the value as a parameter, a date too; Like's % goes into the value
+        Dim Ric = Pagina(Uscita, "ClientiRic.Asp")
+        Assert.Contains("stringa = ""Select * from Clienti where [Nato] "" & Operazione & "" ?""", Ric)
+        Assert.Contains("request.QueryString(""MyValore"") & Chr(35)" & vbCrLf, Ric)
+        Assert.Contains("Valore = Valore & ""%""", Ric)
+        Assert.Contains("CmdRicerca.CreateParameter("""", 200, 1, Len(Valore) + 1, Valore)", Ric)
+        Assert.Contains("stringa = ""Select * from Clienti where [Nome] "" & Operazione & "" ?""", Ric)
+        Assert.Contains("and Operazione <> ""Like"" then Operazione = ""=""", Ric)
         Assert.DoesNotContain("Dim sId", Pagina(Uscita, "ClientiIns.Asp"))
         Assert.Contains("Dim sNumero", Pagina(Uscita, "OrdiniIns.Asp"))
         ' the search page offers the table's own search, key and index fields only
