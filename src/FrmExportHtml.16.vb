@@ -4,6 +4,7 @@ Partial Friend Class FrmExportHtml
 #Region "Creazione file MOD.ASP"
     Public Sub Scrive_MOD_ASP()
         FileOpen(1, FileName + "\" + Combo1.Text & "Mod.Asp", OpenMode.Output)
+        Try
 
         Dim Indice As Integer
         
@@ -36,7 +37,7 @@ Partial Friend Class FrmExportHtml
 
         Dim Rs_Campo As New ADODB.Recordset
         Rs_Campo = New ADODB.Recordset
-        Stringa = "SELECT Campi.Campo, Campi.Contatore, Campi.PrimaryKey, Campi.Index, Campi.ricerca FROM Tabelle INNER JOIN Campi ON Tabelle.id = Campi.IdTabella WHERE (((Tabelle.NomeTabella)=""" & Replace(Combo1.Text, """", """""") & """)) ORDER BY Campi.PrimaryKey;"
+        Stringa = "SELECT Campi.Campo, Campi.Tipo, Campi.Contatore, Campi.PrimaryKey, Campi.Index, Campi.ricerca FROM Tabelle INNER JOIN Campi ON Tabelle.id = Campi.IdTabella WHERE (((Tabelle.NomeTabella)=""" & Replace(Combo1.Text, """", """""") & """)) ORDER BY Campi.PrimaryKey;"
         Rs_Campo.Open(Stringa, DBStruttura, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
 
 
@@ -104,18 +105,20 @@ Partial Friend Class FrmExportHtml
         
         '  ricerca il nome del campo primary key 
         Dim StrCampoPk As String
+        Dim Apice As String = ""
         Rs_Campo.MoveFirst()
-        StrCampoPk = ""
+        StrCampoPk = "ID"
         Do While Not Rs_Campo.EOF
-            If Rs_Campo.Fields("Primarykey").Value = True Or Rs_Campo.Fields("contatore").Value = True Then
+            If Rs_Campo.Fields("Primarykey").Value = True Or Rs_Campo.Fields("contatore").Value = True Or Rs_Campo.Fields("Index").Value = True Then
                 StrCampoPk = Rs_Campo.Fields("campo").Value
+                If LCase(Rs_Campo.Fields("Tipo").Value) = "testo" Then Apice = "'"
                 Exit Do
             End If
             Rs_Campo.MoveNext()
         Loop
         
         PrintLine(1, "                  if request.Querystring(""SidModifica"") <> """" then  ")
-        PrintLine(1, "                        datprimaryrs.Find """ & StrCampoPk & " = """ & " & request.Querystring(""SidModifica"")  ")
+        PrintLine(1, "                        datprimaryrs.Find """ & StrCampoPk & " = " & Apice & """ & request.Querystring(""SidModifica"") & """ & Apice & """  ")
         PrintLine(1, "                  end if  ")
         PrintLine(1, "                      if datprimaryrs.eof then ")
         PrintLine(1, "                         datprimaryrs.movefirst ")
@@ -133,7 +136,7 @@ Partial Friend Class FrmExportHtml
         PrintLine(1, "                        datprimaryrs.Find request.Querystring(""RicercaMod"") ")
         PrintLine(1, "                  end if ")
         PrintLine(1, "                  if request.Querystring(""SidModifica"") <> """" then  ")
-        PrintLine(1, "                        datprimaryrs.Find """ & StrCampoPk & " = """ & " & request.Querystring(""SidModifica"")  ")
+        PrintLine(1, "                        datprimaryrs.Find """ & StrCampoPk & " = " & Apice & """ & request.Querystring(""SidModifica"") & """ & Apice & """  ")
         PrintLine(1, "                  end if  ")
         PrintLine(1, "End If ")
 
@@ -565,13 +568,13 @@ Partial Friend Class FrmExportHtml
         PrintLine(1, " Conta = 1 %>")
         PrintLine(1, "    <tr bgcolor=""#FFFFFF""> ")
         PrintLine(1, "     <td width=""15%""><strong><%=(DatPrimaryRs(j).name)%></strong> </td>")
-        PrintLine(1, "     <td> &nbsp; <input name=""<%=(DatPrimaryRs(j).name)%>"" type=""text"" value=""<%=(DatPrimaryRs.Fields.Item(j).Value)%>"" size=""50"" class=""input""  alt=""<%=(DatPrimaryRs.Fields.Item(j).Value)%>""></td>")
+        PrintLine(1, "     <td> &nbsp; <input name=""<%=(DatPrimaryRs(j).name)%>"" type=""text"" value=""<%=Server.HTMLEncode(DatPrimaryRs.Fields.Item(j).Value & """")%>"" size=""50"" class=""input""  alt=""<%=Server.HTMLEncode(DatPrimaryRs.Fields.Item(j).Value & """")%>""></td>")
         PrintLine(1, "   </tr>")
         PrintLine(1, " <% Else ")
         PrintLine(1, "  Conta = 0 %>")
         PrintLine(1, "    <tr bgcolor=""" & ColoreAlternativo & """> ")
         PrintLine(1, "     <td width=""15%""><strong><%=(DatPrimaryRs(j).name)%></strong> </td>")
-        PrintLine(1, "     <td> &nbsp; <input name=""<%=(DatPrimaryRs(j).name)%>"" type=""text"" value=""<%=(DatPrimaryRs.Fields.Item(j).Value)%>"" size=""50"" class=""input2""  alt=""<%=(DatPrimaryRs.Fields.Item(j).Value)%>""></td>")
+        PrintLine(1, "     <td> &nbsp; <input name=""<%=(DatPrimaryRs(j).name)%>"" type=""text"" value=""<%=Server.HTMLEncode(DatPrimaryRs.Fields.Item(j).Value & """")%>"" size=""50"" class=""input2""  alt=""<%=Server.HTMLEncode(DatPrimaryRs.Fields.Item(j).Value & """")%>""></td>")
         PrintLine(1, "   </tr>")
         PrintLine(1, "   <% End If %>")
 
@@ -581,7 +584,7 @@ Partial Friend Class FrmExportHtml
         PrintLine(1, "")
         PrintLine(1, "<!-- campo nascosto per la ricerca dopo la modifica   -->")
         PrintLine(1, "<!--'****************************************************************************************-->")
-        PrintLine(1, "<input name=""RicercaMod"" type=""hidden"" value=""" & StrCampoPk & "=<%=DatPrimaryRs(""" & StrCampoPk & """).Value%>"" size=""50"" class=""input"">  ")
+        PrintLine(1, "<input name=""RicercaMod"" type=""hidden"" value=""" & StrCampoPk & "=" & Apice & "<%=Server.HTMLEncode(DatPrimaryRs(""" & StrCampoPk & """).Value & """")%>" & Apice & """ size=""50"" class=""input"">  ")
         PrintLine(1, "<!--'****************************************************************************************-->")
         PrintLine(1, "")
         PrintLine(1, "")
@@ -594,11 +597,11 @@ Partial Friend Class FrmExportHtml
             PrintLine(1, "   <tr>")
             PrintLine(1, "     <td width=""15%""><strong>" & RsDBStruttura.Fields("Campo").Value & "</strong></td>")
             If RsDBStruttura.Fields("Tipo").Value <> "Boolean" And RsDBStruttura.Fields("Tipo").Value <> "Memo" Then
-                PrintLine(1, "     <td> &nbsp; <input name=""" & RsDBStruttura.Fields("Campo").Value & """ type=""" & "text" & """ value=""" & "<%=DatPrimaryRs(""" & RsDBStruttura.Fields("Campo").Value & """).Value%>" & """ size=""" & "50" & """ class=""" & "input" & """></td>")
+                PrintLine(1, "     <td> &nbsp; <input name=""" & RsDBStruttura.Fields("Campo").Value & """ type=""" & "text" & """ value=""" & "<%=Server.HTMLEncode(DatPrimaryRs(""" & RsDBStruttura.Fields("Campo").Value & """).Value & """")%>" & """ size=""" & "50" & """ class=""" & "input" & """></td>")
             ElseIf RsDBStruttura.Fields("Tipo").Value = "Boolean" Then
-                PrintLine(1, "     <td> &nbsp; <input name=s""" & RsDBStruttura.Fields("Campo").Value & """ type=""" & "checkbox" & """ value=""" & "<%=DatPrimaryRs(""" & RsDBStruttura.Fields("Campo").Value & """)%>" & """>")
+                PrintLine(1, "     <td> &nbsp; <input name=s""" & RsDBStruttura.Fields("Campo").Value & """ type=""" & "checkbox" & """ value=""" & "<%=Server.HTMLEncode(DatPrimaryRs(""" & RsDBStruttura.Fields("Campo").Value & """) & """")%>" & """>")
             ElseIf RsDBStruttura.Fields("Tipo").Value = "Memo" Then
-                PrintLine(1, "     <td> &nbsp; <textarea name=s""" & RsDBStruttura.Fields("Campo").Value & """cols=""" & "100" & """ rows=""" & "20" & """ value=""" & "<%=DatPrimaryRs(""" & RsDBStruttura.Fields("Campo").Value & """)%>" & """ class=""" & "input" & """></textarea>")
+                PrintLine(1, "     <td> &nbsp; <textarea name=s""" & RsDBStruttura.Fields("Campo").Value & """cols=""" & "100" & """ rows=""" & "20" & """ value=""" & "<%=Server.HTMLEncode(DatPrimaryRs(""" & RsDBStruttura.Fields("Campo").Value & """) & """")%>" & """ class=""" & "input" & """></textarea>")
             End If
             PrintLine(1, "   </tr> ")
             RsDBStruttura.MoveNext()
@@ -680,7 +683,9 @@ Partial Friend Class FrmExportHtml
         PrintLine(1, "%>")
 
 
-        FileClose(1)
+        Finally
+            FileClose(1)
+        End Try
 
     End Sub
 

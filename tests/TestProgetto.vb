@@ -155,6 +155,8 @@ Public Class TestProgetto
         Assert.Contains("Find ""Numero = """, Pagina(Uscita, "OrdiniMod.Asp"))
         Assert.Contains("sIdModifica=<%=Server.URLEncode(Rs(""Id"")", Pagina(Uscita, "ClientiLst.Asp"))
         Assert.Contains("inserisci al posto del testo ID", Pagina(Uscita, "VociLst.Asp"))
+        Assert.Contains("Find ""ID = """, Pagina(Uscita, "VociMod.Asp"))
+        Assert.Contains("Find ""Codice = '"" & request.Querystring(""SidModifica"") & ""'""", Pagina(Uscita, "ArticoliMod.Asp"))
         ' the delete takes the key the links send, as a parameter, after the login check
         Dim Lst = Pagina(Uscita, "ArticoliLst.Asp")
         Assert.Contains("sql=""delete * from ARTICOLI where [Codice] = ?""", Lst)
@@ -178,6 +180,9 @@ Public Class TestProgetto
         Assert.Contains("CmdRicerca.CreateParameter("""", 200, 1, Len(Valore) + 1, Valore)", Ric)
         Assert.Contains("stringa = ""Select * from Clienti where [Nome] "" & Operazione & "" ?""", Ric)
         Assert.Contains("and Operazione <> ""Like"" then Operazione = ""=""", Ric)
+        ' the values of the edit page are encoded
+        Assert.Contains("value=""<%=Server.HTMLEncode(DatPrimaryRs.Fields.Item(j).Value & """")%>""", Pagina(Uscita, "ClientiMod.Asp"))
+        Assert.DoesNotContain("<%=(DatPrimaryRs.Fields.Item(j).Value)%>", Pagina(Uscita, "ClientiMod.Asp"))
         Assert.DoesNotContain("Dim sId", Pagina(Uscita, "ClientiIns.Asp"))
         Assert.Contains("Dim sNumero", Pagina(Uscita, "OrdiniIns.Asp"))
         ' the search page offers the table's own search, key and index fields only
