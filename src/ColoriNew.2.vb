@@ -75,9 +75,9 @@ Partial Friend Class ColoriNew
         ' The value is padded to six digits so the byte pairs always sit at the same offsets. For
         ' example, &H80FF becomes "0080FF".
         Colore.Text = Microsoft.VisualBasic.Right("000000" & Hex(F), 6)
-		Label9.Text = Label9.Text & " - Hex #" & Colore.Text
 		' Label3 shows the code red first, as MyLogin and the pages take it: "0080FF" gives "#FF8000".
 		Label3.Text = "#" & Mid(Colore.Text, 5, 2) & Mid(Colore.Text, 3, 2) & Mid(Colore.Text, 1, 2)
+		Label9.Text = Label9.Text & " - Hex " & Label3.Text
         Label4.BackColor = System.Drawing.ColorTranslator.FromOle(F)
         Label6.BackColor = System.Drawing.ColorTranslator.FromOle(F)
         Label8.BackColor = System.Drawing.ColorTranslator.FromOle(F)

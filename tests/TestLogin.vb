@@ -115,7 +115,9 @@ Public Class TestLogin
                                       AddHandler Attesa.Tick, Sub()
                                                                   Attesa.Stop()
                                                                   Codici.Add(C.Label3.Text)
+                                                                  Codici.Add(C.Label9.Text)
                                                                   Attesi.Add(String.Format("#{0:X2}{1:X2}{2:X2}", Tinta.R, Tinta.G, Tinta.B))
+                                                                  Attesi.Add(String.Format("RGB({0}, {1}, {2}) - Hex #{0:X2}{1:X2}{2:X2}", Tinta.R, Tinta.G, Tinta.B))
                                                                   For Each Nome In Campioni
                                                                       Dim B = CType(C.Controls.Find(Nome, True)(0), Button)
                                                                       B.PerformClick()
