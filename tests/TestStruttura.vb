@@ -86,6 +86,17 @@ Public Class TestStruttura
         Assert.Equal({"", ""}, {Frm.Text2.Text, Frm.Text3.Text})
     End Sub
 
+    ''' <summary>Cancelling the save dialog of Voce writes nothing and shows nothing, not even the
+    ''' suggested file Proposto.</summary>
+    Private Shared Sub Annulla(Voce As ToolStripMenuItem, Proposto As String)
+        File.Delete(Path.Combine(Programma, Proposto))
+        Using New Dialoghi()
+            Voce.PerformClick()
+        End Using
+        Assert.False(Visto(Proposto))
+        Assert.False(File.Exists(Path.Combine(Programma, Proposto)))
+    End Sub
+
     <Fact>
     Public Sub DocumentaTesto_ElencaOgniTabellaConISuoiCampi()
         Dim Frm = Carica(NuovoDatabase())
@@ -99,14 +110,7 @@ Public Class TestStruttura
         Assert.Contains("'    Nome                          |Testo               |50", Testo.Substring(0, Testo.IndexOf("TABELLA Ordini")))
         Assert.Contains("'    Qta                           |Byte                |1", Ordini)
         Assert.DoesNotContain("Nome", Ordini)
-        ' cancelling the save dialog writes nothing and shows nothing
-        Dim Proposto = Path.Combine(Programma, "Docditta.txt")
-        File.Delete(Proposto)
-        Using New Dialoghi()
-            Frm.DocumentaDatabaseInFormatoTestoToolStripMenuItem.PerformClick()
-        End Using
-        Assert.False(Visto("Docditta.txt"))
-        Assert.False(File.Exists(Proposto))
+        Annulla(Frm.DocumentaDatabaseInFormatoTestoToolStripMenuItem, "Docditta.txt")
     End Sub
 
     <Fact>
@@ -123,14 +127,7 @@ Public Class TestStruttura
         ' each table is closed before the next one opens, and its header is a row
         Assert.All(Testo.Split({"<table"}, StringSplitOptions.None).Skip(1), Sub(T) Assert.Contains("</table>", T))
         Assert.Equal(2, Text.RegularExpressions.Regex.Matches(Testo, "<tr>\s*<td bgcolor=""#3366FF""").Count)
-        ' cancelling the save dialog writes nothing and shows nothing
-        Dim Proposto = Path.Combine(Programma, "Docditta.Html")
-        File.Delete(Proposto)
-        Using New Dialoghi()
-            Frm.DocumentaDatabaseInFormatoHTMLToolStripMenuItem.PerformClick()
-        End Using
-        Assert.False(Visto("Docditta.Html"))
-        Assert.False(File.Exists(Proposto))
+        Annulla(Frm.DocumentaDatabaseInFormatoHTMLToolStripMenuItem, "Docditta.Html")
     End Sub
 
     <Fact>
