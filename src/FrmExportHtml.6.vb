@@ -121,7 +121,7 @@ Partial Friend Class FrmExportHtml
         End If
 
         Dim i As Integer
-
+        Dim Errore As String = ""
 
         ScriviTutt = True
         ' Only the first line of PercorsoProgetto.ini is read, as the saved project folder.
@@ -183,6 +183,9 @@ Partial Friend Class FrmExportHtml
         Dim DbTabella As ADODB.Recordset
         DbTabella = New ADODB.Recordset
 
+        ' From here on a failure in one table's pages does not stop the other tables; the error is
+        ' kept and shown instead of the success message.
+        On Error GoTo ErroreScrittura
         For i = 0 To Combo1.Items.Count - 1
             ' Combo1.Text is set before the query and CommandScriveAsp_Click, so the page
             ' generation and the menu row both use the current table.
@@ -216,7 +219,15 @@ Partial Friend Class FrmExportHtml
             FileCopy(PathDataAziendale & "\" & DataAziendale, FileName & "\" & DataAziendale)
         End If
         ProgressBar2.Value = 0
-        MsgBox("Tutte le funzioni e procedure sono state create con successo", MsgBoxStyle.Information, "OK")
+        If Errore <> "" Then
+            MsgBox(Errore, MsgBoxStyle.Critical, "KO")
+        Else
+            MsgBox("Tutte le funzioni e procedure sono state create con successo", MsgBoxStyle.Information, "OK")
+        End If
+        Exit Sub
+ErroreScrittura:
+        Errore = Err.Number & " / " & Err.Description
+        Resume Next
     End Sub
 #End Region
 
@@ -334,7 +345,7 @@ ERRORE:
 
         Next I
 
-        ' From here on, errors are ignored, including a missing .Txt file.
+        ' Up to the Ins page, errors are ignored, including a missing .Txt file.
         On Error Resume Next
 
         ' This assumes DataAziendale ends in a four-character extension, so "Dati.mdb" becomes
@@ -372,6 +383,8 @@ ERRORE:
         ' Lng is the number of fields that TrovaValori accepted.
         Lng = k
         FileClose(1)
+        ' A failure of the Ins page reaches the caller, which shows it instead of success.
+        On Error GoTo 0
         Scrive_INS_ASP(Strasp, Lng)
 
 

@@ -359,8 +359,8 @@ Partial Friend Class FrmExportHtml
 ERR_INSASP:
         MsgBox(Err.Number & " / " & Err.Description, 16, "KO")
 
-        Err.Clear()
-
         FileClose(1)
+        ' The error is handed on, so the caller shows no success message.
+        Err.Raise(Err.Number, , Err.Description)
     End Sub
 End Class

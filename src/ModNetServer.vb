@@ -80,6 +80,8 @@ Module ModNetServer
         Exit Function
 ErroreCampoAutoIncrement:
         VerificaCampoAutoIncrement = False
+        ' Closing the connection, when it was opened, also closes the recordset on it.
+        If cn.State = ADODB.ObjectStateEnum.adStateOpen Then cn.Close()
         ' Writes to file number 55, which the caller must already have open; if it is not, this
         ' handler itself raises.
         PrintLine(55, "VerificaCampoAutoIncrement" & " - " & "Tabella =  " & Tabella & " - " & "Campo = " & Campo)
@@ -114,6 +116,7 @@ ErroreCampoAutoIncrement:
         Exit Function
 ErroreCampoPrimaryKey:
         VerificaCampoPrimaryKey = False
+        If cn.State = ADODB.ObjectStateEnum.adStateOpen Then cn.Close()
         PrintLine(55, "VerificaCampoPrimaryKey" & "    - " & "Tabella =  " & Tabella & " - " & "Campo = " & Campo)
         Beep()
         Exit Function
@@ -142,12 +145,15 @@ ErroreCampoPrimaryKey:
             ' Returns the column name itself, not the index name, so callers get Campo when the
             ' column is indexed and an empty string when it is not.
             VerificaIndex = rs.Fields("COLUMN_NAME").Value
+            cn.Close()
             Exit Function
         End If
+        cn.Close()
         Exit Function
 VerificaIndexErrore:
         Err.Clear()
         VerificaIndex = ""
+        If cn.State = ADODB.ObjectStateEnum.adStateOpen Then cn.Close()
         PrintLine(55, "VerificaIndex" & "              - " & "Tabella =  " & Tabella & " - " & "Campo = " & Campo)
         Beep()
         Exit Function

@@ -131,6 +131,8 @@ Partial Friend Class SnapOK
 Fine: 
 		FileClose(1)
 		FileClose(2)
+		' Closing the connection, when it is still open, also closes the recordset on it.
+		If BaseDati.State = ADODB.ObjectStateEnum.adStateOpen Then BaseDati.Close()
 		MsgBox(Err.Number & " " & Err.Description, MsgBoxStyle.Critical, "Errore")
 	End Sub
 End Class

@@ -92,13 +92,28 @@ Public Class TestProgetto
             Assert.NotEmpty(Pagina(Uscita, Nome))
         Next
         Assert.DoesNotContain(Directory.GetFiles(Uscita), Function(F) Path.GetFileName(F).StartsWith("Ordini", StringComparison.OrdinalIgnoreCase))
-        ' a table whose pages cannot be written: the export reports the error, not success
+        ' a page that cannot be written (here the Ins page, a folder in its place), or a table whose
+        ' pages cannot be: the export, and the whole project, report the error, not success
+        File.Delete(Path.Combine(Uscita, "ClientiIns.Asp"))
+        Directory.CreateDirectory(Path.Combine(Uscita, "ClientiIns.Asp"))
+        Using D As New Dialoghi(DialogResult.Yes)
+            Frm.Command20.PerformClick()
+            Assert.NotEqual("Scrittura eseguita con successo", D.Messaggi.Last())
+        End Using
         Frm.List1.SetItemChecked(1, True)
         Using D As New Dialoghi(DialogResult.Yes)
             Frm.Command20.PerformClick()
             Assert.Equal(2, D.Messaggi.Count)
             Assert.NotEqual("Scrittura eseguita con successo", D.Messaggi.Last())
         End Using
+        File.Delete(Ini)
+        Dim Progetto = NuovaCartella()
+        Using D As New Dialoghi(DialogResult.Yes, Cartella(Progetto))
+            Frm.ScriviTutto_Click(Frm.ScriviTutto, EventArgs.Empty)
+            Assert.NotEqual("Tutte le funzioni e procedure sono state create con successo", D.Messaggi.Last())
+        End Using
+        Assert.Contains("href=""OrdiniLst.Asp""", Pagina(Progetto, "Menu.Asp"))
+        Assert.NotEmpty(Pagina(Progetto, "OrdiniRic.Asp"))
     End Sub
 
     <Fact>

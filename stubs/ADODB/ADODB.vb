@@ -17,6 +17,11 @@ Namespace ADODB
         adUseClient = 3
     End Enum
 
+    Public Enum ObjectStateEnum
+        adStateClosed = 0
+        adStateOpen = 1
+    End Enum
+
     Public Enum SchemaEnum
         adSchemaIndexes = 12
     End Enum
@@ -57,6 +62,12 @@ Namespace ADODB
             Db = New SqliteConnection("Data Source=" & src)
             Db.Open()
         End Sub
+
+        Public ReadOnly Property State As ObjectStateEnum
+            Get
+                Return If(Db Is Nothing, ObjectStateEnum.adStateClosed, ObjectStateEnum.adStateOpen)
+            End Get
+        End Property
 
         Public Sub Close()
             Db.Close()
