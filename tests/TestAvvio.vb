@@ -1,4 +1,4 @@
-' J1, J2, J3, J16: the main window started and loaded on a database.
+' The main window started and loaded on a database.
 Public Class TestAvvio
     <Fact>
     Public Sub CaricaDatabase_LeggeTabelleCampiEFileDiRicognizione()

@@ -1,4 +1,4 @@
-' J14: "Identa HTML o ASP" (SnapOK) on folders of .asp and .htm files the tests make.
+' "Identa HTML o ASP" (SnapOK) on folders of .asp and .htm files the tests make.
 Public Class TestIdenta
     Private Shared ReadOnly Pagina As String() = {"<%", "option explicit", "%>", "<html>", "<body>", "<table>", "<tr>", "<td>uno</td>", "</tr>", "</table>", "</body>", "</html>"}
 

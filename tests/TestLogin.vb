@@ -1,4 +1,4 @@
-' J8, J12, J13: the login settings (MyLogin), the colour picker (ColoriNew) and the pages
+' The login settings (MyLogin), the colour picker (ColoriNew) and the pages
 ' "Scrivi File Complementari" writes with them.
 Public Class TestLogin
     ''' <summary>Answers MyLogin: the login table, its user / password / level fields, the start

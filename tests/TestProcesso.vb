@@ -1,5 +1,5 @@
-' J1 and J16 through the program's own process, as a user drives it: the ending paths call End,
-' which would end the test host too.
+' The start and the ending through the program's own process, as a user drives it: the ending
+' paths call End, which would end the test host too.
 Public Class TestProcesso
     Implements IDisposable
     ' A display of its own, apart from the test host's forms, which carry the same titles.

@@ -1,4 +1,4 @@
-' J6, J7, J9, J15: the whole project, the exported table list, the drafts per table and the help
+' The whole project, the exported table list, the drafts per table and the help
 ' page; then the branches the page writers rest on (search fields, counter and key fields).
 Imports Mono.Data.Sqlite
 

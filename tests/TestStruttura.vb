@@ -1,5 +1,6 @@
-' J4, J5, J10, J11 and the structure rules they rest on: the field checks of ModNetServer, the type
-' labels, Griglia's save into DataBase\Struttura.mdb and the search-field check.
+' Campi di Ricerca, Crea <Select>, the database documented as text and as HTML, and the structure
+' rules they rest on: the field checks of ModNetServer, the type labels, Griglia's save into
+' DataBase\Struttura.mdb and the search-field check.
 Public Class TestStruttura
     Private Shared ReadOnly Struttura As String = Path.Combine(Programma, "DataBase", "Struttura.mdb")
 
