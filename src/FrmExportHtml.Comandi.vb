@@ -26,7 +26,7 @@ Partial Friend Class FrmExportHtml
 
         BI.hWndOwner = hWndOwner
         BI.lpszTitle = lstrcat(sPrompt, "")
-        BI.ulFlags = &H4000 + &H3
+        BI.ulFlags = BIF_BROWSEINCLUDEFILES + BIF_RETURNONLYFSDIRS + BIF_DONTGOBELOWDOMAIN
         pathID = SHBrowseForFolder(BI)
 
         ' A zero item-ID list means the dialog was cancelled, so the function returns an empty
@@ -34,7 +34,7 @@ Partial Friend Class FrmExportHtml
         If pathID Then
             ' SHGetPathFromIDList writes into the string in place, so the buffer is preallocated
             ' to MAX_PATH (260) characters first.
-            selectedPath = New String(Chr(0), 260)
+            selectedPath = New String(Chr(0), MAX_PATH)
             retVal = SHGetPathFromIDList(pathID, selectedPath)
             ' The item-ID list returned by SHBrowseForFolder is allocated by the shell and must be
             ' freed once the path has been read from it.
@@ -171,7 +171,7 @@ Partial Friend Class FrmExportHtml
 
         ' An empty path means the picker was cancelled, so nothing is written.
         If Len(FileName) > 0 Then
-            ProgressBar2.Maximum = List1.Items.Count + 11
+            ProgressBar2.Maximum = List1.Items.Count + Unici
             ProgressBar2.Value = 0
             ScriveUnici()
             ProgressBar2.Value = 0

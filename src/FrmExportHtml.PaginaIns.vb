@@ -357,7 +357,7 @@ Partial Friend Class FrmExportHtml
         Exit Sub
 
 ERR_INSASP:
-        MsgBox(Err.Number & " / " & Err.Description, 16, "KO")
+        MsgBox(Err.Number & " / " & Err.Description, MsgBoxStyle.Critical, "KO")
 
         FileClose(1)
         ' The error is handed on, so the caller shows no success message.

@@ -41,12 +41,12 @@ Partial Friend Class FrmExportHtml
         RsDBStruttura = New ADODB.Recordset
 
         RsDBStruttura.Open("SELECT Campi.Campo, Campi.Tipo, Campi.lungo, Campi.Contatore, Campi.PrimaryKey, Campi.Index, Campi.Ricerca " & _
-            "FROM Tabelle INNER JOIN Campi ON Tabelle.id = Campi.IdTabella WHERE ((Tabelle.NomeTabella)=""" & Replace(Combo1.Text, """", """""") & """) AND (((Campi.Ricerca)=True) OR ((Campi.Contatore)=True) OR ((Campi.PrimaryKey)=True) OR ((Campi.Index)=True)) ORDER BY Tabelle.NomeTabella, Campi.Contatore, Campi.PrimaryKey, Campi.Index;", DBStruttura, 3, 3)
+            "FROM Tabelle INNER JOIN Campi ON Tabelle.id = Campi.IdTabella WHERE ((Tabelle.NomeTabella)=""" & Replace(Combo1.Text, """", """""") & """) AND (((Campi.Ricerca)=True) OR ((Campi.Contatore)=True) OR ((Campi.PrimaryKey)=True) OR ((Campi.Index)=True)) ORDER BY Tabelle.NomeTabella, Campi.Contatore, Campi.PrimaryKey, Campi.Index;", DBStruttura, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
 
         If RsDBStruttura.EOF = True Then
             RsDBStruttura.Close()
             RsDBStruttura.Open("SELECT Campi.Campo, Campi.Tipo, Campi.lungo, Campi.Contatore, Campi.PrimaryKey, Campi.Index, Campi.Ricerca " & _
-             "FROM Tabelle INNER JOIN Campi ON Tabelle.id = Campi.IdTabella WHERE (((Tabelle.NomeTabella)=""" & Replace(Combo1.Text, """", """""") & """)) ORDER BY Tabelle.NomeTabella, Campi.Contatore, Campi.PrimaryKey, Campi.Index; ", DBStruttura, 3, 3)
+             "FROM Tabelle INNER JOIN Campi ON Tabelle.id = Campi.IdTabella WHERE (((Tabelle.NomeTabella)=""" & Replace(Combo1.Text, """", """""") & """)) ORDER BY Tabelle.NomeTabella, Campi.Contatore, Campi.PrimaryKey, Campi.Index; ", DBStruttura, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
         End If
 
         Dim Primo As Boolean

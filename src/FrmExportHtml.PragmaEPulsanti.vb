@@ -6,18 +6,16 @@ Partial Friend Class FrmExportHtml
 #Region "SCRIVI PRAGMA E RESPONSE"
 
     Sub ScriviPragma()
-        Dim c As Integer
-        c = 1
         ' PrintLine writes to file number 1, so the caller must already have that file open for
         ' output, or the call raises a run-time error.
-        PrintLine(c, "<% ")
+        PrintLine(1, "<% ")
         ' The generated block stops browsers and proxies from caching the page, so every request
         ' runs the server-side code again.
-        PrintLine(c, "Response.Expires = 0 ")
-        PrintLine(c, "Response.ExpiresAbsolute = Now() - 1 ")
-        PrintLine(c, "Response.AddHeader ""pragma"", ""no-cache"" ")
-        PrintLine(c, "Response.AddHeader ""cache-control"", ""private, no-cache, no-store, must-revalidate"" ")
-        PrintLine(c, "%>  ")
+        PrintLine(1, "Response.Expires = 0 ")
+        PrintLine(1, "Response.ExpiresAbsolute = Now() - 1 ")
+        PrintLine(1, "Response.AddHeader ""pragma"", ""no-cache"" ")
+        PrintLine(1, "Response.AddHeader ""cache-control"", ""private, no-cache, no-store, must-revalidate"" ")
+        PrintLine(1, "%>  ")
     End Sub
 
 #End Region
@@ -70,8 +68,8 @@ Partial Friend Class FrmExportHtml
 
 #Region "AJUTO ON LINE"
     Private Sub ToolStripMenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem2.Click
-        ' Style 3 opens Explorer maximized with focus on Help.html in the application folder.
-        Call Shell("explorer.exe " & My.Application.Info.DirectoryPath & "\Help.html", 3)
+        ' It opens Explorer maximized with focus on Help.html in the application folder.
+        Call Shell("explorer.exe " & My.Application.Info.DirectoryPath & "\Help.html", AppWinStyle.MaximizedFocus)
     End Sub
 
     Private Sub Label7_Click(sender As System.Object, e As System.EventArgs) Handles Label7.Click

@@ -202,7 +202,7 @@ Partial Friend Class FrmExportHtml
 		If Len(PercorsoProgetto) > 0 Then
 			' The range holds one step per List1 item plus a fixed number of steps for the shared
 			' pages.
-			ProgressBar2.Maximum = List1.Items.Count + 11
+			ProgressBar2.Maximum = List1.Items.Count + Unici
 			ProgressBar2.Value = 0
 			
 			ScriveUnici()
