@@ -6,26 +6,26 @@ Partial Friend Class SnapOK
 	Public Sub MnuHTML_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuHTML.Click
 		mnuLettura.Enabled = True
 		
-		Dim Riga As Object
-		Dim ExitSub As Integer
+		Dim CreatoGruppoDao As Object
+		Dim Posizione As Integer
 		Dim MnuForm As String
-		Dim Indice As String
-		Dim Dataa As Object
-		Dim TrovataOption As Object
-		Dim ProgrammazioneOrientata As ADODB.BookmarkEnum
+		Dim Cartella As String
+		Dim RecordSourceAdo As Object
+		Dim TrovatoMenu As Object
+		Dim CreatoGruppoProcedure As Boolean
 		Dim Caption As String
 		Dim StartLine As Object
 		Dim NumeroRighe As Object
 		Dim SkipLine As Object
 		Dim NomeData As Object
 		Dim BeginMenu As Boolean
-		Dim AdoRule As Object
+		Dim DatabaseAdo As Object
 		Dim CreatoGruppoAdo As Boolean
-		Dim EsampioDAO As Object
-		Dim EsempioADO As Object
-		Dim ContaRiga As Integer
-		Dim DataSource As Object
-		Dim OledbDB As Object
+		Dim DatabaseDao As Object
+		Dim NomeMenu As Object
+		Dim FileSelezionati As Integer
+		Dim NomeAdodc As Object
+		Dim RecordSourceDao As Object
 		Dim ConLink As Object
 		Dim X As Object
 		On Error GoTo ExitErrorSub
@@ -34,10 +34,10 @@ Partial Friend Class SnapOK
 		' nothing is written.
 		For I = 0 To File1.Items.Count - 1
 			If File1.GetSelected(CInt(I)) Then
-				ContaRiga = ContaRiga + 1
+				FileSelezionati = FileSelezionati + 1
 			End If
 		Next 
-		If ContaRiga > 0 Then
+		If FileSelezionati > 0 Then
 			' The folder and OK.LOG are made only when Appoggio is missing. Existing pages in it
 			' are kept unless they are rebuilt here.
 			If Dir(Dir1.Path & "\Appoggio", FileAttribute.Directory) = "" Then
@@ -47,34 +47,34 @@ Partial Friend Class SnapOK
 				PrintLine(7, "Ok! Directory Creata, ora mettiamoci al lavoro ...")
 				FileClose(7)
 			End If
-			Indice = Dir1.Path & "\Appoggio"
+			Cartella = Dir1.Path & "\Appoggio"
 		Else
 			MsgBox("Devi prima selezionare il progetto", MsgBoxStyle.Critical, "Nessun progetto selezionato")
 			Exit Sub
 		End If
 		For I = 0 To File1.Items.Count - 1
 			If File1.GetSelected(CInt(I)) Then
-				TrovataOption = False
-				Riga = False
+				TrovatoMenu = False
+				CreatoGruppoDao = False
 				CreatoGruppoAdo = False
 				SkipLine = 0
 				SRiga = Space(5)
 				Vettore = Space(5)
 				NumeroRighe = 0
 				Criterio = "00"
-				If Len(Indice) = 3 And Mid(Indice, 2, 2) = ":\" Then
+				If Len(Cartella) = 3 And Mid(Cartella, 2, 2) = ":\" Then
 					' The last four characters, a dot and a three-letter extension, are replaced,
 					' so "Main.frm" becomes "Main.Html". A root such as "C:\" already ends in a
 					' backslash, so no separator is added.
-					Destinazione = Indice & Mid(VB6.GetItemString(File1, CInt(I)), 1, Len(VB6.GetItemString(File1, CInt(I))) - 4) & ".Html"
+					Destinazione = Cartella & Mid(VB6.GetItemString(File1, CInt(I)), 1, Len(VB6.GetItemString(File1, CInt(I))) - 4) & ".Html"
 				Else
-					Destinazione = Indice & "\" & Mid(VB6.GetItemString(File1, CInt(I)), 1, Len(VB6.GetItemString(File1, CInt(I))) - 4) & ".Html"
+					Destinazione = Cartella & "\" & Mid(VB6.GetItemString(File1, CInt(I)), 1, Len(VB6.GetItemString(File1, CInt(I))) - 4) & ".Html"
 				End If
 				If Dir(Destinazione, FileAttribute.Normal) <> "" Then
 					Kill(Destinazione)
 				End If
 				Sorgente = Dir1.Path & "\" & VB6.GetItemString(File1, CInt(I))
-				Label2.Text = Sorgente & "  " & I & "/" & ContaRiga
+				Label2.Text = Sorgente & "  " & I & "/" & FileSelezionati
 				Label2.Refresh()
 				ConLink = False
 				BeginMenu = False
@@ -93,17 +93,17 @@ Partial Friend Class SnapOK
 						Stringa = LineInput(1)
 						Stringa = Trim(Stringa)
 						If Mid(Stringa, 1, 1) <> "'" Then
-							ExitSub = InStr(1, Stringa, ".Show", CompareMethod.Binary)
-							If ExitSub > 0 Then
+							Posizione = InStr(1, Stringa, ".Show", CompareMethod.Binary)
+							If Posizione > 0 Then
 								' The text before ".Show" is the form name, for example
 								' "frmMain.Show vbModal" gives "FRMMAIN". The match is
 								' case-sensitive (Binary). An empty prefix, ME and SFONDO.MSG1 are
 								' left out.
-								If UCase(Mid(Stringa, 1, ExitSub - 1)) <> "SFONDO.MSG1" And Len(Trim(UCase(Mid(Stringa, 1, ExitSub - 1)))) > 0 And UCase(Mid(Stringa, 1, ExitSub - 1)) <> "ME" Then
+								If UCase(Mid(Stringa, 1, Posizione - 1)) <> "SFONDO.MSG1" And Len(Trim(UCase(Mid(Stringa, 1, Posizione - 1)))) > 0 And UCase(Mid(Stringa, 1, Posizione - 1)) <> "ME" Then
 									' Each entry ends with Chr(13). The output loop further down
 									' splits on that character, so every entry, including the
 									' last, gets printed.
-									MnuForm = MnuForm & "    " & UCase(Mid(Stringa, 1, ExitSub - 1)) & "<br>" & Chr(13)
+									MnuForm = MnuForm & "    " & UCase(Mid(Stringa, 1, Posizione - 1)) & "<br>" & Chr(13)
 								End If
 							End If
 						End If
@@ -144,7 +144,7 @@ Partial Friend Class SnapOK
 					G = InStr(1, CStr(Stringa) & " ", " ", CompareMethod.Binary)
 					' Only the text before the first space of the timestamp string is kept, the
 					' date part; a midnight timestamp has no time part and is kept whole.
-					Mdata = Mid(CStr(Stringa), 1, CInt(G - 1))
+					Mdata = Mid(CStr(Stringa), 1, G - 1)
 					MySize = FileLen(Dir1.Path & "\" & VB6.GetItemString(File1, CInt(I)))
 					PrintLine(2, "  <TR><TD WIDTH=" & Chr(34) & "33%" & Chr(34) & " VALIGN=" & Chr(34) & "TOP" & Chr(34) & ">")
 					PrintLine(2, "  <B><FONT FACE=" & Chr(34) & "Arial" & Chr(34) & "><P>&nbsp;" & VB6.GetItemString(File1, CInt(I)) & "</B></FONT></TD>")
@@ -158,7 +158,7 @@ Partial Friend Class SnapOK
 					PrintLine(2, "  </TR>")
 					PrintLine(2, "  </TABLE>")
 					StartLine = 5
-					ProgrammazioneOrientata = False
+					CreatoGruppoProcedure = False
 					Do 
 						If EOF(1) Then
 							Exit Do
@@ -169,14 +169,14 @@ Partial Friend Class SnapOK
 						' Any line starting with "option", in any case, jumps straight to the code
 						' section. The Option line itself is then scanned as code in this same
 						' pass.
-						If LCase(Mid(Trim(CStr(TextLine)), 1, 6)) = "option" And StartLine < 7 Then
+						If LCase(Mid(Trim(TextLine), 1, 6)) = "option" And StartLine < 7 Then
 							StartLine = 7
 						End If
 						If StartLine <= 5 Then
 							
-							ExitSub = InStr(1, CStr(TextLine), "Begin VB.Menu", CompareMethod.Binary)
-							If ExitSub > 0 Then
-								' BeginMenu, Riga, CreatoGruppoAdo and ProgrammazioneOrientata
+							Posizione = InStr(1, TextLine, "Begin VB.Menu", CompareMethod.Binary)
+							If Posizione > 0 Then
+								' BeginMenu, CreatoGruppoDao, CreatoGruppoAdo and CreatoGruppoProcedure
 								' each make their section heading print once per page. They are
 								' reset for each file.
 								If BeginMenu = False Then
@@ -188,29 +188,29 @@ Partial Friend Class SnapOK
 									PrintLine(2, "        <br>")
 								End If
 								
-								TrovataOption = True
-								EsempioADO = LCase(Mid(CStr(TextLine), CInt(ExitSub + 13), Len(TextLine)))
+								TrovatoMenu = True
+								NomeMenu = LCase(Mid(TextLine, Posizione + 13, Len(TextLine)))
 								' The line after Begin VB.Menu must be its Caption line. The fixed
 								' offsets assume the designer's spacing: 13 is the length of
 								' "Begin VB.Menu" and 20 is the length of "Caption         =   ".
 								' This extra read does not advance the progress bar. The Caption
 								' line then goes through the checks below as the current line.
 								TextLine = LineInput(1)
-								ExitSub = InStr(1, CStr(TextLine), "Caption         =   ", CompareMethod.Binary)
-								Caption = Trim(Mid(CStr(TextLine), CInt(ExitSub + 20), Len(TextLine)))
+								Posizione = InStr(1, TextLine, "Caption         =   ", CompareMethod.Binary)
+								Caption = Trim(Mid(TextLine, Posizione + 20, Len(TextLine)))
 								PrintLine(2, "    <table border=" & Chr(34) & "0" & Chr(34) & " width=" & Chr(34) & "58%" & Chr(34) & ">")
 								PrintLine(2, "      <tr>")
-								PrintLine(2, "        <td width=" & Chr(34) & "50%" & Chr(34) & "><big><font face=" & Chr(34) & "Arial" & Chr(34) & ">" & EsempioADO & "</font></big></td>")
+								PrintLine(2, "        <td width=" & Chr(34) & "50%" & Chr(34) & "><big><font face=" & Chr(34) & "Arial" & Chr(34) & ">" & NomeMenu & "</font></big></td>")
 								PrintLine(2, "        <td width=" & Chr(34) & "50%" & Chr(34) & "><big><font face=" & Chr(34) & "Arial" & Chr(34) & ">" & Caption & "</font></big></td>")
 								PrintLine(2, "      </tr>")
 								PrintLine(2, "    </table>")
 							End If
 							
-							If Mid(Trim(CStr(TextLine)), 1, 13) = "Begin VB.Data" Then
+							If Mid(Trim(TextLine), 1, 13) = "Begin VB.Data" Then
 								' siamo in presenza di database DAO
-								NomeData = Mid(Trim(CStr(TextLine)), 14, Len(TextLine))
-								If Riga = False Then
-									Riga = True
+								NomeData = Mid(Trim(TextLine), 14, Len(TextLine))
+								If CreatoGruppoDao = False Then
+									CreatoGruppoDao = True
 									PrintLine(2, "        <br>")
 									PrintLine(2, "        <HR>")
 									PrintLine(2, "      <b><font size=" & Chr(34) & "3" & Chr(34) & ">&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;DATABASE DAO</font><br>")
@@ -218,24 +218,24 @@ Partial Friend Class SnapOK
 									PrintLine(2, "        <br>")
 								End If
 								
-							ElseIf Mid(Trim(CStr(TextLine)), 1, 12) = "DatabaseName" Then
-								EsampioDAO = Mid(Trim(CStr(TextLine)), 13, Len(TextLine))
-							ElseIf Mid(Trim(CStr(TextLine)), 1, 12) = "RecordSource" And Len(DataSource) = 0 Then
-								OledbDB = Mid(Trim(CStr(TextLine)), 13, Len(TextLine))
+							ElseIf Mid(Trim(TextLine), 1, 12) = "DatabaseName" Then
+								DatabaseDao = Mid(Trim(TextLine), 13, Len(TextLine))
+							ElseIf Mid(Trim(TextLine), 1, 12) = "RecordSource" And Len(NomeAdodc) = 0 Then
+								RecordSourceDao = Mid(Trim(TextLine), 13, Len(TextLine))
 								PrintLine(2, "<table border=" & Chr(34) & "0" & Chr(34) & " width=" & Chr(34) & "100%" & Chr(34) & ">")
 								PrintLine(2, "  <tr>")
 								PrintLine(2, "<td width=" & Chr(34) & "100%" & Chr(34) & "><strong>Nome Data " & NomeData & "</strong><br>")
-								PrintLine(2, "<strong>Database Name " & EsampioDAO & "</strong><br>")
-								PrintLine(2, "<strong>RecordSource " & OledbDB & "</strong></td>")
+								PrintLine(2, "<strong>Database Name " & DatabaseDao & "</strong><br>")
+								PrintLine(2, "<strong>RecordSource " & RecordSourceDao & "</strong></td>")
 								PrintLine(2, "</tr>")
 								PrintLine(2, "</table>")
 								' These are cleared after each table, so the next data control
 								' does not inherit the previous control's name or database.
-								OledbDB = ""
-								EsampioDAO = ""
+								RecordSourceDao = ""
+								DatabaseDao = ""
 								NomeData = ""
 								' e il database ADO
-							ElseIf Mid(Trim(CStr(TextLine)), 1, 22) = "Begin MSAdodcLib.Adodc" Then
+							ElseIf Mid(Trim(TextLine), 1, 22) = "Begin MSAdodcLib.Adodc" Then
 								If CreatoGruppoAdo = False Then
 									CreatoGruppoAdo = True
 									PrintLine(2, "        <br>")
@@ -244,21 +244,21 @@ Partial Friend Class SnapOK
 									PrintLine(2, "        <HR>")
 									PrintLine(2, "        <br>")
 								End If
-								DataSource = Trim(Mid(Trim(CStr(TextLine)), 23, Len(TextLine)))
-							ElseIf Mid(Trim(CStr(TextLine)), 1, 17) = "OLEDBString     =" Then
-								AdoRule = Trim(Mid(Trim(CStr(TextLine)), 19, Len(TextLine)))
-							ElseIf Mid(Trim(CStr(TextLine)), 1, 17) = "RecordSource    =" Then
-								Dataa = Mid(Trim(CStr(TextLine)), 19, Len(TextLine))
+								NomeAdodc = Trim(Mid(Trim(TextLine), 23, Len(TextLine)))
+							ElseIf Mid(Trim(TextLine), 1, 17) = "OLEDBString     =" Then
+								DatabaseAdo = Trim(Mid(Trim(TextLine), 19, Len(TextLine)))
+							ElseIf Mid(Trim(TextLine), 1, 17) = "RecordSource    =" Then
+								RecordSourceAdo = Mid(Trim(TextLine), 19, Len(TextLine))
 								PrintLine(2, "<table border=" & Chr(34) & "0" & Chr(34) & " width=" & Chr(34) & "100%" & Chr(34) & ">")
 								PrintLine(2, "  <tr>")
-								PrintLine(2, "<td width=" & Chr(34) & "100%" & Chr(34) & "><strong>Nome Data " & DataSource & "</strong><br>")
-								PrintLine(2, "<strong>Database Name " & AdoRule & "</strong><br>")
-								PrintLine(2, "<strong>RecordSource " & Dataa & "</strong></td>")
+								PrintLine(2, "<td width=" & Chr(34) & "100%" & Chr(34) & "><strong>Nome Data " & NomeAdodc & "</strong><br>")
+								PrintLine(2, "<strong>Database Name " & DatabaseAdo & "</strong><br>")
+								PrintLine(2, "<strong>RecordSource " & RecordSourceAdo & "</strong></td>")
 								PrintLine(2, "</tr>")
 								PrintLine(2, "</table>")
-								Dataa = ""
-								AdoRule = ""
-								DataSource = ""
+								RecordSourceAdo = ""
+								DatabaseAdo = ""
+								NomeAdodc = ""
 							End If
 							' This ends the designer block. The first Attribute line raises
 							' StartLine from 5 to 6, the check below then moves it to 7, and code
@@ -266,28 +266,28 @@ Partial Friend Class SnapOK
 							' an Attribute starting in column one counts.
 							If Mid(TextLine, 1, 9) = "Attribute" Then
 								StartLine = StartLine + 1
-								SkipLine = CInt(0)
-							ElseIf StartLine = 5 And Mid(Trim(CStr(TextLine)), 1, 15) = "Option Explicit" Then
+								SkipLine = 0
+							ElseIf StartLine = 5 And Mid(Trim(TextLine), 1, 15) = "Option Explicit" Then
 								StartLine = StartLine + 1
-								SkipLine = CInt(1)
+								SkipLine = 1
 							End If
 							If StartLine = 6 Then
 								StartLine = 7
-								SkipLine = CInt(1)
+								SkipLine = 1
 							End If
 						End If
 						' From state 7 every later line is scanned. Lines starting with "attribute
 						' vb", in any case, are left out of the listing.
 						If StartLine = 7 And LCase(Mid(TextLine, 1, 12)) <> "attribute vb" Then
-							If ProgrammazioneOrientata = False Then
-								ProgrammazioneOrientata = True
+							If CreatoGruppoProcedure = False Then
+								CreatoGruppoProcedure = True
 								PrintLine(2, "        <br>")
 								PrintLine(2, "        <HR>")
 								PrintLine(2, "      <b><font size=" & Chr(34) & "3" & Chr(34) & ">&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;Procedure interne</font><br>")
 								PrintLine(2, "        <HR>")
 								PrintLine(2, "        <br>")
 							End If
-							TextLine = Trim(CStr(TextLine))
+							TextLine = Trim(TextLine)
 							' Only declarations that start with Private or Public are listed.
 							' Friend, Static, Property and declarations with no modifier are not
 							' shown.
@@ -320,9 +320,9 @@ Partial Friend Class SnapOK
 							End If
 						End If
 					Loop 
-					' TrovataOption is set only when a Begin VB.Menu line is found, so this
+					' TrovatoMenu is set only when a Begin VB.Menu line is found, so this
 					' message marks pages with no menus.
-					If TrovataOption = False Then
+					If TrovatoMenu = False Then
 						PrintLine(2, "  <tr>")
 						PrintLine(2, "    <td width=" & Chr(34) & "100%" & Chr(34) & "><p align=" & Chr(34) & "center" & Chr(34) & "><big><strong>nella presente&nbsp; procedura non sono stati rilevati menù</strong></big></td>")
 						PrintLine(2, "  </tr>")
@@ -338,16 +338,16 @@ Partial Friend Class SnapOK
 							PrintLine(2, "  <tr>")
 							PrintLine(2, "    <td width=" & Chr(34) & "100%" & Chr(34) & "><p align=" & Chr(34) & "left" & Chr(34) & "><big><strong>")
 							Do 
-								ExitSub = InStr(1, MnuForm, Chr(13), CompareMethod.Binary)
-								If ExitSub > 0 Then
-									X = Mid(MnuForm, 1, ExitSub - 1)
+								Posizione = InStr(1, MnuForm, Chr(13), CompareMethod.Binary)
+								If Posizione > 0 Then
+									X = Mid(MnuForm, 1, Posizione - 1)
 									' Shorter entries are padded to 54 characters before the extra
 									' break, for example "    FRMMAIN<br>" (15 characters) gets 39
 									' spaces.
 									If Len(X) < 54 Then
 										X = X & Space(54 - Len(X)) & "<br> "
 									End If
-									MnuForm = Mid(MnuForm, ExitSub + 1, Len(MnuForm))
+									MnuForm = Mid(MnuForm, Posizione + 1, Len(MnuForm))
 								Else
 									Exit Do
 								End If
@@ -374,18 +374,18 @@ Partial Friend Class SnapOK
 		
 		' Only images missing from the output folder are copied, so existing copies are never
 		' overwritten. The names match those referenced in the pages, ignoring case.
-		If (Dir1.Path <> My.Application.Info.DirectoryPath) Or (Indice <> My.Application.Info.DirectoryPath) Then
-			If Len(Dir(Indice & "\p2.gif", FileAttribute.Normal)) = 0 Then
-				FileCopy(My.Application.Info.DirectoryPath & "\p2.gif", Indice & "\p2.gif")
+		If (Dir1.Path <> My.Application.Info.DirectoryPath) Or (Cartella <> My.Application.Info.DirectoryPath) Then
+			If Len(Dir(Cartella & "\p2.gif", FileAttribute.Normal)) = 0 Then
+				FileCopy(My.Application.Info.DirectoryPath & "\p2.gif", Cartella & "\p2.gif")
 			End If
-			If Len(Dir(Indice & "\lorrovia.gif", FileAttribute.Normal)) = 0 Then
-				FileCopy(My.Application.Info.DirectoryPath & "\lorrovia.gif", Indice & "\lorrovia.gif")
+			If Len(Dir(Cartella & "\lorrovia.gif", FileAttribute.Normal)) = 0 Then
+				FileCopy(My.Application.Info.DirectoryPath & "\lorrovia.gif", Cartella & "\lorrovia.gif")
 			End If
-			If Len(Dir(Indice & "\BLULETHR.GIF", FileAttribute.Normal)) = 0 Then
-				FileCopy(My.Application.Info.DirectoryPath & "\BLULETHR.GIF", Indice & "\BLULETHR.GIF")
+			If Len(Dir(Cartella & "\BLULETHR.GIF", FileAttribute.Normal)) = 0 Then
+				FileCopy(My.Application.Info.DirectoryPath & "\BLULETHR.GIF", Cartella & "\BLULETHR.GIF")
 			End If
-			If Len(Dir(Indice & "\home.GIF", FileAttribute.Normal)) = 0 Then
-				FileCopy(My.Application.Info.DirectoryPath & "\home.GIF", Indice & "\home.GIF")
+			If Len(Dir(Cartella & "\home.GIF", FileAttribute.Normal)) = 0 Then
+				FileCopy(My.Application.Info.DirectoryPath & "\home.GIF", Cartella & "\home.GIF")
 			End If
 			
 		End If
@@ -393,7 +393,7 @@ Partial Friend Class SnapOK
 		Label2.Text = ""
 		Label2.Refresh()
 		
-		CreaIndice(Indice)
+		CreaIndice(Cartella)
 		Progress.Visible = False
 		Progress.Value = 0
 		Exit Sub

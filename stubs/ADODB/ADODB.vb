@@ -30,10 +30,6 @@ Namespace ADODB
         adSearchForward = 1
     End Enum
 
-    Public Enum BookmarkEnum
-        adBookmarkCurrent = 0
-    End Enum
-
     Public Enum DataTypeEnum
         adEmpty = 0
         adInteger = 3
