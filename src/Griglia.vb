@@ -140,7 +140,7 @@ Errore1:
         If DataGridView1.Rows.Count > 1 And (System.DBNull.Value.Equals(DataGridView1.Rows(0).Cells(1).Value) = False) Then
             Dim RstStruttura As New Recordset
 
-            Dim accro As String
+            Dim Criterio As String
 
             RstStruttura.Open("SELECT Campi.* FROM Campi ORDER BY Campi.ID;", DBStruttura, CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockOptimistic)
             For I = 0 To DataGridView1.Rows.Count - 1
@@ -151,9 +151,9 @@ Errore1:
                 ' A row the user started in the new-row placeholder has no Id (Nothing): it is no
                 ' field of the structure.
                 If Not DataGridView1.Rows(I).IsNewRow And Not IsNothing(DataGridView1.Rows(I).Cells(1).Value) And (System.DBNull.Value.Equals(DataGridView1.Rows(I).Cells(1).Value) = False) Then
-                    accro = "Id = " & DataGridView1.Rows(I).Cells(1).Value
+                    Criterio = "Id = " & DataGridView1.Rows(I).Cells(1).Value
 
-                    RstStruttura.Find(accro, 0, SearchDirectionEnum.adSearchForward)
+                    RstStruttura.Find(Criterio, 0, SearchDirectionEnum.adSearchForward)
 
                     ' Only Ricerca, PrimaryKey, Index and Visualizza are written back. The name,
                     ' type, length and Contatore cells are for display only.

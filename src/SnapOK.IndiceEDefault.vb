@@ -3,8 +3,8 @@ Imports Microsoft.VisualBasic.Compatibility.VB6
 Partial Friend Class SnapOK
     Inherits System.Windows.Forms.Form
 
-    Private Sub CreaIndice(ByVal CmdBrowse As String)
-        Dim X, Z, N, RS
+    Private Sub CreaIndice(ByVal Cartella As String)
+        Dim X, Colonna2, Colonna1, Colonna3
         Dim Esiste As Boolean
         ' This local B hides the form field B, so the count starts at zero on every call and
         ' Cerca's use of the field is left alone.
@@ -14,13 +14,13 @@ Partial Friend Class SnapOK
         Dim I3 As Integer
         Dim Y
 
-        Esiste = Dir(CmdBrowse & "\Indice.Html") <> ""
+        Esiste = Dir(Cartella & "\Indice.Html") <> ""
         If Esiste = True Then
-            Kill(CmdBrowse & "\Indice.Html")
+            Kill(Cartella & "\Indice.Html")
         End If
         ' File number 2 must not already be open. The settings code uses 1 and the load code uses
         ' 4.
-        FileOpen(2, CmdBrowse & "\Indice.Html", OpenMode.Output)
+        FileOpen(2, Cartella & "\Indice.Html", OpenMode.Output)
         PrintLine(2, "<html>")
         PrintLine(2, "")
         PrintLine(2, "<head>")
@@ -71,15 +71,15 @@ Partial Friend Class SnapOK
         For Y = 0 To File1.Items.Count - 1
             If File1.GetSelected(Y) = True Then ' ciclo 2 scrive collegamenti a documentazione HTML
                 ' Drops the last four characters of the item, expected to be a dot and a
-                ' three-letter extension, so "Main.frm" links to "Main.Html" in CmdBrowse.
-                X = CmdBrowse & "\" & Mid(GetItemString(File1, Y), 1, Len(GetItemString(File1, Y)) - 4) & ".Html"
+                ' three-letter extension, so "Main.frm" links to "Main.Html" in Cartella.
+                X = Cartella & "\" & Mid(GetItemString(File1, Y), 1, Len(GetItemString(File1, Y)) - 4) & ".Html"
                 I3 = I3 + 1
                 If I3 <= N1 Then
-                    N = N & "<a href=" & Chr(34) & X & Chr(34) & ">" & GetItemString(File1, Y) & "<br>"
+                    Colonna1 = Colonna1 & "<a href=" & Chr(34) & X & Chr(34) & ">" & GetItemString(File1, Y) & "<br>"
                 ElseIf I3 > N1 And I3 <= N2 Then
-                    Z = Z & "<a href=" & Chr(34) & X & Chr(34) & ">" & GetItemString(File1, Y) & "<br>"
+                    Colonna2 = Colonna2 & "<a href=" & Chr(34) & X & Chr(34) & ">" & GetItemString(File1, Y) & "<br>"
                 Else
-                    RS = RS & "<a href=" & Chr(34) & X & Chr(34) & ">" & GetItemString(File1, Y) & "<br>"
+                    Colonna3 = Colonna3 & "<a href=" & Chr(34) & X & Chr(34) & ">" & GetItemString(File1, Y) & "<br>"
                 End If
             End If
         Next Y
@@ -97,16 +97,16 @@ Partial Friend Class SnapOK
         PrintLine(2, "     <td width=""30%""></td>")
         PrintLine(2, "   </tr>")
         PrintLine(2, "   <tr>")
-        PrintLine(2, "   <td valign=""top"" width=""30%"">" & N & "</a></td>")
+        PrintLine(2, "   <td valign=""top"" width=""30%"">" & Colonna1 & "</a></td>")
         PrintLine(2, "    <td width=""5%""></td>")
         ' With no file selected, N2 and N3 are never set and compare as zero, so only the first,
         ' empty cell is written.
         If N2 >= 1 Then
-            PrintLine(2, "  <td valign=""top"" width=""30%"">" & Z & "</a></td>")
+            PrintLine(2, "  <td valign=""top"" width=""30%"">" & Colonna2 & "</a></td>")
             PrintLine(2, "    <td width=""5%""></td>")
         End If
         If N3 >= 1 Then
-            PrintLine(2, "    <td valign=""top"" width=""30%"">" & RS & "</a></td>")
+            PrintLine(2, "    <td valign=""top"" width=""30%"">" & Colonna3 & "</a></td>")
             PrintLine(2, "  </tr>")
         End If
         PrintLine(2, "</table>")
@@ -120,8 +120,8 @@ Partial Friend Class SnapOK
         If Y = MsgBoxResult.Yes Then
             ' The path is quoted so folders with spaces reach Explorer intact. Shell does not
             ' wait, and the working directory goes back to Dir1.Path at once.
-            ChDir(CmdBrowse)
-            Y = Shell("Explorer " & Chr(34) & CmdBrowse & "\Indice.Html" & Chr(34), AppWinStyle.MaximizedFocus)
+            ChDir(Cartella)
+            Y = Shell("Explorer " & Chr(34) & Cartella & "\Indice.Html" & Chr(34), AppWinStyle.MaximizedFocus)
             ChDir(Dir1.Path)
         End If
 
@@ -188,18 +188,18 @@ Partial Friend Class SnapOK
             ' Any flag line other than exactly "OK" reads as off.
             If Stringa = "OK" Then
                 TogliComm = True
-                TogliCommenti.CheckState = 1
+                TogliCommenti.CheckState = CheckState.Checked
             Else
                 TogliComm = False
-                TogliCommenti.CheckState = 0
+                TogliCommenti.CheckState = CheckState.Unchecked
             End If
             Stringa = fDoc.ReadLine
             If Stringa = "OK" Then
                 Intestazione = True
-                Check1.CheckState = 1
+                Check1.CheckState = CheckState.Checked
             Else
                 Intestazione = False
-                Check1.CheckState = 0
+                Check1.CheckState = CheckState.Unchecked
             End If
             IntestazioneTesto = ""
             Text1.Text = ""
@@ -220,18 +220,18 @@ Partial Friend Class SnapOK
             Loop
             If Stringa = "OK" Then
                 SelProgetto = True
-                Check2.CheckState = 1
+                Check2.CheckState = CheckState.Checked
             Else
                 SelProgetto = False
-                Check2.CheckState = 0
+                Check2.CheckState = CheckState.Unchecked
             End If
             Stringa = fDoc.ReadLine
             If Stringa = "OK" Then
                 CopiaCodice = True
-                Check3.CheckState = 1
+                Check3.CheckState = CheckState.Checked
             Else
                 CopiaCodice = False
-                Check3.CheckState = 0
+                Check3.CheckState = CheckState.Unchecked
             End If
             Exit Do
         Loop
@@ -242,13 +242,13 @@ Partial Friend Class SnapOK
 
     End Sub
     Private Sub CreaDefault()
-        TogliCommenti.CheckState = 0
-        Check3.CheckState = 0
+        TogliCommenti.CheckState = CheckState.Unchecked
+        Check3.CheckState = CheckState.Unchecked
         FileOpen(1, My.Application.Info.DirectoryPath & "\" & "Default.ini", OpenMode.Output)
         TogliComm = False
         PrintLine(1, "KO")
         Intestazione = False
-        Check1.CheckState = 0
+        Check1.CheckState = CheckState.Unchecked
         PrintLine(1, "KO")
         IntestazioneTesto = ""
         ' Only the text box gets this template. The file stores an empty header line, and
@@ -271,7 +271,7 @@ Partial Friend Class SnapOK
         ' LeggiDefault skips this blank line, and the next "KO" ends the header.
         PrintLine(1, "")
         SelProgetto = False
-        Check2.CheckState = 0
+        Check2.CheckState = CheckState.Unchecked
         PrintLine(1, "KO")
         CopiaCodice = False
         PrintLine(1, "KO")
@@ -290,14 +290,14 @@ Partial Friend Class SnapOK
         ' Line order must match LeggiDefault: comments flag, header flag, header text, project
         ' flag, copy-code flag. The file is rewritten whole each time.
         FileOpen(1, My.Application.Info.DirectoryPath & "\" & "Default.ini", OpenMode.Output)
-        If TogliCommenti.CheckState = 1 Then
+        If TogliCommenti.CheckState = CheckState.Checked Then
             TogliComm = True
             PrintLine(1, "OK")
         Else
             TogliComm = False
             PrintLine(1, "KO")
         End If
-        If Check1.CheckState = 1 Then
+        If Check1.CheckState = CheckState.Checked Then
             Intestazione = True
             PrintLine(1, "OK")
         Else
@@ -311,14 +311,14 @@ Partial Friend Class SnapOK
             IntestazioneTesto = ""
             PrintLine(1, "")
         End If
-        If Check2.CheckState = 1 Then
+        If Check2.CheckState = CheckState.Checked Then
             SelProgetto = True
             PrintLine(1, "OK")
         Else
             SelProgetto = False
             PrintLine(1, "KO")
         End If
-        If Check3.CheckState = 1 Then
+        If Check3.CheckState = CheckState.Checked Then
             CopiaCodice = True
             PrintLine(1, "OK")
         Else

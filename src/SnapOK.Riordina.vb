@@ -13,7 +13,7 @@ Partial Friend Class SnapOK
 		BaseDati = New ADODB.Connection
 		BaseDati.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & My.Application.Info.DirectoryPath & "\Vocabolario.mdb;Mode=ReadWrite|Share Deny None;Persist Security Info=False"
 		BaseDati.Open()
-		Dim NomeFType As String
+		Dim ParolaChiave As String
 		Dim T As Object
 		Dim Db2 As ADODB.Recordset
 		Dim Cerca2, NomeSrc As String
@@ -48,10 +48,10 @@ Partial Friend Class SnapOK
 				FileOpen(2, Destinazione, OpenMode.Output)
 				
 				Cerca2 = ""
-				Dim Articolo As Object
-				Articolo = 0
-				Dim Identico As Boolean
-				Dim Indice, Articolotemp As Integer
+				Dim Rientro As Object
+				Rientro = 0
+				Dim Trovato As Boolean
+				Dim Indice, RientroAssoluto As Integer
 				Indice = 0
 				Do Until EOF(1)
 					System.Windows.Forms.Application.DoEvents()
@@ -62,7 +62,7 @@ Partial Friend Class SnapOK
 					If Len(Trim(TextLine)) > 0 Then
 						' The cursor is rewound so the whole table is scanned for each line.
 						Db2.MoveFirst()
-						Identico = False
+						Trovato = False
 						' Every row is tested, so when several keywords match, the last one in Id
 						' order decides. A positive posiziona gives an absolute column; otherwise
 						' segno shifts the indent by 3 from the previous line.
@@ -75,41 +75,41 @@ Partial Friend Class SnapOK
 							If T > 1 AndAlso Mid(LCase(TextLine), T - 1, 1) Like "[a-z0-9_]" AndAlso LCase(Db2.Fields("Myitem").Value) Like "[a-z]*" Then T = 0
 							If T > 0 And LCase(Db2.Fields("Myitem").Value) = "if " And IfSuUnaRiga(TextLine) Then T = 0
 							If T > 0 Then
-								Identico = True
+								Trovato = True
 								If Db2.Fields("posiziona").Value > 0 Then
-									Articolo = Db2.Fields("posiziona").Value
-									NomeFType = LCase(Db2.Fields("Myitem").Value)
-									Articolotemp = Articolo
+									Rientro = Db2.Fields("posiziona").Value
+									ParolaChiave = LCase(Db2.Fields("Myitem").Value)
+									RientroAssoluto = Rientro
 								Else
 									
 									
 									If Db2.Fields("segno").Value = "+" Then
-										Articolo = Indice + 3
+										Rientro = Indice + 3
 										
 									ElseIf Db2.Fields("segno").Value = "-" Then 
-										Articolo = Indice - 3
+										Rientro = Indice - 3
 									End If
 								End If
 							End If
 							Db2.MoveNext()
 						Loop 
-						If Not Identico Then
-							Indice = Articolotemp + 5
+						If Not Trovato Then
+							Indice = RientroAssoluto + 5
 						End If
 						
 						If Indice < 3 Then
 							Indice = 3
 						End If
 						
-						If Articolo < 3 Then
-							Articolo = 3
+						If Rientro < 3 Then
+							Rientro = 3
 						End If
 						
-						' The final indent always comes from Articolo, at least 3 spaces. Articolo
+						' The final indent always comes from Rientro, at least 3 spaces. Rientro
 						' carries over between lines, so an unmatched line keeps the previous
 						' line's indent. For example, if the previous line is at 6 and a "+" entry
 						' matches, the line goes to 9.
-						Indice = Articolo
+						Indice = Rientro
 						PrintLine(2, Space(Indice) & TextLine)
 						
 					Else

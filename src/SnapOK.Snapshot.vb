@@ -5,7 +5,7 @@ Imports Microsoft.VisualBasic.Compatibility
 Partial Friend Class SnapOK
 	Inherits System.Windows.Forms.Form
 	Public Sub mnusnap_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnusnap.Click
-		Dim Colonne, Riga, Contacar As Object
+		Dim Colonne, Riga, NumeroRighe As Object
         Dim A As Integer
         Dim StringaProcedure As String
 		Dim StringaARiga As String
@@ -26,7 +26,7 @@ Partial Friend Class SnapOK
                 Riga = 0
                 SRiga = ""
                 Vettore = VB.Space(3)
-                Contacar = 0
+                NumeroRighe = 0
                 Criterio = "00"
                 ' The last four characters of the name are dropped, so "Main.frm" becomes
                 ' "Appoggio\Main.log".
@@ -38,7 +38,7 @@ Partial Friend Class SnapOK
                     Label2.Text = Sorgente
                     Label2.Refresh()
                     Do While Not EOF(1)
-                        Contacar = Contacar + 1
+                        NumeroRighe = NumeroRighe + 1
                         Stringa = LineInput(1)
                         Stringa = Trim(Stringa)
                         If Mid(Stringa, 1, 1) <> "'" Then
@@ -53,9 +53,9 @@ Partial Friend Class SnapOK
                         End If
                     Loop
                     FileClose(1)
-                    ' The second pass advances Progress once per line, so Contacar lines stay
+                    ' The second pass advances Progress once per line, so NumeroRighe lines stay
                     ' within Max. Example: 200 lines give Max 215.
-                    Progress.Max = Contacar + 15 ' possibile che ci siano errori lo aliviamo
+                    Progress.Max = NumeroRighe + 15 ' possibile che ci siano errori lo aliviamo
                     Progress.Min = 0
                     Progress.Value = 0
                     Me.Progress.Visible = True
@@ -100,12 +100,12 @@ Partial Friend Class SnapOK
                                 Colonne = 7
                                 Riga = 1
                                 'INSERISCO LA PARTE RELATIVA AL SNAP
-                                PrintLine(2, New Object(){Chr(15) & StrDup(55, "*")})
-                                PrintLine(2, New Object(){"*              Procedura by Mario Bianchi             *"})
-                                PrintLine(2, New Object(){"*              E-mail autore@esempio.example          *"})
-                                PrintLine(2, New Object(){"*                                                     *"})
+                                PrintLine(2, Chr(15) & StrDup(55, "*"))
+                                PrintLine(2, "*              Procedura by Mario Bianchi             *")
+                                PrintLine(2, "*              E-mail autore@esempio.example          *")
+                                PrintLine(2, "*                                                     *")
                                 If Len(StringaProcedure) > 0 Then
-                                    PrintLine(2, New Object(){"*  La procedura esegue i seguenti Form o procedure:   *"})
+                                    PrintLine(2, "*  La procedura esegue i seguenti Form o procedure:   *")
                                     Do 
                                         ' Every entry ends with Chr(13), so the loop exits only
                                         ' after the last entry has been printed.
@@ -124,14 +124,14 @@ Partial Friend Class SnapOK
                                         Else
                                             Exit Do
                                         End If
-                                        PrintLine(2, New Object(){StringaARiga})
+                                        PrintLine(2, StringaARiga)
                                     Loop 
                                 End If
-                                PrintLine(2, New Object(){StrDup(55, "*")})
+                                PrintLine(2, StrDup(55, "*"))
                                 ' Today and TimeOfDay are turned to text in the current culture's
                                 ' format.
-                                PrintLine(2, New Object(){"              ... " & Today & " - " & TimeOfDay})
-                                PrintLine(2, New Object(){""})
+                                PrintLine(2, "              ... " & Today & " - " & TimeOfDay)
+                                PrintLine(2, "")
                             End If
                         End If
                         If Colonne = 7 Then 
@@ -147,43 +147,43 @@ Partial Friend Class SnapOK
                                 FileOpen(2, Destinazione, OpenMode.Output)
                                 ' CheckState 1 is Checked. The text becomes the first line of the
                                 ' truncated log.
-                                If Check1.CheckState = 1 Then
+                                If Check1.CheckState = CheckState.Checked Then
                                     If Len(Text1.Text) > 0 Then
-                                        PrintLine(2, New Object(){Text1.Text})
+                                        PrintLine(2, Text1.Text)
                                     End If
                                 End If
                             ElseIf LCase(Mid(TextLine, 1, 12)) = "private type" Or LCase(Mid(TextLine, 1, 11)) = "public type" Then 
-                                PrintLine(2, New Object(){Space(Len(SRiga) + Len(Vettore)) & StrDup(101, "*")})
-                                PrintLine(2, New Object(){Space(Len(SRiga) + Len(Vettore)) & "*" & Space(99) & "*"})
-                                PrintLine(2, New Object(){SRiga & Space(Len(SRiga) + Len(Vettore)) & "  " & TextLine})
-                                PrintLine(2, New Object(){Space(Len(SRiga) + Len(Vettore)) & "*" & Space(99) & "*"})
-                                PrintLine(2, New Object(){Space(Len(SRiga) + Len(Vettore)) & StrDup(101, "*")})
+                                PrintLine(2, Space(Len(SRiga) + Len(Vettore)) & StrDup(101, "*"))
+                                PrintLine(2, Space(Len(SRiga) + Len(Vettore)) & "*" & Space(99) & "*")
+                                PrintLine(2, SRiga & Space(Len(SRiga) + Len(Vettore)) & "  " & TextLine)
+                                PrintLine(2, Space(Len(SRiga) + Len(Vettore)) & "*" & Space(99) & "*")
+                                PrintLine(2, Space(Len(SRiga) + Len(Vettore)) & StrDup(101, "*"))
                             ElseIf LCase(Mid(TextLine, 1, 11)) = "private sub" Or LCase(Mid(TextLine, 1, 10)) = "public sub" Or LCase(Mid(TextLine, 1, 3)) = "sub" Then 
                                 Criterio = Criterio & "01"
                                 ' Each procedure head restarts the rails at 3 spaces, so nesting
                                 ' never carries over from the previous procedure.
                                 Vettore = Space(3)
-                                PrintLine(2, New Object(){Space(Len(SRiga) + Len(Vettore)) & StrDup(101, "*")})
-                                PrintLine(2, New Object(){Space(Len(SRiga) + Len(Vettore)) & "*" & Space(99) & "*"})
-                                PrintLine(2, New Object(){SRiga & Space(Len(SRiga) + Len(Vettore)) & "  " & TextLine})
-                                PrintLine(2, New Object(){Space(Len(SRiga) + Len(Vettore)) & "*" & Space(99) & "*"})
-                                PrintLine(2, New Object(){Space(Len(SRiga) + Len(Vettore)) & StrDup(101, "*")})
+                                PrintLine(2, Space(Len(SRiga) + Len(Vettore)) & StrDup(101, "*"))
+                                PrintLine(2, Space(Len(SRiga) + Len(Vettore)) & "*" & Space(99) & "*")
+                                PrintLine(2, SRiga & Space(Len(SRiga) + Len(Vettore)) & "  " & TextLine)
+                                PrintLine(2, Space(Len(SRiga) + Len(Vettore)) & "*" & Space(99) & "*")
+                                PrintLine(2, Space(Len(SRiga) + Len(Vettore)) & StrDup(101, "*"))
                             ElseIf LCase(Mid(TextLine, 1, 16)) = "private function" Or LCase(Mid(TextLine, 1, 15)) = "public function" Or LCase(Mid(TextLine, 1, 8)) = "function" Then 
                                 Criterio = Criterio & "02"
                                 Vettore = Space(3)
-                                PrintLine(2, New Object(){Space(Len(SRiga) + Len(Vettore)) & StrDup(101, "*")})
-                                PrintLine(2, New Object(){Space(Len(SRiga) + Len(Vettore)) & "*" & Space(99) & "*"})
-                                PrintLine(2, New Object(){SRiga & Space(Len(SRiga) + Len(Vettore)) & "  " & TextLine})
-                                PrintLine(2, New Object(){Space(Len(SRiga) + Len(Vettore)) & "*" & Space(99) & "*"})
-                                PrintLine(2, New Object(){Space(Len(SRiga) + Len(Vettore)) & StrDup(101, "*")})
+                                PrintLine(2, Space(Len(SRiga) + Len(Vettore)) & StrDup(101, "*"))
+                                PrintLine(2, Space(Len(SRiga) + Len(Vettore)) & "*" & Space(99) & "*")
+                                PrintLine(2, SRiga & Space(Len(SRiga) + Len(Vettore)) & "  " & TextLine)
+                                PrintLine(2, Space(Len(SRiga) + Len(Vettore)) & "*" & Space(99) & "*")
+                                PrintLine(2, Space(Len(SRiga) + Len(Vettore)) & StrDup(101, "*"))
                             ElseIf LCase(Mid(TextLine, 1, 8)) = "property" Or LCase(Mid(TextLine, 1, 15)) = "public property" Or LCase(Mid(TextLine, 1, 15)) = "friend property" Then 
                                 Criterio = Criterio & "11"
                                 Vettore = Space(3)
-                                PrintLine(2, New Object(){Space(Len(SRiga) + Len(Vettore)) & StrDup(101, "*")})
-                                PrintLine(2, New Object(){Space(Len(SRiga) + Len(Vettore)) & "*" & Space(99) & "*"})
-                                PrintLine(2, New Object(){SRiga & Space(Len(SRiga) + Len(Vettore)) & "  " & TextLine})
-                                PrintLine(2, New Object(){Space(Len(SRiga) + Len(Vettore)) & "*" & Space(99) & "*"})
-                                PrintLine(2, New Object(){Space(Len(SRiga) + Len(Vettore)) & StrDup(101, "*")})
+                                PrintLine(2, Space(Len(SRiga) + Len(Vettore)) & StrDup(101, "*"))
+                                PrintLine(2, Space(Len(SRiga) + Len(Vettore)) & "*" & Space(99) & "*")
+                                PrintLine(2, SRiga & Space(Len(SRiga) + Len(Vettore)) & "  " & TextLine)
+                                PrintLine(2, Space(Len(SRiga) + Len(Vettore)) & "*" & Space(99) & "*")
+                                PrintLine(2, Space(Len(SRiga) + Len(Vettore)) & StrDup(101, "*"))
                             ElseIf LCase(Mid(TextLine, 1, 3)) = "if " And Not IfSuUnaRiga(TextLine) Then 
                                 ' Only a block If gets here: a single-line If opens no block and goes
                                 ' out as a plain line below.
@@ -194,16 +194,16 @@ Partial Friend Class SnapOK
                                 ' 6 until the matching End If prints its closing marker and strips
                                 ' back to 3.
                                 Vettore = Vettore & Chr(218) & Chr(196) & ">"
-                                PrintLine(2, New Object(){SRiga & Vettore & TextLine})
+                                PrintLine(2, SRiga & Vettore & TextLine)
                                 Vettore = Mid(Vettore, 1, Len(Vettore) - 3) & Chr(179) & Space(2)
                             ElseIf LCase(Mid(TextLine, 1, 5)) = "else " Or LCase(Mid(TextLine, 1, 4)) = "else" Or LCase(Mid(TextLine, 1, 7)) = "elseif " Then 
                                 Vettore = Mid(Vettore, 1, Len(Vettore) - 3) & Chr(195) & Chr(196) & ">"
-                                PrintLine(2, New Object(){SRiga & Vettore & TextLine})
+                                PrintLine(2, SRiga & Vettore & TextLine)
                                 Vettore = Mid(Vettore, 1, Len(Vettore) - 3) & Chr(179) & Space(2)
                                 If Len(Vettore) < 3 Then Vettore = Vettore & Space(3 - Len(Vettore))
                             ElseIf LCase(Mid(TextLine, 1, 6)) = "end if" Then 
                                 Vettore = Mid(Vettore, 1, Len(Vettore) - 3) & Chr(192) & Chr(196) & ">"
-                                PrintLine(2, New Object(){SRiga & Vettore & TextLine})
+                                PrintLine(2, SRiga & Vettore & TextLine)
                                 ' Stripping only when at least 3 characters remain keeps the Mid
                                 ' length from going negative. The padding keeps Vettore at 3 or
                                 ' more characters for the next replace.
@@ -212,31 +212,31 @@ Partial Friend Class SnapOK
                             ElseIf LCase(Mid(TextLine, 1, 4)) = "#if " Then 
                                 Criterio = Criterio & "04"
                                 Vettore = Vettore & Chr(218) & Chr(196) & ">"
-                                PrintLine(2, New Object(){SRiga & Vettore & TextLine})
+                                PrintLine(2, SRiga & Vettore & TextLine)
                                 Vettore = Mid(Vettore, 1, Len(Vettore) - 3) & Chr(179) & Space(2)
                             ElseIf LCase(Mid(TextLine, 1, 6)) = "#else " Or LCase(Mid(TextLine, 1, 5)) = "#else" Or LCase(Mid(TextLine, 1, 4)) = "else" Or LCase(Mid(TextLine, 1, 8)) = "#elseif " Then 
                                 Vettore = Mid(Vettore, 1, Len(Vettore) - 3) & Chr(195) & Chr(196) & ">"
-                                PrintLine(2, New Object(){SRiga & Vettore & TextLine})
+                                PrintLine(2, SRiga & Vettore & TextLine)
                                 Vettore = Mid(Vettore, 1, Len(Vettore) - 3) & Chr(179) & Space(2)
                             ElseIf LCase(Mid(TextLine, 1, 7)) = "#end if" Then 
                                 Vettore = Mid(Vettore, 1, Len(Vettore) - 3) & Chr(192) & Chr(196) & ">"
-                                PrintLine(2, New Object(){SRiga & Vettore & TextLine})
+                                PrintLine(2, SRiga & Vettore & TextLine)
                                 If Len(Vettore) >= 3 Then Vettore = Mid(Vettore, 1, Len(Vettore) - 3)
                                 If Len(Vettore) < 3 Then Vettore = Vettore & Space(3 - Len(Vettore))
                             ElseIf LCase(Mid(TextLine, 1, 4)) = "for " Or LCase(Mid(TextLine, 1, 8)) = "for each" Then 
                                 Criterio = Criterio & "05"
                                 Vettore = Vettore & Chr(201) & Chr(205) & ">"
-                                PrintLine(2, New Object(){SRiga & Vettore & TextLine})
+                                PrintLine(2, SRiga & Vettore & TextLine)
                                 Vettore = Mid(Vettore, 1, Len(Vettore) - 3) & Chr(186) & Space(2)
                             ElseIf LCase(Mid(TextLine, 1, 4)) = "next" Then 
                                 Vettore = Mid(Vettore, 1, Len(Vettore) - 3) & Chr(200) & Chr(205) & ">"
-                                PrintLine(2, New Object(){SRiga & Vettore & TextLine})
+                                PrintLine(2, SRiga & Vettore & TextLine)
                                 If Len(Vettore) >= 3 Then Vettore = Mid(Vettore, 1, Len(Vettore) - 3)
                                 If Len(Vettore) < 3 Then Vettore = Vettore & Space(3 - Len(Vettore))
                             ElseIf LCase(Mid(TextLine, 1, 5)) = "with " Then 
                                 Criterio = Criterio & "06"
                                 Vettore = Vettore & Chr(218) & Chr(196) & ">"
-                                PrintLine(2, New Object(){SRiga & Vettore & TextLine})
+                                PrintLine(2, SRiga & Vettore & TextLine)
                                 Vettore = Mid(Vettore, 1, Len(Vettore) - 3) & Chr(179) & Space(2)
                             ElseIf LCase(Mid(TextLine, 1, 8)) = "end with" Then 
                                 ' End With guards both Mid calls and falls back to 3 spaces when
@@ -246,7 +246,7 @@ Partial Friend Class SnapOK
                                 Else
                                     Vettore = Space(3)
                                 End If
-                                PrintLine(2, New Object(){SRiga & Vettore & TextLine})
+                                PrintLine(2, SRiga & Vettore & TextLine)
                                 If Len(Vettore) >= 3 Then
                                     Vettore = Mid(Vettore, 1, Len(Vettore) - 3)
                                     If Len(Vettore) < 3 Then Vettore = Vettore & Space(3 - Len(Vettore))
@@ -256,15 +256,15 @@ Partial Friend Class SnapOK
                             ElseIf LCase(Mid(TextLine, 1, 12)) = "select case " Then 
                                 Criterio = Criterio & "07"
                                 Vettore = Vettore & Chr(218) & Chr(196) & ">"
-                                PrintLine(2, New Object(){SRiga & Vettore & TextLine})
+                                PrintLine(2, SRiga & Vettore & TextLine)
                                 Vettore = Mid(Vettore, 1, Len(Vettore) - 3) & Chr(179) & Space(2)
                             ElseIf LCase(Mid(TextLine, 1, 5)) = "case " Or LCase(Mid(TextLine, 1, 9)) = "case else" Then 
                                 Vettore = Mid(Vettore, 1, Len(Vettore) - 3) & Chr(195) & Chr(196) & ">"
-                                PrintLine(2, New Object(){SRiga & Vettore & TextLine})
+                                PrintLine(2, SRiga & Vettore & TextLine)
                                 Vettore = Mid(Vettore, 1, Len(Vettore) - 3) & Chr(179) & Space(2)
                             ElseIf LCase(Mid(TextLine, 1, 10)) = "end select" Then 
                                 Vettore = Mid(Vettore, 1, Len(Vettore) - 3) & Chr(192) & Chr(196) & ">"
-                                PrintLine(2, New Object(){SRiga & Vettore & TextLine})
+                                PrintLine(2, SRiga & Vettore & TextLine)
                                 If Len(Vettore) >= 3 Then Vettore = Mid(Vettore, 1, Len(Vettore) - 3)
                                 If Len(Vettore) < 3 Then Vettore = Vettore & Space(3 - Len(Vettore))
                             ElseIf LCase(Mid(TextLine, 1, 7)) = "end sub" Then
@@ -274,58 +274,58 @@ Partial Friend Class SnapOK
                                 ' warning goes out before the line, and the rails are then
                                 ' blanked.
                                 If Len(Trim(Vettore)) <> 0 Then
-                                    PrintLine(2, New Object(){Space(Len(SRiga)) & "######  Errore generico - Manca uno o più elementi di chiusura ENDIF - Loop, Next ... ect"})
+                                    PrintLine(2, Space(Len(SRiga)) & "######  Errore generico - Manca uno o più elementi di chiusura ENDIF - Loop, Next ... ect")
                                 End If
                                 Vettore = Space(Len(Vettore))
-                                PrintLine(2, New Object(){SRiga & Vettore & TextLine})
+                                PrintLine(2, SRiga & Vettore & TextLine)
                                 Vettore = ""
                             ElseIf LCase(Mid(TextLine, 1, 12)) = "end function" Then 
                                 Criterio = Criterio & "10"
                                 If Len(Trim(Vettore)) <> 0 Then
-                                    PrintLine(2, New Object(){Space(Len(SRiga)) & "######  Errore generico - Manca uno o più elementi di chiusura ENDIF - Loop, Next ... ect"})
+                                    PrintLine(2, Space(Len(SRiga)) & "######  Errore generico - Manca uno o più elementi di chiusura ENDIF - Loop, Next ... ect")
                                 End If
                                 Vettore = Space(Len(Vettore))
-                                PrintLine(2, New Object(){SRiga & Vettore & TextLine})
+                                PrintLine(2, SRiga & Vettore & TextLine)
                                 Vettore = Space(3)
                             ElseIf LCase(Mid(TextLine, 1, 12)) = "end property" Then 
                                 Criterio = Criterio & "12"
                                 If Len(Trim(Vettore)) <> 0 Then
-                                    PrintLine(2, New Object(){Space(Len(SRiga)) & "######  Errore generico - Manca uno o più elementi di chiusura ENDIF - Loop, Next ... ect"})
+                                    PrintLine(2, Space(Len(SRiga)) & "######  Errore generico - Manca uno o più elementi di chiusura ENDIF - Loop, Next ... ect")
                                 End If
                                 Vettore = Space(Len(Vettore))
-                                PrintLine(2, New Object(){SRiga & Vettore & TextLine})
+                                PrintLine(2, SRiga & Vettore & TextLine)
                                 Vettore = Space(3)
                             ElseIf LCase(Mid(TextLine, 1, 3)) = "end" And LCase(Mid(TextLine, 1, 6)) <> "end if" And LCase(Mid(TextLine, 1, 7)) <> "end sub" And LCase(Mid(TextLine, 1, 8)) <> "end with" And LCase(Mid(TextLine, 1, 10)) <> "end select" Then 
-                                PrintLine(2, New Object(){SRiga & Vettore & TextLine})
+                                PrintLine(2, SRiga & Vettore & TextLine)
                             ElseIf LCase(Mid(TextLine, 1, 3)) = "do " Or LCase(Mid(TextLine, 1, 2)) = "do" And Len(TextLine) = 2 Or LCase(Mid(TextLine, 1, 5)) = "while" Then 
                                 Criterio = Criterio & "09"
                                 Vettore = Vettore & Chr(201) & Chr(205) & ">"
-                                PrintLine(2, New Object(){SRiga & Vettore & TextLine})
+                                PrintLine(2, SRiga & Vettore & TextLine)
                                 Vettore = Mid(Vettore, 1, Len(Vettore) - 3) & Chr(186) & Space(2)
                             ElseIf LCase(Mid(TextLine, 1, 4)) = "loop" Or LCase(Mid(TextLine, 1, 4)) = "wend" Then 
                                 Vettore = Mid(Vettore, 1, Len(Vettore) - 3) & Chr(200) & Chr(205) & ">"
-                                PrintLine(2, New Object(){SRiga & Vettore & TextLine})
+                                PrintLine(2, SRiga & Vettore & TextLine)
                                 If Len(Vettore) >= 3 Then Vettore = Mid(Vettore, 1, Len(Vettore) - 3)
                                 If Len(Vettore) < 3 Then Vettore = Vettore & Space(3 - Len(Vettore))
                             ElseIf LCase(Mid(TextLine, 1, 7)) = "exit do" Then 
                                 'Riporto la riga così com'è
-                                PrintLine(2, New Object(){SRiga & LeggiVett(Vettore) & TextLine})
+                                PrintLine(2, SRiga & LeggiVett(Vettore) & TextLine)
                             ElseIf LCase(Mid(TextLine, 1, 8)) = "exit for" Then 
                                 'Riporto la riga così com'è
-                                PrintLine(2, New Object(){SRiga & LeggiVett(Vettore) & TextLine})
+                                PrintLine(2, SRiga & LeggiVett(Vettore) & TextLine)
                             ElseIf LCase(Mid(TextLine, 1, 8)) = "exit sub" Then 
                                 'Riporto la riga così com'è
-                                PrintLine(2, New Object(){SRiga & LeggiVett(Vettore) & TextLine})
+                                PrintLine(2, SRiga & LeggiVett(Vettore) & TextLine)
                             ElseIf Mid(TextLine, 1, 2) <> "'*" Then 
                                 ' With TogliCommenti checked, lines starting with an apostrophe
                                 ' are dropped entirely, number and rails included.
-                                If TogliCommenti.CheckState = 1 Then
-                                    If Mid(Trim(TextLine), 1, 1) <> "'" Then PrintLine(2, New Object(){SRiga & Vettore & TextLine})
+                                If TogliCommenti.CheckState = CheckState.Checked Then
+                                    If Mid(Trim(TextLine), 1, 1) <> "'" Then PrintLine(2, SRiga & Vettore & TextLine)
                                 Else
-                                    PrintLine(2, New Object(){SRiga & Vettore & TextLine})
+                                    PrintLine(2, SRiga & Vettore & TextLine)
                                 End If
                             Else
-                                PrintLine(2, New Object(){SRiga & Vettore})
+                                PrintLine(2, SRiga & Vettore)
                             End If
                         End If
                     Loop 
