@@ -10,7 +10,7 @@ Partial Friend Class SnapOK
 	
 	Private Sub Check1_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Check1.CheckStateChanged
 		' CheckState 1 is Checked; the text box is editable only while the box is ticked.
-		If Check1.CheckState = 1 Then
+		If Check1.CheckState = CheckState.Checked Then
 			Text1.Enabled = True
 			Text1.Focus()
 		Else
@@ -35,9 +35,9 @@ Partial Friend Class SnapOK
 			I = MsgBox("Vuoi riordinare il Codice di tutti i form, moduli e classi presenti nel progetto" & Chr(13) & File1Leggi.Items(File1Leggi.SelectedIndex), MsgBoxStyle.YesNo + MsgBoxStyle.Information, "Identazione")
 		Else
 			' A selected project skips the confirmation and is treated as a Yes answer.
-			I = 6
+			I = MsgBoxResult.Yes
 		End If
-		If I = 6 Then
+		If I = MsgBoxResult.Yes Then
 			' Reordering runs before the snapshot step, and both run only on a Yes answer.
 			mnuRiordina_Click(mnuRiordina, New System.EventArgs())
 			mnusnap_Click(mnusnap, New System.EventArgs())
@@ -81,7 +81,7 @@ Partial Friend Class SnapOK
 			Exit Sub
 		End If
 		I = MsgBox("Confermi l'importazione e copia " & Chr(13) & "dei nuovi Form/moduli/Classi appena rigenerati ed identati?", MsgBoxStyle.YesNo + MsgBoxStyle.Information, "Conferma la sovrapposizione sugli originali?")
-		If I <> 6 Then Exit Sub
+		If I <> MsgBoxResult.Yes Then Exit Sub
 		' Creates the working folder if missing; a new, empty one gives nothing to copy.
 		If Dir(Dir1.Path & "\Appoggio", FileAttribute.Directory) = "" Then MkDir(Dir1.Path & "\Appoggio")
 		Progress.Visible = True

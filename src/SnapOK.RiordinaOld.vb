@@ -163,7 +163,7 @@ Partial Friend Class SnapOK
                         If Val = 6 Then 'Aggiunge la proprietà funzioni dell'oggetto appena creato
                             Val = 7
                             k = 1
-                            If Check1.CheckState = 1 Then
+                            If Check1.CheckState = CheckState.Checked Then
                                 If Len(Text1.Text) > 0 Then
                                     PrintLine(2, Text1.Text)
                                 End If
@@ -405,7 +405,7 @@ Partial Friend Class SnapOK
                             ' routine writes starts that way, so a file run through it again does
                             ' not get the banners twice.
                             If Mid(TextLine, 1, 2) <> "'*" Then
-                                If TogliCommenti.CheckState = 1 Then
+                                If TogliCommenti.CheckState = CheckState.Checked Then
                                     If Mid(Trim(TextLine), 1, 1) <> "'" Then
                                         PrintLine(2, SRiga & Vettore & Space(5) & TextLine)
                                     End If
@@ -462,10 +462,10 @@ SaltaRiga:
 
         Progress.Visible = False
 
-        I = 6
+        I = MsgBoxResult.Yes
 
         'Solo se si vuole esportare
-        If I = 6 Then
+        If I = MsgBoxResult.Yes Then
             Progress.Visible = True
             Progress.Max = File1.Items.Count + 10
             Progress.Value = 0
