@@ -44,9 +44,8 @@ Partial Friend Class ColoriNew
         Tempo.Enabled = False
         ' Label5.Text goes into the prompt as it stands; this handler does not update it.
         I = MsgBox("Vuoi selezionare questo colore" & vbCrLf & "RGB " & Label5.Text, MsgBoxStyle.Information + MsgBoxStyle.YesNo, "Colore selezionato")
-        ' 6 is MsgBoxResult.Yes. On Yes this handler leaves Tempo stopped; only a No turns it back
-        ' on.
-        If I = 6 Then
+        ' On Yes this handler leaves Tempo stopped; only a No turns it back on.
+        If I = vbYes Then
             ' The swatch's own sender and e are forwarded, so Button2_Click receives the swatch
             ' button as its sender, not Button2.
             Call Button2_Click(sender, e)
@@ -80,7 +79,7 @@ Partial Friend Class ColoriNew
         BackColor = _Colori_103.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbCrLf & "RGB " & Label5.Text, MsgBoxStyle.Information + MsgBoxStyle.YesNo, "Colore selezionato")
-        If I = 6 Then
+        If I = vbYes Then
             Call Button2_Click(sender, e)
         Else
             Tempo.Enabled = True
@@ -112,7 +111,7 @@ Partial Friend Class ColoriNew
         BackColor = _Colori_104.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbCrLf & "RGB " & Label5.Text, MsgBoxStyle.Information + MsgBoxStyle.YesNo, "Colore selezionato")
-        If I = 6 Then
+        If I = vbYes Then
             Call Button2_Click(sender, e)
         Else
             Tempo.Enabled = True
@@ -144,7 +143,7 @@ Partial Friend Class ColoriNew
         BackColor = _Colori_105.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbCrLf & "RGB " & Label5.Text, MsgBoxStyle.Information + MsgBoxStyle.YesNo, "Colore selezionato")
-        If I = 6 Then
+        If I = vbYes Then
             Call Button2_Click(sender, e)
         Else
             Tempo.Enabled = True
@@ -176,7 +175,7 @@ Partial Friend Class ColoriNew
         BackColor = _Colori_106.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbCrLf & "RGB " & Label5.Text, MsgBoxStyle.Information + MsgBoxStyle.YesNo, "Colore selezionato")
-        If I = 6 Then
+        If I = vbYes Then
             Call Button2_Click(sender, e)
         Else
             Tempo.Enabled = True
@@ -208,7 +207,7 @@ Partial Friend Class ColoriNew
         BackColor = _Colori_107.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbCrLf & "RGB " & Label5.Text, MsgBoxStyle.Information + MsgBoxStyle.YesNo, "Colore selezionato")
-        If I = 6 Then
+        If I = vbYes Then
             Call Button2_Click(sender, e)
         Else
             Tempo.Enabled = True
@@ -240,7 +239,7 @@ Partial Friend Class ColoriNew
         BackColor = _Colori_108.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbCrLf & "RGB " & Label5.Text, MsgBoxStyle.Information + MsgBoxStyle.YesNo, "Colore selezionato")
-        If I = 6 Then
+        If I = vbYes Then
             Call Button2_Click(sender, e)
         Else
             Tempo.Enabled = True
@@ -272,7 +271,7 @@ Partial Friend Class ColoriNew
         BackColor = _Colori_109.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbCrLf & "RGB " & Label5.Text, MsgBoxStyle.Information + MsgBoxStyle.YesNo, "Colore selezionato")
-        If I = 6 Then
+        If I = vbYes Then
             Call Button2_Click(sender, e)
         Else
             Tempo.Enabled = True
@@ -304,7 +303,7 @@ Partial Friend Class ColoriNew
         BackColor = _Colori_110.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbCrLf & "RGB " & Label5.Text, MsgBoxStyle.Information + MsgBoxStyle.YesNo, "Colore selezionato")
-        If I = 6 Then
+        If I = vbYes Then
             Call Button2_Click(sender, e)
         Else
             Tempo.Enabled = True
@@ -336,7 +335,7 @@ Partial Friend Class ColoriNew
         BackColor = _Colori_111.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbCrLf & "RGB " & Label5.Text, MsgBoxStyle.Information + MsgBoxStyle.YesNo, "Colore selezionato")
-        If I = 6 Then
+        If I = vbYes Then
             Call Button2_Click(sender, e)
         Else
             Tempo.Enabled = True
@@ -368,7 +367,7 @@ Partial Friend Class ColoriNew
         BackColor = _Colori_112.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbCrLf & "RGB " & Label5.Text, MsgBoxStyle.Information + MsgBoxStyle.YesNo, "Colore selezionato")
-        If I = 6 Then
+        If I = vbYes Then
             Call Button2_Click(sender, e)
         Else
             Tempo.Enabled = True
@@ -400,7 +399,7 @@ Partial Friend Class ColoriNew
         BackColor = _Colori_113.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbCrLf & "RGB " & Label5.Text, MsgBoxStyle.Information + MsgBoxStyle.YesNo, "Colore selezionato")
-        If I = 6 Then
+        If I = vbYes Then
             Call Button2_Click(sender, e)
         Else
             Tempo.Enabled = True
@@ -432,7 +431,7 @@ Partial Friend Class ColoriNew
         BackColor = _Colori_114.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbCrLf & "RGB " & Label5.Text, MsgBoxStyle.Information + MsgBoxStyle.YesNo, "Colore selezionato")
-        If I = 6 Then
+        If I = vbYes Then
             Call Button2_Click(sender, e)
         Else
             Tempo.Enabled = True
@@ -464,7 +463,7 @@ Partial Friend Class ColoriNew
         BackColor = _Colori_115.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbCrLf & "RGB " & Label5.Text, MsgBoxStyle.Information + MsgBoxStyle.YesNo, "Colore selezionato")
-        If I = 6 Then
+        If I = vbYes Then
             Call Button2_Click(sender, e)
         Else
             Tempo.Enabled = True
@@ -496,7 +495,7 @@ Partial Friend Class ColoriNew
         BackColor = _Colori_116.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbCrLf & "RGB " & Label5.Text, MsgBoxStyle.Information + MsgBoxStyle.YesNo, "Colore selezionato")
-        If I = 6 Then
+        If I = vbYes Then
             Call Button2_Click(sender, e)
         Else
             Tempo.Enabled = True
@@ -528,7 +527,7 @@ Partial Friend Class ColoriNew
         BackColor = _Colori_117.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbCrLf & "RGB " & Label5.Text, MsgBoxStyle.Information + MsgBoxStyle.YesNo, "Colore selezionato")
-        If I = 6 Then
+        If I = vbYes Then
             Call Button2_Click(sender, e)
         Else
             Tempo.Enabled = True
@@ -560,7 +559,7 @@ Partial Friend Class ColoriNew
         BackColor = _Colori_118.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbCrLf & "RGB " & Label5.Text, MsgBoxStyle.Information + MsgBoxStyle.YesNo, "Colore selezionato")
-        If I = 6 Then
+        If I = vbYes Then
             Call Button2_Click(sender, e)
         Else
             Tempo.Enabled = True
@@ -592,7 +591,7 @@ Partial Friend Class ColoriNew
         BackColor = _Colori_119.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbCrLf & "RGB " & Label5.Text, MsgBoxStyle.Information + MsgBoxStyle.YesNo, "Colore selezionato")
-        If I = 6 Then
+        If I = vbYes Then
             Call Button2_Click(sender, e)
         Else
             Tempo.Enabled = True
@@ -624,7 +623,7 @@ Partial Friend Class ColoriNew
         BackColor = _Colori_120.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbCrLf & "RGB " & Label5.Text, MsgBoxStyle.Information + MsgBoxStyle.YesNo, "Colore selezionato")
-        If I = 6 Then
+        If I = vbYes Then
             Call Button2_Click(sender, e)
         Else
             Tempo.Enabled = True

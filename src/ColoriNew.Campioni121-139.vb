@@ -30,10 +30,9 @@ Partial Class ColoriNew
         ' A modal MsgBox still pumps messages, so Tempo would keep ticking behind the prompt
         ' unless it is stopped first.
         Tempo.Enabled = False
-        ' 68 is 4 (Yes and No buttons) plus 64 (information icon). Chr(13) & Chr(10) breaks the
-        ' line before the RGB text. Label5 is not written in this handler, so the prompt shows
-        ' whatever it already holds.
-        I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " & Label5.Text, 68, "Colore selezionato")
+        ' Chr(13) & Chr(10) breaks the line before the RGB text. Label5 is not written in this
+        ' handler, so the prompt shows whatever it already holds.
+        I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " & Label5.Text, vbInformation + vbYesNo, "Colore selezionato")
         If I = vbYes Then
             ' The swatch is passed on as sender, not Button2. Any code in Button2_Click that looks
             ' at sender sees the swatch.
@@ -65,7 +64,7 @@ Partial Class ColoriNew
         Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex$(ColorTranslator.FromOle(V).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_122.BackColor
         Tempo.Enabled = False
-        I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " & Label5.Text, 68, "Colore selezionato")
+        I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " & Label5.Text, vbInformation + vbYesNo, "Colore selezionato")
         If I = vbYes Then
             Button2_Click(sender, e)
         Else
@@ -93,7 +92,7 @@ Partial Class ColoriNew
         Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex$(ColorTranslator.FromOle(V).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_123.BackColor
         Tempo.Enabled = False
-        I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " & Label5.Text, 68, "Colore selezionato")
+        I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " & Label5.Text, vbInformation + vbYesNo, "Colore selezionato")
         If I = vbYes Then
             Button2_Click(sender, e)
         Else
@@ -121,7 +120,7 @@ Partial Class ColoriNew
         Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex$(ColorTranslator.FromOle(V).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_124.BackColor
         Tempo.Enabled = False
-        I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " & Label5.Text, 68, "Colore selezionato")
+        I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " & Label5.Text, vbInformation + vbYesNo, "Colore selezionato")
         If I = vbYes Then
             Button2_Click(sender, e)
         Else
@@ -149,7 +148,7 @@ Partial Class ColoriNew
         Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex$(ColorTranslator.FromOle(V).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_125.BackColor
         Tempo.Enabled = False
-        I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " & Label5.Text, 68, "Colore selezionato")
+        I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " & Label5.Text, vbInformation + vbYesNo, "Colore selezionato")
         If I = vbYes Then
             Button2_Click(sender, e)
         Else
@@ -177,7 +176,7 @@ Partial Class ColoriNew
         Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex$(ColorTranslator.FromOle(V).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_126.BackColor
         Tempo.Enabled = False
-        I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " & Label5.Text, 68, "Colore selezionato")
+        I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " & Label5.Text, vbInformation + vbYesNo, "Colore selezionato")
         If I = vbYes Then
             Button2_Click(sender, e)
         Else
@@ -205,7 +204,7 @@ Partial Class ColoriNew
         Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex$(ColorTranslator.FromOle(V).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_127.BackColor
         Tempo.Enabled = False
-        I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " & Label5.Text, 68, "Colore selezionato")
+        I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " & Label5.Text, vbInformation + vbYesNo, "Colore selezionato")
         If I = vbYes Then
             Button2_Click(sender, e)
         Else
@@ -233,7 +232,7 @@ Partial Class ColoriNew
         Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex$(ColorTranslator.FromOle(V).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_128.BackColor
         Tempo.Enabled = False
-        I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " & Label5.Text, 68, "Colore selezionato")
+        I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " & Label5.Text, vbInformation + vbYesNo, "Colore selezionato")
         If I = vbYes Then
             Button2_Click(sender, e)
         Else
@@ -261,7 +260,7 @@ Partial Class ColoriNew
         Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex$(ColorTranslator.FromOle(V).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_129.BackColor
         Tempo.Enabled = False
-        I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " & Label5.Text, 68, "Colore selezionato")
+        I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " & Label5.Text, vbInformation + vbYesNo, "Colore selezionato")
         If I = vbYes Then
             Button2_Click(sender, e)
         Else
@@ -289,7 +288,7 @@ Partial Class ColoriNew
         Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex$(ColorTranslator.FromOle(V).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_130.BackColor
         Tempo.Enabled = False
-        I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " & Label5.Text, 68, "Colore selezionato")
+        I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " & Label5.Text, vbInformation + vbYesNo, "Colore selezionato")
         If I = vbYes Then
             Button2_Click(sender, e)
         Else
@@ -317,7 +316,7 @@ Partial Class ColoriNew
         Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex$(ColorTranslator.FromOle(V).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_131.BackColor
         Tempo.Enabled = False
-        I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " & Label5.Text, 68, "Colore selezionato")
+        I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " & Label5.Text, vbInformation + vbYesNo, "Colore selezionato")
         If I = vbYes Then
             Button2_Click(sender, e)
         Else
@@ -345,7 +344,7 @@ Partial Class ColoriNew
         Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex$(ColorTranslator.FromOle(V).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_132.BackColor
         Tempo.Enabled = False
-        I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " & Label5.Text, 68, "Colore selezionato")
+        I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " & Label5.Text, vbInformation + vbYesNo, "Colore selezionato")
         If I = vbYes Then
             Button2_Click(sender, e)
         Else
@@ -373,7 +372,7 @@ Partial Class ColoriNew
         Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex$(ColorTranslator.FromOle(V).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_133.BackColor
         Tempo.Enabled = False
-        I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " & Label5.Text, 68, "Colore selezionato")
+        I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " & Label5.Text, vbInformation + vbYesNo, "Colore selezionato")
         If I = vbYes Then
             Button2_Click(sender, e)
         Else
@@ -401,7 +400,7 @@ Partial Class ColoriNew
         Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex$(ColorTranslator.FromOle(V).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_134.BackColor
         Tempo.Enabled = False
-        I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " & Label5.Text, 68, "Colore selezionato")
+        I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " & Label5.Text, vbInformation + vbYesNo, "Colore selezionato")
         If I = vbYes Then
             Button2_Click(sender, e)
         Else
@@ -429,7 +428,7 @@ Partial Class ColoriNew
         Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex$(ColorTranslator.FromOle(V).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_135.BackColor
         Tempo.Enabled = False
-        I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " & Label5.Text, 68, "Colore selezionato")
+        I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " & Label5.Text, vbInformation + vbYesNo, "Colore selezionato")
         If I = vbYes Then
             Button2_Click(sender, e)
         Else
@@ -457,7 +456,7 @@ Partial Class ColoriNew
         Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex$(ColorTranslator.FromOle(V).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_136.BackColor
         Tempo.Enabled = False
-        I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " & Label5.Text, 68, "Colore selezionato")
+        I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " & Label5.Text, vbInformation + vbYesNo, "Colore selezionato")
         If I = vbYes Then
             Button2_Click(sender, e)
         Else
@@ -485,7 +484,7 @@ Partial Class ColoriNew
         Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex$(ColorTranslator.FromOle(V).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_137.BackColor
         Tempo.Enabled = False
-        I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " & Label5.Text, 68, "Colore selezionato")
+        I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " & Label5.Text, vbInformation + vbYesNo, "Colore selezionato")
         If I = vbYes Then
             Button2_Click(sender, e)
         Else
@@ -513,7 +512,7 @@ Partial Class ColoriNew
         Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex$(ColorTranslator.FromOle(V).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_138.BackColor
         Tempo.Enabled = False
-        I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " & Label5.Text, 68, "Colore selezionato")
+        I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " & Label5.Text, vbInformation + vbYesNo, "Colore selezionato")
         If I = vbYes Then
             Button2_Click(sender, e)
         Else
@@ -541,7 +540,7 @@ Partial Class ColoriNew
         Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex$(ColorTranslator.FromOle(V).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_139.BackColor
         Tempo.Enabled = False
-        I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " & Label5.Text, 68, "Colore selezionato")
+        I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " & Label5.Text, vbInformation + vbYesNo, "Colore selezionato")
         If I = vbYes Then
             Button2_Click(sender, e)
         Else

@@ -11,7 +11,7 @@ Partial Friend Class ColoriNew
     ''' asking for confirmation. They are not reset when the user answers No.
     ''' </summary>
     Private Sub _Colori_140_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles _Colori_140.Click
-        Dim [Handles] As Object
+        Dim ColoreDecimale As Object
         Dim Rgb As Long
         Dim Red As Long
         Dim HSL As Long
@@ -24,23 +24,23 @@ Partial Friend Class ColoriNew
         Rgb = 0
         HSL = 0
 
-        ' [Handles] is an Object, so the And and Hex calls below are resolved at run time. This
+        ' ColoreDecimale is an Object, so the And and Hex calls below are resolved at run time. This
         ' depends on Option Strict Off.
-        [Handles] = System.Drawing.ColorTranslator.ToOle(_Colori_140.BackColor)
+        ColoreDecimale = System.Drawing.ColorTranslator.ToOle(_Colori_140.BackColor)
         ' ToOle keeps no alpha for ordinary colours, so the high byte is non-zero only for a
         ' system colour, which comes back as &H80000000 Or its index. For example,
         ' SystemColors.Control gives &H8000000F. Without this branch the hex text would show that
         ' flag word instead of an RGB value.
-        If ([Handles] And &HFF000000) <> 0 Then
+        If (ColoreDecimale And &HFF000000) <> 0 Then
             ' The low 24 bits hold the system colour index, 15 in the example above. GetSysColor
             ' returns that colour as currently set in Windows, in the same 0x00BBGGRR layout that
             ' ToOle uses for ordinary colours.
-            [Handles] = GetSysColor([Handles] And &HFFFFFF)
+            ColoreDecimale = GetSysColor(ColoreDecimale And &HFFFFFF)
         End If
         ' FromOle and ToArgb put the digits in red-green-blue order, padded to six. For example,
         ' R=&H12, G=&H34, B=&H56 gives &H563412, shown as "#123456". Pure blue gives "#0000FF",
         ' and pure red gives "#FF0000".
-        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle([Handles]).ToArgb() And &HFFFFFF), 6)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(ColoreDecimale).ToArgb() And &HFFFFFF), 6)
 
         ' The form background previews the choice and keeps it after a No, until another swatch is
         ' clicked.
@@ -52,9 +52,8 @@ Partial Friend Class ColoriNew
         ' whatever Label5 already shows. The call is modal, so this handler does not continue
         ' until the user answers.
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " & Label5.Text, MsgBoxStyle.YesNo + MsgBoxStyle.Information, "Colore selezionato")
-        ' 6 is the value MsgBox returns for Yes. Any other answer, including closing the box,
-        ' takes the Else branch.
-        If I = 6 Then
+        ' Any answer other than Yes, including closing the box, takes the Else branch.
+        If I = vbYes Then
             ' The swatch's own sender and event arguments are passed on, so Button2_Click receives
             ' the swatch, not Button2, as eventSender.
             Call Me.Button2_Click(eventSender, eventArgs)
@@ -68,7 +67,7 @@ Partial Friend Class ColoriNew
     ''' Same steps as _Colori_140_Click, applied to _Colori_141.
     ''' </summary>
     Private Sub _Colori_141_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles _Colori_141.Click
-        Dim [Handles] As Object
+        Dim ColoreDecimale As Object
         Dim Rgb As Long
         Dim Red As Long
         Dim HSL As Long
@@ -80,16 +79,16 @@ Partial Friend Class ColoriNew
         Rgb = 0
         HSL = 0
 
-        [Handles] = System.Drawing.ColorTranslator.ToOle(_Colori_141.BackColor)
-        If ([Handles] And &HFF000000) <> 0 Then
-            [Handles] = GetSysColor([Handles] And &HFFFFFF)
+        ColoreDecimale = System.Drawing.ColorTranslator.ToOle(_Colori_141.BackColor)
+        If (ColoreDecimale And &HFF000000) <> 0 Then
+            ColoreDecimale = GetSysColor(ColoreDecimale And &HFFFFFF)
         End If
-        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle([Handles]).ToArgb() And &HFFFFFF), 6)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(ColoreDecimale).ToArgb() And &HFFFFFF), 6)
 
         Me.BackColor = _Colori_141.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " & Label5.Text, MsgBoxStyle.YesNo + MsgBoxStyle.Information, "Colore selezionato")
-        If I = 6 Then
+        If I = vbYes Then
             Call Me.Button2_Click(eventSender, eventArgs)
         Else
             Tempo.Enabled = True
@@ -100,7 +99,7 @@ Partial Friend Class ColoriNew
     ''' Same steps as _Colori_140_Click, applied to _Colori_142.
     ''' </summary>
     Private Sub _Colori_142_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles _Colori_142.Click
-        Dim [Handles] As Object
+        Dim ColoreDecimale As Object
         Dim Rgb As Long
         Dim Red As Long
         Dim HSL As Long
@@ -112,16 +111,16 @@ Partial Friend Class ColoriNew
         Rgb = 0
         HSL = 0
 
-        [Handles] = System.Drawing.ColorTranslator.ToOle(_Colori_142.BackColor)
-        If ([Handles] And &HFF000000) <> 0 Then
-            [Handles] = GetSysColor([Handles] And &HFFFFFF)
+        ColoreDecimale = System.Drawing.ColorTranslator.ToOle(_Colori_142.BackColor)
+        If (ColoreDecimale And &HFF000000) <> 0 Then
+            ColoreDecimale = GetSysColor(ColoreDecimale And &HFFFFFF)
         End If
-        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle([Handles]).ToArgb() And &HFFFFFF), 6)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(ColoreDecimale).ToArgb() And &HFFFFFF), 6)
 
         Me.BackColor = _Colori_142.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " & Label5.Text, MsgBoxStyle.YesNo + MsgBoxStyle.Information, "Colore selezionato")
-        If I = 6 Then
+        If I = vbYes Then
             Call Me.Button2_Click(eventSender, eventArgs)
         Else
             Tempo.Enabled = True
@@ -132,7 +131,7 @@ Partial Friend Class ColoriNew
     ''' Same steps as _Colori_140_Click, applied to _Colori_143.
     ''' </summary>
     Private Sub _Colori_143_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles _Colori_143.Click
-        Dim [Handles] As Object
+        Dim ColoreDecimale As Object
         Dim Rgb As Long
         Dim Red As Long
         Dim HSL As Long
@@ -144,16 +143,16 @@ Partial Friend Class ColoriNew
         Rgb = 0
         HSL = 0
 
-        [Handles] = System.Drawing.ColorTranslator.ToOle(_Colori_143.BackColor)
-        If ([Handles] And &HFF000000) <> 0 Then
-            [Handles] = GetSysColor([Handles] And &HFFFFFF)
+        ColoreDecimale = System.Drawing.ColorTranslator.ToOle(_Colori_143.BackColor)
+        If (ColoreDecimale And &HFF000000) <> 0 Then
+            ColoreDecimale = GetSysColor(ColoreDecimale And &HFFFFFF)
         End If
-        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle([Handles]).ToArgb() And &HFFFFFF), 6)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(ColoreDecimale).ToArgb() And &HFFFFFF), 6)
 
         Me.BackColor = _Colori_143.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " & Label5.Text, MsgBoxStyle.YesNo + MsgBoxStyle.Information, "Colore selezionato")
-        If I = 6 Then
+        If I = vbYes Then
             Call Me.Button2_Click(eventSender, eventArgs)
         Else
             Tempo.Enabled = True
@@ -164,7 +163,7 @@ Partial Friend Class ColoriNew
     ''' Same steps as _Colori_140_Click, applied to _Colori_144.
     ''' </summary>
     Private Sub _Colori_144_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles _Colori_144.Click
-        Dim [Handles] As Object
+        Dim ColoreDecimale As Object
         Dim Rgb As Long
         Dim Red As Long
         Dim HSL As Long
@@ -176,16 +175,16 @@ Partial Friend Class ColoriNew
         Rgb = 0
         HSL = 0
 
-        [Handles] = System.Drawing.ColorTranslator.ToOle(_Colori_144.BackColor)
-        If ([Handles] And &HFF000000) <> 0 Then
-            [Handles] = GetSysColor([Handles] And &HFFFFFF)
+        ColoreDecimale = System.Drawing.ColorTranslator.ToOle(_Colori_144.BackColor)
+        If (ColoreDecimale And &HFF000000) <> 0 Then
+            ColoreDecimale = GetSysColor(ColoreDecimale And &HFFFFFF)
         End If
-        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle([Handles]).ToArgb() And &HFFFFFF), 6)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(ColoreDecimale).ToArgb() And &HFFFFFF), 6)
 
         Me.BackColor = _Colori_144.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " & Label5.Text, MsgBoxStyle.YesNo + MsgBoxStyle.Information, "Colore selezionato")
-        If I = 6 Then
+        If I = vbYes Then
             Call Me.Button2_Click(eventSender, eventArgs)
         Else
             Tempo.Enabled = True
@@ -196,7 +195,7 @@ Partial Friend Class ColoriNew
     ''' Same steps as _Colori_140_Click, applied to _Colori_145.
     ''' </summary>
     Private Sub _Colori_145_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles _Colori_145.Click
-        Dim [Handles] As Object
+        Dim ColoreDecimale As Object
         Dim Rgb As Long
         Dim Red As Long
         Dim HSL As Long
@@ -208,16 +207,16 @@ Partial Friend Class ColoriNew
         Rgb = 0
         HSL = 0
 
-        [Handles] = System.Drawing.ColorTranslator.ToOle(_Colori_145.BackColor)
-        If ([Handles] And &HFF000000) <> 0 Then
-            [Handles] = GetSysColor([Handles] And &HFFFFFF)
+        ColoreDecimale = System.Drawing.ColorTranslator.ToOle(_Colori_145.BackColor)
+        If (ColoreDecimale And &HFF000000) <> 0 Then
+            ColoreDecimale = GetSysColor(ColoreDecimale And &HFFFFFF)
         End If
-        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle([Handles]).ToArgb() And &HFFFFFF), 6)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(ColoreDecimale).ToArgb() And &HFFFFFF), 6)
 
         Me.BackColor = _Colori_145.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " & Label5.Text, MsgBoxStyle.YesNo + MsgBoxStyle.Information, "Colore selezionato")
-        If I = 6 Then
+        If I = vbYes Then
             Call Me.Button2_Click(eventSender, eventArgs)
         Else
             Tempo.Enabled = True
@@ -228,7 +227,7 @@ Partial Friend Class ColoriNew
     ''' Same steps as _Colori_140_Click, applied to _Colori_146.
     ''' </summary>
     Private Sub _Colori_146_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles _Colori_146.Click
-        Dim [Handles] As Object
+        Dim ColoreDecimale As Object
         Dim Rgb As Long
         Dim Red As Long
         Dim HSL As Long
@@ -240,16 +239,16 @@ Partial Friend Class ColoriNew
         Rgb = 0
         HSL = 0
 
-        [Handles] = System.Drawing.ColorTranslator.ToOle(_Colori_146.BackColor)
-        If ([Handles] And &HFF000000) <> 0 Then
-            [Handles] = GetSysColor([Handles] And &HFFFFFF)
+        ColoreDecimale = System.Drawing.ColorTranslator.ToOle(_Colori_146.BackColor)
+        If (ColoreDecimale And &HFF000000) <> 0 Then
+            ColoreDecimale = GetSysColor(ColoreDecimale And &HFFFFFF)
         End If
-        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle([Handles]).ToArgb() And &HFFFFFF), 6)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(ColoreDecimale).ToArgb() And &HFFFFFF), 6)
 
         Me.BackColor = _Colori_146.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " & Label5.Text, MsgBoxStyle.YesNo + MsgBoxStyle.Information, "Colore selezionato")
-        If I = 6 Then
+        If I = vbYes Then
             Call Me.Button2_Click(eventSender, eventArgs)
         Else
             Tempo.Enabled = True
@@ -260,7 +259,7 @@ Partial Friend Class ColoriNew
     ''' Same steps as _Colori_140_Click, applied to _Colori_147.
     ''' </summary>
     Private Sub _Colori_147_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles _Colori_147.Click
-        Dim [Handles] As Object
+        Dim ColoreDecimale As Object
         Dim Rgb As Long
         Dim Red As Long
         Dim HSL As Long
@@ -272,16 +271,16 @@ Partial Friend Class ColoriNew
         Rgb = 0
         HSL = 0
 
-        [Handles] = System.Drawing.ColorTranslator.ToOle(_Colori_147.BackColor)
-        If ([Handles] And &HFF000000) <> 0 Then
-            [Handles] = GetSysColor([Handles] And &HFFFFFF)
+        ColoreDecimale = System.Drawing.ColorTranslator.ToOle(_Colori_147.BackColor)
+        If (ColoreDecimale And &HFF000000) <> 0 Then
+            ColoreDecimale = GetSysColor(ColoreDecimale And &HFFFFFF)
         End If
-        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle([Handles]).ToArgb() And &HFFFFFF), 6)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(ColoreDecimale).ToArgb() And &HFFFFFF), 6)
 
         Me.BackColor = _Colori_147.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " & Label5.Text, MsgBoxStyle.YesNo + MsgBoxStyle.Information, "Colore selezionato")
-        If I = 6 Then
+        If I = vbYes Then
             Call Me.Button2_Click(eventSender, eventArgs)
         Else
             Tempo.Enabled = True
@@ -292,7 +291,7 @@ Partial Friend Class ColoriNew
     ''' Same steps as _Colori_140_Click, applied to _Colori_148.
     ''' </summary>
     Private Sub _Colori_148_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles _Colori_148.Click
-        Dim [Handles] As Object
+        Dim ColoreDecimale As Object
         Dim Rgb As Long
         Dim Red As Long
         Dim HSL As Long
@@ -304,16 +303,16 @@ Partial Friend Class ColoriNew
         Rgb = 0
         HSL = 0
 
-        [Handles] = System.Drawing.ColorTranslator.ToOle(_Colori_148.BackColor)
-        If ([Handles] And &HFF000000) <> 0 Then
-            [Handles] = GetSysColor([Handles] And &HFFFFFF)
+        ColoreDecimale = System.Drawing.ColorTranslator.ToOle(_Colori_148.BackColor)
+        If (ColoreDecimale And &HFF000000) <> 0 Then
+            ColoreDecimale = GetSysColor(ColoreDecimale And &HFFFFFF)
         End If
-        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle([Handles]).ToArgb() And &HFFFFFF), 6)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(ColoreDecimale).ToArgb() And &HFFFFFF), 6)
 
         Me.BackColor = _Colori_148.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " & Label5.Text, MsgBoxStyle.YesNo + MsgBoxStyle.Information, "Colore selezionato")
-        If I = 6 Then
+        If I = vbYes Then
             Call Me.Button2_Click(eventSender, eventArgs)
         Else
             Tempo.Enabled = True
@@ -324,7 +323,7 @@ Partial Friend Class ColoriNew
     ''' Same steps as _Colori_140_Click, applied to _Colori_149.
     ''' </summary>
     Private Sub _Colori_149_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles _Colori_149.Click
-        Dim [Handles] As Object
+        Dim ColoreDecimale As Object
         Dim Rgb As Long
         Dim Red As Long
         Dim HSL As Long
@@ -336,16 +335,16 @@ Partial Friend Class ColoriNew
         Rgb = 0
         HSL = 0
 
-        [Handles] = System.Drawing.ColorTranslator.ToOle(_Colori_149.BackColor)
-        If ([Handles] And &HFF000000) <> 0 Then
-            [Handles] = GetSysColor([Handles] And &HFFFFFF)
+        ColoreDecimale = System.Drawing.ColorTranslator.ToOle(_Colori_149.BackColor)
+        If (ColoreDecimale And &HFF000000) <> 0 Then
+            ColoreDecimale = GetSysColor(ColoreDecimale And &HFFFFFF)
         End If
-        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle([Handles]).ToArgb() And &HFFFFFF), 6)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(ColoreDecimale).ToArgb() And &HFFFFFF), 6)
 
         Me.BackColor = _Colori_149.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " & Label5.Text, MsgBoxStyle.YesNo + MsgBoxStyle.Information, "Colore selezionato")
-        If I = 6 Then
+        If I = vbYes Then
             Call Me.Button2_Click(eventSender, eventArgs)
         Else
             Tempo.Enabled = True
@@ -356,7 +355,7 @@ Partial Friend Class ColoriNew
     ''' Same steps as _Colori_140_Click, applied to _Colori_150.
     ''' </summary>
     Private Sub _Colori_150_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles _Colori_150.Click
-        Dim [Handles] As Object
+        Dim ColoreDecimale As Object
         Dim Rgb As Long
         Dim Red As Long
         Dim HSL As Long
@@ -368,16 +367,16 @@ Partial Friend Class ColoriNew
         Rgb = 0
         HSL = 0
 
-        [Handles] = System.Drawing.ColorTranslator.ToOle(_Colori_150.BackColor)
-        If ([Handles] And &HFF000000) <> 0 Then
-            [Handles] = GetSysColor([Handles] And &HFFFFFF)
+        ColoreDecimale = System.Drawing.ColorTranslator.ToOle(_Colori_150.BackColor)
+        If (ColoreDecimale And &HFF000000) <> 0 Then
+            ColoreDecimale = GetSysColor(ColoreDecimale And &HFFFFFF)
         End If
-        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle([Handles]).ToArgb() And &HFFFFFF), 6)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(ColoreDecimale).ToArgb() And &HFFFFFF), 6)
 
         Me.BackColor = _Colori_150.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " & Label5.Text, MsgBoxStyle.YesNo + MsgBoxStyle.Information, "Colore selezionato")
-        If I = 6 Then
+        If I = vbYes Then
             Call Me.Button2_Click(eventSender, eventArgs)
         Else
             Tempo.Enabled = True
@@ -388,7 +387,7 @@ Partial Friend Class ColoriNew
     ''' Same steps as _Colori_140_Click, applied to _Colori_151.
     ''' </summary>
     Private Sub _Colori_151_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles _Colori_151.Click
-        Dim [Handles] As Object
+        Dim ColoreDecimale As Object
         Dim Rgb As Long
         Dim Red As Long
         Dim HSL As Long
@@ -400,16 +399,16 @@ Partial Friend Class ColoriNew
         Rgb = 0
         HSL = 0
 
-        [Handles] = System.Drawing.ColorTranslator.ToOle(_Colori_151.BackColor)
-        If ([Handles] And &HFF000000) <> 0 Then
-            [Handles] = GetSysColor([Handles] And &HFFFFFF)
+        ColoreDecimale = System.Drawing.ColorTranslator.ToOle(_Colori_151.BackColor)
+        If (ColoreDecimale And &HFF000000) <> 0 Then
+            ColoreDecimale = GetSysColor(ColoreDecimale And &HFFFFFF)
         End If
-        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle([Handles]).ToArgb() And &HFFFFFF), 6)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(ColoreDecimale).ToArgb() And &HFFFFFF), 6)
 
         Me.BackColor = _Colori_151.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " & Label5.Text, MsgBoxStyle.YesNo + MsgBoxStyle.Information, "Colore selezionato")
-        If I = 6 Then
+        If I = vbYes Then
             Call Me.Button2_Click(eventSender, eventArgs)
         Else
             Tempo.Enabled = True
@@ -420,7 +419,7 @@ Partial Friend Class ColoriNew
     ''' Same steps as _Colori_140_Click, applied to _Colori_152.
     ''' </summary>
     Private Sub _Colori_152_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles _Colori_152.Click
-        Dim [Handles] As Object
+        Dim ColoreDecimale As Object
         Dim Rgb As Long
         Dim Red As Long
         Dim HSL As Long
@@ -432,16 +431,16 @@ Partial Friend Class ColoriNew
         Rgb = 0
         HSL = 0
 
-        [Handles] = System.Drawing.ColorTranslator.ToOle(_Colori_152.BackColor)
-        If ([Handles] And &HFF000000) <> 0 Then
-            [Handles] = GetSysColor([Handles] And &HFFFFFF)
+        ColoreDecimale = System.Drawing.ColorTranslator.ToOle(_Colori_152.BackColor)
+        If (ColoreDecimale And &HFF000000) <> 0 Then
+            ColoreDecimale = GetSysColor(ColoreDecimale And &HFFFFFF)
         End If
-        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle([Handles]).ToArgb() And &HFFFFFF), 6)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(ColoreDecimale).ToArgb() And &HFFFFFF), 6)
 
         Me.BackColor = _Colori_152.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " & Label5.Text, MsgBoxStyle.YesNo + MsgBoxStyle.Information, "Colore selezionato")
-        If I = 6 Then
+        If I = vbYes Then
             Call Me.Button2_Click(eventSender, eventArgs)
         Else
             Tempo.Enabled = True
@@ -452,7 +451,7 @@ Partial Friend Class ColoriNew
     ''' Same steps as _Colori_140_Click, applied to _Colori_153.
     ''' </summary>
     Private Sub _Colori_153_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles _Colori_153.Click
-        Dim [Handles] As Object
+        Dim ColoreDecimale As Object
         Dim Rgb As Long
         Dim Red As Long
         Dim HSL As Long
@@ -464,16 +463,16 @@ Partial Friend Class ColoriNew
         Rgb = 0
         HSL = 0
 
-        [Handles] = System.Drawing.ColorTranslator.ToOle(_Colori_153.BackColor)
-        If ([Handles] And &HFF000000) <> 0 Then
-            [Handles] = GetSysColor([Handles] And &HFFFFFF)
+        ColoreDecimale = System.Drawing.ColorTranslator.ToOle(_Colori_153.BackColor)
+        If (ColoreDecimale And &HFF000000) <> 0 Then
+            ColoreDecimale = GetSysColor(ColoreDecimale And &HFFFFFF)
         End If
-        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle([Handles]).ToArgb() And &HFFFFFF), 6)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(ColoreDecimale).ToArgb() And &HFFFFFF), 6)
 
         Me.BackColor = _Colori_153.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " & Label5.Text, MsgBoxStyle.YesNo + MsgBoxStyle.Information, "Colore selezionato")
-        If I = 6 Then
+        If I = vbYes Then
             Call Me.Button2_Click(eventSender, eventArgs)
         Else
             Tempo.Enabled = True
@@ -484,7 +483,7 @@ Partial Friend Class ColoriNew
     ''' Same steps as _Colori_140_Click, applied to _Colori_154.
     ''' </summary>
     Private Sub _Colori_154_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles _Colori_154.Click
-        Dim [Handles] As Object
+        Dim ColoreDecimale As Object
         Dim Rgb As Long
         Dim Red As Long
         Dim HSL As Long
@@ -496,16 +495,16 @@ Partial Friend Class ColoriNew
         Rgb = 0
         HSL = 0
 
-        [Handles] = System.Drawing.ColorTranslator.ToOle(_Colori_154.BackColor)
-        If ([Handles] And &HFF000000) <> 0 Then
-            [Handles] = GetSysColor([Handles] And &HFFFFFF)
+        ColoreDecimale = System.Drawing.ColorTranslator.ToOle(_Colori_154.BackColor)
+        If (ColoreDecimale And &HFF000000) <> 0 Then
+            ColoreDecimale = GetSysColor(ColoreDecimale And &HFFFFFF)
         End If
-        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle([Handles]).ToArgb() And &HFFFFFF), 6)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(ColoreDecimale).ToArgb() And &HFFFFFF), 6)
 
         Me.BackColor = _Colori_154.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " & Label5.Text, MsgBoxStyle.YesNo + MsgBoxStyle.Information, "Colore selezionato")
-        If I = 6 Then
+        If I = vbYes Then
             Call Me.Button2_Click(eventSender, eventArgs)
         Else
             Tempo.Enabled = True
@@ -516,7 +515,7 @@ Partial Friend Class ColoriNew
     ''' Same steps as _Colori_140_Click, applied to _Colori_155.
     ''' </summary>
     Private Sub _Colori_155_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles _Colori_155.Click
-        Dim [Handles] As Object
+        Dim ColoreDecimale As Object
         Dim Rgb As Long
         Dim Red As Long
         Dim HSL As Long
@@ -528,16 +527,16 @@ Partial Friend Class ColoriNew
         Rgb = 0
         HSL = 0
 
-        [Handles] = System.Drawing.ColorTranslator.ToOle(_Colori_155.BackColor)
-        If ([Handles] And &HFF000000) <> 0 Then
-            [Handles] = GetSysColor([Handles] And &HFFFFFF)
+        ColoreDecimale = System.Drawing.ColorTranslator.ToOle(_Colori_155.BackColor)
+        If (ColoreDecimale And &HFF000000) <> 0 Then
+            ColoreDecimale = GetSysColor(ColoreDecimale And &HFFFFFF)
         End If
-        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle([Handles]).ToArgb() And &HFFFFFF), 6)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(ColoreDecimale).ToArgb() And &HFFFFFF), 6)
 
         Me.BackColor = _Colori_155.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " & Label5.Text, MsgBoxStyle.YesNo + MsgBoxStyle.Information, "Colore selezionato")
-        If I = 6 Then
+        If I = vbYes Then
             Call Me.Button2_Click(eventSender, eventArgs)
         Else
             Tempo.Enabled = True
@@ -548,7 +547,7 @@ Partial Friend Class ColoriNew
     ''' Same steps as _Colori_140_Click, applied to _Colori_156.
     ''' </summary>
     Private Sub _Colori_156_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles _Colori_156.Click
-        Dim [Handles] As Object
+        Dim ColoreDecimale As Object
         Dim Rgb As Long
         Dim Red As Long
         Dim HSL As Long
@@ -560,16 +559,16 @@ Partial Friend Class ColoriNew
         Rgb = 0
         HSL = 0
 
-        [Handles] = System.Drawing.ColorTranslator.ToOle(_Colori_156.BackColor)
-        If ([Handles] And &HFF000000) <> 0 Then
-            [Handles] = GetSysColor([Handles] And &HFFFFFF)
+        ColoreDecimale = System.Drawing.ColorTranslator.ToOle(_Colori_156.BackColor)
+        If (ColoreDecimale And &HFF000000) <> 0 Then
+            ColoreDecimale = GetSysColor(ColoreDecimale And &HFFFFFF)
         End If
-        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle([Handles]).ToArgb() And &HFFFFFF), 6)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(ColoreDecimale).ToArgb() And &HFFFFFF), 6)
 
         Me.BackColor = _Colori_156.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " & Label5.Text, MsgBoxStyle.YesNo + MsgBoxStyle.Information, "Colore selezionato")
-        If I = 6 Then
+        If I = vbYes Then
             Call Me.Button2_Click(eventSender, eventArgs)
         Else
             Tempo.Enabled = True
@@ -580,7 +579,7 @@ Partial Friend Class ColoriNew
     ''' Same steps as _Colori_140_Click, applied to _Colori_157.
     ''' </summary>
     Private Sub _Colori_157_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles _Colori_157.Click
-        Dim [Handles] As Object
+        Dim ColoreDecimale As Object
         Dim Rgb As Long
         Dim Red As Long
         Dim HSL As Long
@@ -592,16 +591,16 @@ Partial Friend Class ColoriNew
         Rgb = 0
         HSL = 0
 
-        [Handles] = System.Drawing.ColorTranslator.ToOle(_Colori_157.BackColor)
-        If ([Handles] And &HFF000000) <> 0 Then
-            [Handles] = GetSysColor([Handles] And &HFFFFFF)
+        ColoreDecimale = System.Drawing.ColorTranslator.ToOle(_Colori_157.BackColor)
+        If (ColoreDecimale And &HFF000000) <> 0 Then
+            ColoreDecimale = GetSysColor(ColoreDecimale And &HFFFFFF)
         End If
-        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle([Handles]).ToArgb() And &HFFFFFF), 6)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(ColoreDecimale).ToArgb() And &HFFFFFF), 6)
 
         Me.BackColor = _Colori_157.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " & Label5.Text, MsgBoxStyle.YesNo + MsgBoxStyle.Information, "Colore selezionato")
-        If I = 6 Then
+        If I = vbYes Then
             Call Me.Button2_Click(eventSender, eventArgs)
         Else
             Tempo.Enabled = True
@@ -612,7 +611,7 @@ Partial Friend Class ColoriNew
     ''' Same steps as _Colori_140_Click, applied to _Colori_158.
     ''' </summary>
     Private Sub _Colori_158_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles _Colori_158.Click
-        Dim [Handles] As Object
+        Dim ColoreDecimale As Object
         Dim Rgb As Long
         Dim Red As Long
         Dim HSL As Long
@@ -624,16 +623,16 @@ Partial Friend Class ColoriNew
         Rgb = 0
         HSL = 0
 
-        [Handles] = System.Drawing.ColorTranslator.ToOle(_Colori_158.BackColor)
-        If ([Handles] And &HFF000000) <> 0 Then
-            [Handles] = GetSysColor([Handles] And &HFFFFFF)
+        ColoreDecimale = System.Drawing.ColorTranslator.ToOle(_Colori_158.BackColor)
+        If (ColoreDecimale And &HFF000000) <> 0 Then
+            ColoreDecimale = GetSysColor(ColoreDecimale And &HFFFFFF)
         End If
-        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle([Handles]).ToArgb() And &HFFFFFF), 6)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(ColoreDecimale).ToArgb() And &HFFFFFF), 6)
 
         Me.BackColor = _Colori_158.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " & Label5.Text, MsgBoxStyle.YesNo + MsgBoxStyle.Information, "Colore selezionato")
-        If I = 6 Then
+        If I = vbYes Then
             Call Me.Button2_Click(eventSender, eventArgs)
         Else
             Tempo.Enabled = True

@@ -13,26 +13,26 @@ Partial Class ColoriNew
         Label6.BackColor = _Colori_178.BackColor
         Label8.BackColor = _Colori_178.BackColor
         Dim Valore As Long
-        Dim Alfa As Object
+        Dim ColoreDecimale As Object
         Dim sRGB As Long, Indice As Long
         sRGB = 0
         Indice = 0
         Valore = 0
         ' For ordinary colours ToOle returns 0x00BBGGRR, so pure red gives 255 and pure blue gives
         ' 16711680. For system colours it returns 0x80000000 plus the system colour index.
-        Alfa = System.Drawing.ColorTranslator.ToOle(_Colori_178.BackColor)
+        ColoreDecimale = System.Drawing.ColorTranslator.ToOle(_Colori_178.BackColor)
         ' -16777216 is &HFF000000, so any bit in the top byte marks a system colour whose real
         ' value depends on the current Windows settings.
-        If (Alfa And -16777216) <> 0 Then
+        If (ColoreDecimale And -16777216) <> 0 Then
             ' 16777215 (&HFFFFFF) strips the flag and leaves the index. For example,
             ' SystemColors.Control gives &H8000000F, so index 15 is passed and GetSysColor returns
             ' the actual button-face colour.
-            Alfa = GetSysColor(Alfa And 16777215)
+            ColoreDecimale = GetSysColor(ColoreDecimale And 16777215)
         Else
         End If
         ' FromOle and ToArgb put the value in R-G-B order, padded to six digits, so red shows as
         ' "#FF0000" and blue as "#0000FF".
-        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Alfa).ToArgb() And &HFFFFFF), 6)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(ColoreDecimale).ToArgb() And &HFFFFFF), 6)
         ' The form colour changes before the modal box opens, so the preview is visible while the
         ' user decides.
         Me.BackColor = _Colori_178.BackColor
@@ -64,18 +64,18 @@ Partial Class ColoriNew
         Label8.BackColor = _Colori_179.BackColor
 
         Dim Valore As Long
-        Dim Alfa As Object
+        Dim ColoreDecimale As Object
         Dim sRGB As Long, Indice As Long
         sRGB = 0
         Indice = 0
         Valore = 0
 
-        Alfa = System.Drawing.ColorTranslator.ToOle(_Colori_179.BackColor)
-        If (Alfa And -16777216) <> 0 Then
-            Alfa = GetSysColor(Alfa And 16777215)
+        ColoreDecimale = System.Drawing.ColorTranslator.ToOle(_Colori_179.BackColor)
+        If (ColoreDecimale And -16777216) <> 0 Then
+            ColoreDecimale = GetSysColor(ColoreDecimale And 16777215)
         Else
         End If
-        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Alfa).ToArgb() And &HFFFFFF), 6)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(ColoreDecimale).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_179.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " _
@@ -96,18 +96,18 @@ Partial Class ColoriNew
         Label6.BackColor = _Colori_180.BackColor
         Label8.BackColor = _Colori_180.BackColor
         Dim Valore As Long
-        Dim Alfa As Object
+        Dim ColoreDecimale As Object
         Dim sRGB As Long, Indice As Long
         sRGB = 0
         Indice = 0
         Valore = 0
 
-        Alfa = System.Drawing.ColorTranslator.ToOle(_Colori_180.BackColor)
-        If (Alfa And -16777216) <> 0 Then
-            Alfa = GetSysColor(Alfa And 16777215)
+        ColoreDecimale = System.Drawing.ColorTranslator.ToOle(_Colori_180.BackColor)
+        If (ColoreDecimale And -16777216) <> 0 Then
+            ColoreDecimale = GetSysColor(ColoreDecimale And 16777215)
         Else
         End If
-        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Alfa).ToArgb() And &HFFFFFF), 6)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(ColoreDecimale).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_180.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " _
@@ -128,18 +128,18 @@ Partial Class ColoriNew
         Label6.BackColor = _Colori_181.BackColor
         Label8.BackColor = _Colori_181.BackColor
         Dim Valore As Long
-        Dim Alfa As Object
+        Dim ColoreDecimale As Object
         Dim sRGB As Long, Indice As Long
         sRGB = 0
         Indice = 0
         Valore = 0
 
-        Alfa = System.Drawing.ColorTranslator.ToOle(_Colori_181.BackColor)
-        If (Alfa And -16777216) <> 0 Then
-            Alfa = GetSysColor(Alfa And 16777215)
+        ColoreDecimale = System.Drawing.ColorTranslator.ToOle(_Colori_181.BackColor)
+        If (ColoreDecimale And -16777216) <> 0 Then
+            ColoreDecimale = GetSysColor(ColoreDecimale And 16777215)
         Else
         End If
-        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Alfa).ToArgb() And &HFFFFFF), 6)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(ColoreDecimale).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_181.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " _
@@ -160,18 +160,18 @@ Partial Class ColoriNew
         Label6.BackColor = _Colori_182.BackColor
         Label8.BackColor = _Colori_182.BackColor
         Dim Valore As Long
-        Dim Alfa As Object
+        Dim ColoreDecimale As Object
         Dim sRGB As Long, Indice As Long
         sRGB = 0
         Indice = 0
         Valore = 0
 
-        Alfa = System.Drawing.ColorTranslator.ToOle(_Colori_182.BackColor)
-        If (Alfa And -16777216) <> 0 Then
-            Alfa = GetSysColor(Alfa And 16777215)
+        ColoreDecimale = System.Drawing.ColorTranslator.ToOle(_Colori_182.BackColor)
+        If (ColoreDecimale And -16777216) <> 0 Then
+            ColoreDecimale = GetSysColor(ColoreDecimale And 16777215)
         Else
         End If
-        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Alfa).ToArgb() And &HFFFFFF), 6)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(ColoreDecimale).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_182.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " _
@@ -193,18 +193,18 @@ Partial Class ColoriNew
         Label6.BackColor = _Colori_183.BackColor
         Label8.BackColor = _Colori_183.BackColor
         Dim Valore As Long
-        Dim Alfa As Object
+        Dim ColoreDecimale As Object
         Dim sRGB As Long, Indice As Long
         sRGB = 0
         Indice = 0
         Valore = 0
 
-        Alfa = System.Drawing.ColorTranslator.ToOle(_Colori_183.BackColor)
-        If (Alfa And -16777216) <> 0 Then
-            Alfa = GetSysColor(Alfa And 16777215)
+        ColoreDecimale = System.Drawing.ColorTranslator.ToOle(_Colori_183.BackColor)
+        If (ColoreDecimale And -16777216) <> 0 Then
+            ColoreDecimale = GetSysColor(ColoreDecimale And 16777215)
         Else
         End If
-        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Alfa).ToArgb() And &HFFFFFF), 6)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(ColoreDecimale).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_183.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " _
@@ -227,18 +227,18 @@ Partial Class ColoriNew
         Label6.BackColor = _Colori_184.BackColor
         Label8.BackColor = _Colori_184.BackColor
         Dim Valore As Long
-        Dim Alfa As Object
+        Dim ColoreDecimale As Object
         Dim sRGB As Long, Indice As Long
         sRGB = 0
         Indice = 0
         Valore = 0
 
-        Alfa = System.Drawing.ColorTranslator.ToOle(_Colori_184.BackColor)
-        If (Alfa And -16777216) <> 0 Then
-            Alfa = GetSysColor(Alfa And 16777215)
+        ColoreDecimale = System.Drawing.ColorTranslator.ToOle(_Colori_184.BackColor)
+        If (ColoreDecimale And -16777216) <> 0 Then
+            ColoreDecimale = GetSysColor(ColoreDecimale And 16777215)
         Else
         End If
-        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Alfa).ToArgb() And &HFFFFFF), 6)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(ColoreDecimale).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_184.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " _
@@ -260,18 +260,18 @@ Partial Class ColoriNew
         Label6.BackColor = _Colori_185.BackColor
         Label8.BackColor = _Colori_185.BackColor
         Dim Valore As Long
-        Dim Alfa As Object
+        Dim ColoreDecimale As Object
         Dim sRGB As Long, Indice As Long
         sRGB = 0
         Indice = 0
         Valore = 0
 
-        Alfa = System.Drawing.ColorTranslator.ToOle(_Colori_185.BackColor)
-        If (Alfa And -16777216) <> 0 Then
-            Alfa = GetSysColor(Alfa And 16777215)
+        ColoreDecimale = System.Drawing.ColorTranslator.ToOle(_Colori_185.BackColor)
+        If (ColoreDecimale And -16777216) <> 0 Then
+            ColoreDecimale = GetSysColor(ColoreDecimale And 16777215)
         Else
         End If
-        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Alfa).ToArgb() And &HFFFFFF), 6)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(ColoreDecimale).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_185.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " _
@@ -294,18 +294,18 @@ Partial Class ColoriNew
         Label6.BackColor = _Colori_186.BackColor
         Label8.BackColor = _Colori_186.BackColor
         Dim Valore As Long
-        Dim Alfa As Object
+        Dim ColoreDecimale As Object
         Dim sRGB As Long, Indice As Long
         sRGB = 0
         Indice = 0
         Valore = 0
 
-        Alfa = System.Drawing.ColorTranslator.ToOle(_Colori_186.BackColor)
-        If (Alfa And -16777216) <> 0 Then
-            Alfa = GetSysColor(Alfa And 16777215)
+        ColoreDecimale = System.Drawing.ColorTranslator.ToOle(_Colori_186.BackColor)
+        If (ColoreDecimale And -16777216) <> 0 Then
+            ColoreDecimale = GetSysColor(ColoreDecimale And 16777215)
         Else
         End If
-        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Alfa).ToArgb() And &HFFFFFF), 6)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(ColoreDecimale).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_186.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " _
@@ -328,18 +328,18 @@ Partial Class ColoriNew
         Label6.BackColor = _Colori_187.BackColor
         Label8.BackColor = _Colori_187.BackColor
         Dim Valore As Long
-        Dim Alfa As Object
+        Dim ColoreDecimale As Object
         Dim sRGB As Long, Indice As Long
         sRGB = 0
         Indice = 0
         Valore = 0
 
-        Alfa = System.Drawing.ColorTranslator.ToOle(_Colori_187.BackColor)
-        If (Alfa And -16777216) <> 0 Then
-            Alfa = GetSysColor(Alfa And 16777215)
+        ColoreDecimale = System.Drawing.ColorTranslator.ToOle(_Colori_187.BackColor)
+        If (ColoreDecimale And -16777216) <> 0 Then
+            ColoreDecimale = GetSysColor(ColoreDecimale And 16777215)
         Else
         End If
-        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Alfa).ToArgb() And &HFFFFFF), 6)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(ColoreDecimale).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_187.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " _
@@ -362,18 +362,18 @@ Partial Class ColoriNew
         Label6.BackColor = _Colori_188.BackColor
         Label8.BackColor = _Colori_188.BackColor
         Dim Valore As Long
-        Dim Alfa As Object
+        Dim ColoreDecimale As Object
         Dim sRGB As Long, Indice As Long
         sRGB = 0
         Indice = 0
         Valore = 0
 
-        Alfa = System.Drawing.ColorTranslator.ToOle(_Colori_188.BackColor)
-        If (Alfa And -16777216) <> 0 Then
-            Alfa = GetSysColor(Alfa And 16777215)
+        ColoreDecimale = System.Drawing.ColorTranslator.ToOle(_Colori_188.BackColor)
+        If (ColoreDecimale And -16777216) <> 0 Then
+            ColoreDecimale = GetSysColor(ColoreDecimale And 16777215)
         Else
         End If
-        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Alfa).ToArgb() And &HFFFFFF), 6)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(ColoreDecimale).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_188.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " _
@@ -394,18 +394,18 @@ Partial Class ColoriNew
         Label6.BackColor = _Colori_189.BackColor
         Label8.BackColor = _Colori_189.BackColor
         Dim Valore As Long
-        Dim Alfa As Object
+        Dim ColoreDecimale As Object
         Dim sRGB As Long, Indice As Long
         sRGB = 0
         Indice = 0
         Valore = 0
 
-        Alfa = System.Drawing.ColorTranslator.ToOle(_Colori_189.BackColor)
-        If (Alfa And -16777216) <> 0 Then
-            Alfa = GetSysColor(Alfa And 16777215)
+        ColoreDecimale = System.Drawing.ColorTranslator.ToOle(_Colori_189.BackColor)
+        If (ColoreDecimale And -16777216) <> 0 Then
+            ColoreDecimale = GetSysColor(ColoreDecimale And 16777215)
         Else
         End If
-        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Alfa).ToArgb() And &HFFFFFF), 6)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(ColoreDecimale).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_189.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " _
@@ -427,18 +427,18 @@ Partial Class ColoriNew
         Label6.BackColor = _Colori_190.BackColor
         Label8.BackColor = _Colori_190.BackColor
         Dim Valore As Long
-        Dim Alfa As Object
+        Dim ColoreDecimale As Object
         Dim sRGB As Long, Indice As Long
         sRGB = 0
         Indice = 0
         Valore = 0
 
-        Alfa = System.Drawing.ColorTranslator.ToOle(_Colori_190.BackColor)
-        If (Alfa And -16777216) <> 0 Then
-            Alfa = GetSysColor(Alfa And 16777215)
+        ColoreDecimale = System.Drawing.ColorTranslator.ToOle(_Colori_190.BackColor)
+        If (ColoreDecimale And -16777216) <> 0 Then
+            ColoreDecimale = GetSysColor(ColoreDecimale And 16777215)
         Else
         End If
-        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Alfa).ToArgb() And &HFFFFFF), 6)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(ColoreDecimale).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_190.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " _
@@ -460,18 +460,18 @@ Partial Class ColoriNew
         Label6.BackColor = _Colori_191.BackColor
         Label8.BackColor = _Colori_191.BackColor
         Dim Valore As Long
-        Dim Alfa As Object
+        Dim ColoreDecimale As Object
         Dim sRGB As Long, Indice As Long
         sRGB = 0
         Indice = 0
         Valore = 0
 
-        Alfa = System.Drawing.ColorTranslator.ToOle(_Colori_191.BackColor)
-        If (Alfa And -16777216) <> 0 Then
-            Alfa = GetSysColor(Alfa And 16777215)
+        ColoreDecimale = System.Drawing.ColorTranslator.ToOle(_Colori_191.BackColor)
+        If (ColoreDecimale And -16777216) <> 0 Then
+            ColoreDecimale = GetSysColor(ColoreDecimale And 16777215)
         Else
         End If
-        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Alfa).ToArgb() And &HFFFFFF), 6)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(ColoreDecimale).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_191.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " _
@@ -493,18 +493,18 @@ Partial Class ColoriNew
         Label6.BackColor = _Colori_192.BackColor
         Label8.BackColor = _Colori_192.BackColor
         Dim Valore As Long
-        Dim Alfa As Object
+        Dim ColoreDecimale As Object
         Dim sRGB As Long, Indice As Long
         sRGB = 0
         Indice = 0
         Valore = 0
 
-        Alfa = System.Drawing.ColorTranslator.ToOle(_Colori_192.BackColor)
-        If (Alfa And -16777216) <> 0 Then
-            Alfa = GetSysColor(Alfa And 16777215)
+        ColoreDecimale = System.Drawing.ColorTranslator.ToOle(_Colori_192.BackColor)
+        If (ColoreDecimale And -16777216) <> 0 Then
+            ColoreDecimale = GetSysColor(ColoreDecimale And 16777215)
         Else
         End If
-        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Alfa).ToArgb() And &HFFFFFF), 6)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(ColoreDecimale).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_192.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " _
@@ -526,18 +526,18 @@ Partial Class ColoriNew
         Label6.BackColor = _Colori_193.BackColor
         Label8.BackColor = _Colori_193.BackColor
         Dim Valore As Long
-        Dim Alfa As Object
+        Dim ColoreDecimale As Object
         Dim sRGB As Long, Indice As Long
         sRGB = 0
         Indice = 0
         Valore = 0
 
-        Alfa = System.Drawing.ColorTranslator.ToOle(_Colori_193.BackColor)
-        If (Alfa And -16777216) <> 0 Then
-            Alfa = GetSysColor(Alfa And 16777215)
+        ColoreDecimale = System.Drawing.ColorTranslator.ToOle(_Colori_193.BackColor)
+        If (ColoreDecimale And -16777216) <> 0 Then
+            ColoreDecimale = GetSysColor(ColoreDecimale And 16777215)
         Else
         End If
-        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Alfa).ToArgb() And &HFFFFFF), 6)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(ColoreDecimale).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_193.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " _
@@ -559,18 +559,18 @@ Partial Class ColoriNew
         Label6.BackColor = _Colori_194.BackColor
         Label8.BackColor = _Colori_194.BackColor
         Dim Valore As Long
-        Dim Alfa As Object
+        Dim ColoreDecimale As Object
         Dim sRGB As Long, Indice As Long
         sRGB = 0
         Indice = 0
         Valore = 0
 
-        Alfa = System.Drawing.ColorTranslator.ToOle(_Colori_194.BackColor)
-        If (Alfa And -16777216) <> 0 Then
-            Alfa = GetSysColor(Alfa And 16777215)
+        ColoreDecimale = System.Drawing.ColorTranslator.ToOle(_Colori_194.BackColor)
+        If (ColoreDecimale And -16777216) <> 0 Then
+            ColoreDecimale = GetSysColor(ColoreDecimale And 16777215)
         Else
         End If
-        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Alfa).ToArgb() And &HFFFFFF), 6)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(ColoreDecimale).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_194.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " _
@@ -593,18 +593,18 @@ Partial Class ColoriNew
         Label8.BackColor = _Colori_195.BackColor
 
         Dim Valore As Long
-        Dim Alfa As Object
+        Dim ColoreDecimale As Object
         Dim sRGB As Long, Indice As Long
         sRGB = 0
         Indice = 0
         Valore = 0
 
-        Alfa = System.Drawing.ColorTranslator.ToOle(_Colori_195.BackColor)
-        If (Alfa And -16777216) <> 0 Then
-            Alfa = GetSysColor(Alfa And 16777215)
+        ColoreDecimale = System.Drawing.ColorTranslator.ToOle(_Colori_195.BackColor)
+        If (ColoreDecimale And -16777216) <> 0 Then
+            ColoreDecimale = GetSysColor(ColoreDecimale And 16777215)
         Else
         End If
-        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Alfa).ToArgb() And &HFFFFFF), 6)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(ColoreDecimale).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_195.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " _
@@ -627,18 +627,18 @@ Partial Class ColoriNew
         Label8.BackColor = _Colori_196.BackColor
 
         Dim Valore As Long
-        Dim Alfa As Object
+        Dim ColoreDecimale As Object
         Dim sRGB As Long, Indice As Long
         sRGB = 0
         Indice = 0
         Valore = 0
 
-        Alfa = System.Drawing.ColorTranslator.ToOle(_Colori_196.BackColor)
-        If (Alfa And -16777216) <> 0 Then
-            Alfa = GetSysColor(Alfa And 16777215)
+        ColoreDecimale = System.Drawing.ColorTranslator.ToOle(_Colori_196.BackColor)
+        If (ColoreDecimale And -16777216) <> 0 Then
+            ColoreDecimale = GetSysColor(ColoreDecimale And 16777215)
         Else
         End If
-        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(Alfa).ToArgb() And &HFFFFFF), 6)
+        Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(ColoreDecimale).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_196.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) & Chr(10) & "RGB " _

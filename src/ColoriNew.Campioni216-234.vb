@@ -37,9 +37,8 @@ Partial Class ColoriNew
         ' The RGB text comes from Label5, which this handler does not update, so the prompt shows
         ' whatever Label5 already holds. Chr(13) + Chr(10) puts it on a second line.
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) + Chr(10) & "RGB " & Label5.Text, MsgBoxStyle.YesNo + MsgBoxStyle.Information, "Colore selezionato")
-        ' 6 is MsgBoxResult.Yes. A YesNo box returns only Yes or No, so every other answer lands
-        ' in the Else branch.
-        If I = 6 Then
+        ' A YesNo box returns only Yes or No, so every other answer lands in the Else branch.
+        If I = vbYes Then
             ' Button2_Click receives the swatch button as sender, not Button2. On this path the
             ' timer stays stopped.
             Me.Button2_Click(sender, e)
@@ -68,7 +67,7 @@ Partial Class ColoriNew
         Me.BackColor = _Colori_217.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) + Chr(10) & "RGB " & Label5.Text, MsgBoxStyle.YesNo + MsgBoxStyle.Information, "Colore selezionato")
-        If I = 6 Then
+        If I = vbYes Then
             Me.Button2_Click(sender, e)
         Else
             Tempo.Enabled = True
@@ -95,7 +94,7 @@ Partial Class ColoriNew
         Me.BackColor = _Colori_218.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) + Chr(10) & "RGB " & Label5.Text, MsgBoxStyle.YesNo + MsgBoxStyle.Information, "Colore selezionato")
-        If I = 6 Then
+        If I = vbYes Then
             Me.Button2_Click(sender, e)
         Else
             Tempo.Enabled = True
@@ -122,7 +121,7 @@ Partial Class ColoriNew
         Me.BackColor = _Colori_219.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) + Chr(10) & "RGB " & Label5.Text, MsgBoxStyle.YesNo + MsgBoxStyle.Information, "Colore selezionato")
-        If I = 6 Then
+        If I = vbYes Then
             Me.Button2_Click(sender, e)
         Else
             Tempo.Enabled = True
@@ -149,7 +148,7 @@ Partial Class ColoriNew
         Me.BackColor = _Colori_220.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) + Chr(10) & "RGB " & Label5.Text, MsgBoxStyle.YesNo + MsgBoxStyle.Information, "Colore selezionato")
-        If I = 6 Then
+        If I = vbYes Then
             Me.Button2_Click(sender, e)
         Else
             Tempo.Enabled = True
@@ -176,7 +175,7 @@ Partial Class ColoriNew
         Me.BackColor = _Colori_221.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) + Chr(10) & "RGB " & Label5.Text, MsgBoxStyle.YesNo + MsgBoxStyle.Information, "Colore selezionato")
-        If I = 6 Then
+        If I = vbYes Then
             Me.Button2_Click(sender, e)
         Else
             Tempo.Enabled = True
@@ -203,7 +202,7 @@ Partial Class ColoriNew
         Me.BackColor = _Colori_222.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) + Chr(10) & "RGB " & Label5.Text, MsgBoxStyle.YesNo + MsgBoxStyle.Information, "Colore selezionato")
-        If I = 6 Then
+        If I = vbYes Then
             Me.Button2_Click(sender, e)
         Else
             Tempo.Enabled = True
@@ -230,7 +229,7 @@ Partial Class ColoriNew
         Me.BackColor = _Colori_223.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) + Chr(10) & "RGB " & Label5.Text, MsgBoxStyle.YesNo + MsgBoxStyle.Information, "Colore selezionato")
-        If I = 6 Then
+        If I = vbYes Then
             Me.Button2_Click(sender, e)
         Else
             Tempo.Enabled = True
@@ -257,7 +256,7 @@ Partial Class ColoriNew
         Me.BackColor = _Colori_224.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) + Chr(10) & "RGB " & Label5.Text, MsgBoxStyle.YesNo + MsgBoxStyle.Information, "Colore selezionato")
-        If I = 6 Then
+        If I = vbYes Then
             Me.Button2_Click(sender, e)
         Else
             Tempo.Enabled = True
@@ -284,7 +283,7 @@ Partial Class ColoriNew
         Me.BackColor = _Colori_225.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) + Chr(10) & "RGB " & Label5.Text, MsgBoxStyle.YesNo + MsgBoxStyle.Information, "Colore selezionato")
-        If I = 6 Then
+        If I = vbYes Then
             Me.Button2_Click(sender, e)
         Else
             Tempo.Enabled = True
@@ -311,7 +310,7 @@ Partial Class ColoriNew
         Me.BackColor = _Colori_226.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) + Chr(10) & "RGB " & Label5.Text, MsgBoxStyle.YesNo + MsgBoxStyle.Information, "Colore selezionato")
-        If I = 6 Then
+        If I = vbYes Then
             Me.Button2_Click(sender, e)
         Else
             Tempo.Enabled = True
@@ -338,7 +337,7 @@ Partial Class ColoriNew
         Me.BackColor = _Colori_227.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) + Chr(10) & "RGB " & Label5.Text, MsgBoxStyle.YesNo + MsgBoxStyle.Information, "Colore selezionato")
-        If I = 6 Then
+        If I = vbYes Then
             Me.Button2_Click(sender, e)
         Else
             Tempo.Enabled = True
@@ -365,7 +364,7 @@ Partial Class ColoriNew
         Me.BackColor = _Colori_228.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) + Chr(10) & "RGB " & Label5.Text, MsgBoxStyle.YesNo + MsgBoxStyle.Information, "Colore selezionato")
-        If I = 6 Then
+        If I = vbYes Then
             Me.Button2_Click(sender, e)
         Else
             Tempo.Enabled = True
@@ -392,7 +391,7 @@ Partial Class ColoriNew
         Me.BackColor = _Colori_229.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) + Chr(10) & "RGB " & Label5.Text, MsgBoxStyle.YesNo + MsgBoxStyle.Information, "Colore selezionato")
-        If I = 6 Then
+        If I = vbYes Then
             Me.Button2_Click(sender, e)
         Else
             Tempo.Enabled = True
@@ -419,7 +418,7 @@ Partial Class ColoriNew
         Me.BackColor = _Colori_230.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) + Chr(10) & "RGB " & Label5.Text, MsgBoxStyle.YesNo + MsgBoxStyle.Information, "Colore selezionato")
-        If I = 6 Then
+        If I = vbYes Then
             Me.Button2_Click(sender, e)
         Else
             Tempo.Enabled = True
@@ -446,7 +445,7 @@ Partial Class ColoriNew
         Me.BackColor = _Colori_231.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) + Chr(10) & "RGB " & Label5.Text, MsgBoxStyle.YesNo + MsgBoxStyle.Information, "Colore selezionato")
-        If I = 6 Then
+        If I = vbYes Then
             Me.Button2_Click(sender, e)
         Else
             Tempo.Enabled = True
@@ -473,7 +472,7 @@ Partial Class ColoriNew
         Me.BackColor = _Colori_232.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) + Chr(10) & "RGB " & Label5.Text, MsgBoxStyle.YesNo + MsgBoxStyle.Information, "Colore selezionato")
-        If I = 6 Then
+        If I = vbYes Then
             Me.Button2_Click(sender, e)
         Else
             Tempo.Enabled = True
@@ -500,7 +499,7 @@ Partial Class ColoriNew
         Me.BackColor = _Colori_233.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) + Chr(10) & "RGB " & Label5.Text, MsgBoxStyle.YesNo + MsgBoxStyle.Information, "Colore selezionato")
-        If I = 6 Then
+        If I = vbYes Then
             Me.Button2_Click(sender, e)
         Else
             Tempo.Enabled = True
@@ -527,7 +526,7 @@ Partial Class ColoriNew
         Me.BackColor = _Colori_234.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & Chr(13) + Chr(10) & "RGB " & Label5.Text, MsgBoxStyle.YesNo + MsgBoxStyle.Information, "Colore selezionato")
-        If I = 6 Then
+        If I = vbYes Then
             Me.Button2_Click(sender, e)
         Else
             Tempo.Enabled = True

@@ -52,9 +52,8 @@ Partial Friend Class ColoriNew
         ' The RGB text is read from Label5 as it stands. This handler only writes Label3 and the
         ' BackColor of Label4, Label6 and Label8.
         I = MsgBox("Vuoi selezionare questo colore" & vbCrLf & "RGB " & Label5.Text, vbYesNo + vbInformation, "Colore selezionato")
-        ' 6 is the Yes result. With vbYesNo the box returns only Yes or No, so every other path
-        ' here means No.
-        If I = 6 Then
+        ' With vbYesNo the box returns only Yes or No, so every other path here means No.
+        If I = vbYes Then
             ' Button2_Click receives the clicked swatch as sender, not Button2.
             Button2_Click(sender, e)
         Else
@@ -94,7 +93,7 @@ Partial Friend Class ColoriNew
         Me.BackColor = _Colori_236.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbCrLf & "RGB " & Label5.Text, vbYesNo + vbInformation, "Colore selezionato")
-        If I = 6 Then
+        If I = vbYes Then
             Button2_Click(sender, e)
         Else
             Tempo.Enabled = True
@@ -131,7 +130,7 @@ Partial Friend Class ColoriNew
         Me.BackColor = _Colori_237.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbCrLf & "RGB " & Label5.Text, vbYesNo + vbInformation, "Colore selezionato")
-        If I = 6 Then
+        If I = vbYes Then
             Button2_Click(sender, e)
         Else
             Tempo.Enabled = True
@@ -156,7 +155,7 @@ Partial Friend Class ColoriNew
 		Me.BackColor = sender.BackColor
 		Tempo.Enabled = False
 		I = MsgBox("Vuoi selezionare questo colore" & vbCrLf & "RGB " & Label5.Text, vbYesNo + vbInformation, "Colore selezionato")
-		If I = 6 Then
+		If I = vbYes Then
 			Button2_Click(sender, e)
 		Else
 			Tempo.Enabled = True
@@ -191,7 +190,7 @@ Partial Friend Class ColoriNew
         Me.BackColor = _Grigio_0.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbCrLf & "RGB " & Label5.Text, vbYesNo + vbInformation, "Colore selezionato")
-        If I = 6 Then
+        If I = vbYes Then
             Button2_Click(sender, e)
         Else
             Tempo.Enabled = True
@@ -228,7 +227,7 @@ Partial Friend Class ColoriNew
         Me.BackColor = _Grigio_1.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbCrLf & "RGB " & Label5.Text, vbYesNo + vbInformation, "Colore selezionato")
-        If I = 6 Then
+        If I = vbYes Then
             Button2_Click(sender, e)
         Else
             Tempo.Enabled = True
@@ -265,7 +264,7 @@ Partial Friend Class ColoriNew
         Me.BackColor = _Grigio_2.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbCrLf & "RGB " & Label5.Text, vbYesNo + vbInformation, "Colore selezionato")
-        If I = 6 Then
+        If I = vbYes Then
             Button2_Click(sender, e)
         Else
             Tempo.Enabled = True
@@ -302,7 +301,7 @@ Partial Friend Class ColoriNew
         Me.BackColor = _Grigio_3.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbCrLf & "RGB " & Label5.Text, vbYesNo + vbInformation, "Colore selezionato")
-        If I = 6 Then
+        If I = vbYes Then
             Button2_Click(sender, e)
         Else
             Tempo.Enabled = True
@@ -339,7 +338,7 @@ Partial Friend Class ColoriNew
         Me.BackColor = _Grigio_4.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbCrLf & "RGB " & Label5.Text, vbYesNo + vbInformation, "Colore selezionato")
-        If I = 6 Then
+        If I = vbYes Then
             Button2_Click(sender, e)
         Else
             Tempo.Enabled = True
@@ -376,7 +375,7 @@ Partial Friend Class ColoriNew
         Me.BackColor = _Grigio_5.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbCrLf & "RGB " & Label5.Text, vbYesNo + vbInformation, "Colore selezionato")
-        If I = 6 Then
+        If I = vbYes Then
             Button2_Click(sender, e)
         Else
             Tempo.Enabled = True
@@ -413,7 +412,7 @@ Partial Friend Class ColoriNew
         Me.BackColor = _Grigio_6.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbCrLf & "RGB " & Label5.Text, vbYesNo + vbInformation, "Colore selezionato")
-        If I = 6 Then
+        If I = vbYes Then
             Button2_Click(sender, e)
         Else
             Tempo.Enabled = True
@@ -450,7 +449,7 @@ Partial Friend Class ColoriNew
         Me.BackColor = _Grigio_7.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbCrLf & "RGB " & Label5.Text, vbYesNo + vbInformation, "Colore selezionato")
-        If I = 6 Then
+        If I = vbYes Then
             Button2_Click(sender, e)
         Else
             Tempo.Enabled = True
@@ -487,7 +486,7 @@ Partial Friend Class ColoriNew
         Me.BackColor = _Grigio_8.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbCrLf & "RGB " & Label5.Text, vbYesNo + vbInformation, "Colore selezionato")
-        If I = 6 Then
+        If I = vbYes Then
             Button2_Click(sender, e)
         Else
             Tempo.Enabled = True
@@ -524,7 +523,7 @@ Partial Friend Class ColoriNew
         Me.BackColor = _Grigio_9.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbCrLf & "RGB " & Label5.Text, vbYesNo + vbInformation, "Colore selezionato")
-        If I = 6 Then
+        If I = vbYes Then
             Button2_Click(sender, e)
         Else
             Tempo.Enabled = True
@@ -561,7 +560,7 @@ Partial Friend Class ColoriNew
         Me.BackColor = _Grigio_10.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbCrLf & "RGB " & Label5.Text, vbYesNo + vbInformation, "Colore selezionato")
-        If I = 6 Then
+        If I = vbYes Then
             Button2_Click(sender, e)
         Else
             Tempo.Enabled = True
@@ -598,7 +597,7 @@ Partial Friend Class ColoriNew
         Me.BackColor = _Grigio_11.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbCrLf & "RGB " & Label5.Text, vbYesNo + vbInformation, "Colore selezionato")
-        If I = 6 Then
+        If I = vbYes Then
             Button2_Click(sender, e)
         Else
             Tempo.Enabled = True
@@ -635,7 +634,7 @@ Partial Friend Class ColoriNew
         Me.BackColor = _Grigio_12.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbCrLf & "RGB " & Label5.Text, vbYesNo + vbInformation, "Colore selezionato")
-        If I = 6 Then
+        If I = vbYes Then
             Button2_Click(sender, e)
         Else
             Tempo.Enabled = True
@@ -672,7 +671,7 @@ Partial Friend Class ColoriNew
         Me.BackColor = _Grigio_13.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbCrLf & "RGB " & Label5.Text, vbYesNo + vbInformation, "Colore selezionato")
-        If I = 6 Then
+        If I = vbYes Then
             Button2_Click(sender, e)
         Else
             Tempo.Enabled = True
@@ -709,7 +708,7 @@ Partial Friend Class ColoriNew
         Me.BackColor = _Grigio_14.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbCrLf & "RGB " & Label5.Text, vbYesNo + vbInformation, "Colore selezionato")
-        If I = 6 Then
+        If I = vbYes Then
             Button2_Click(sender, e)
         Else
             Tempo.Enabled = True
@@ -746,7 +745,7 @@ Partial Friend Class ColoriNew
         Me.BackColor = _Grigio_15.BackColor
         Tempo.Enabled = False
         I = MsgBox("Vuoi selezionare questo colore" & vbCrLf & "RGB " & Label5.Text, vbYesNo + vbInformation, "Colore selezionato")
-        If I = 6 Then
+        If I = vbYes Then
             Button2_Click(sender, e)
         Else
             Tempo.Enabled = True

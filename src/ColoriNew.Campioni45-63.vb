@@ -11,7 +11,7 @@ Partial Class ColoriNew
     Private Sub _Colori_45_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles _Colori_45.Click
         ' Declared As Object, so the And, GetSysColor and Hex calls below are late-bound on the
         ' boxed Integer from ToOle.
-        Dim OldVal As Object
+        Dim ColoreDecimale As Object
         Dim RestCol As Long
         Dim Red As Long
         Dim Green As Long
@@ -26,18 +26,18 @@ Partial Class ColoriNew
 
         ' ToOle gives &H00BBGGRR for an ordinary colour. For a system colour it gives &H80000000
         ' plus the system colour index, so the high byte is not zero.
-        OldVal = System.Drawing.ColorTranslator.ToOle(Me._Colori_45.BackColor)
+        ColoreDecimale = System.Drawing.ColorTranslator.ToOle(Me._Colori_45.BackColor)
 
         ' &HFF000000 is a negative Integer literal. The test is true only when the high byte is
         ' set, which is only for a system colour.
-        If (OldVal And &HFF000000) <> 0 Then
+        If (ColoreDecimale And &HFF000000) <> 0 Then
             ' The low 24 bits are the system colour index, and that index is what goes to
             ' GetSysColor.
-            OldVal = GetSysColor(OldVal And &HFFFFFF)
+            ColoreDecimale = GetSysColor(ColoreDecimale And &HFFFFFF)
         End If
         ' FromOle and ToArgb put red in the high byte, and the code is padded to six digits. For
         ' example, R=255, G=128, B=0 gives &H0080FF, so the label reads "#FF8000".
-        Me.Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(OldVal).ToArgb() And &HFFFFFF), 6)
+        Me.Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(ColoreDecimale).ToArgb() And &HFFFFFF), 6)
         ' Tinting the whole form as well as the labels makes the preview visible behind the
         ' question box.
         Me.BackColor = _Colori_45.BackColor
@@ -45,9 +45,8 @@ Partial Class ColoriNew
         ' Information (64) plus vbYesNo (4) gives an information icon with Yes and No buttons. The
         ' RGB text is read from Label5 as it stands and is not set in this handler.
         Me.I = MsgBox("Vuoi selezionare questo colore" & vbNewLine & "RGB " & Me.Label5.Text, MsgBoxStyle.Information + vbYesNo, "Colore selezionato")
-        ' 6 is the MsgBoxResult value for Yes. Any other answer, including closing the box, takes
-        ' the Else branch.
-        If Me.I = 6 Then
+        ' Any answer other than Yes, including closing the box, takes the Else branch.
+        If Me.I = vbYes Then
             Me.Button2_Click(sender, e)
         Else
             ' The timer is restarted only on this path. On Yes it stays off unless Button2_Click
@@ -59,7 +58,7 @@ Partial Class ColoriNew
     ''' Same steps as _Colori_45_Click, for _Colori_46.
     ''' </summary>
     Private Sub _Colori_46_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles _Colori_46.Click
-        Dim OldVal As Object
+        Dim ColoreDecimale As Object
         Dim RestCol As Long
         Dim Red As Long
         Dim Green As Long
@@ -71,16 +70,16 @@ Partial Class ColoriNew
         Green = 0
         Red = 0
 
-        OldVal = System.Drawing.ColorTranslator.ToOle(Me._Colori_46.BackColor)
+        ColoreDecimale = System.Drawing.ColorTranslator.ToOle(Me._Colori_46.BackColor)
 
-        If (OldVal And &HFF000000) <> 0 Then
-            OldVal = GetSysColor(OldVal And &HFFFFFF)
+        If (ColoreDecimale And &HFF000000) <> 0 Then
+            ColoreDecimale = GetSysColor(ColoreDecimale And &HFFFFFF)
         End If
-        Me.Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(OldVal).ToArgb() And &HFFFFFF), 6)
+        Me.Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(ColoreDecimale).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_46.BackColor
         Me.Tempo.Enabled = False
         Me.I = MsgBox("Vuoi selezionare questo colore" & vbNewLine & "RGB " & Me.Label5.Text, MsgBoxStyle.Information + vbYesNo, "Colore selezionato")
-        If Me.I = 6 Then
+        If Me.I = vbYes Then
             Me.Button2_Click(sender, e)
         Else
             Me.Tempo.Enabled = True
@@ -90,7 +89,7 @@ Partial Class ColoriNew
     ''' Same steps as _Colori_45_Click, for _Colori_47.
     ''' </summary>
     Private Sub _Colori_47_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles _Colori_47.Click
-        Dim OldVal As Object
+        Dim ColoreDecimale As Object
         Dim RestCol As Long
         Dim Red As Long
         Dim Green As Long
@@ -102,16 +101,16 @@ Partial Class ColoriNew
         Green = 0
         Red = 0
 
-        OldVal = System.Drawing.ColorTranslator.ToOle(Me._Colori_47.BackColor)
+        ColoreDecimale = System.Drawing.ColorTranslator.ToOle(Me._Colori_47.BackColor)
 
-        If (OldVal And &HFF000000) <> 0 Then
-            OldVal = GetSysColor(OldVal And &HFFFFFF)
+        If (ColoreDecimale And &HFF000000) <> 0 Then
+            ColoreDecimale = GetSysColor(ColoreDecimale And &HFFFFFF)
         End If
-        Me.Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(OldVal).ToArgb() And &HFFFFFF), 6)
+        Me.Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(ColoreDecimale).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_47.BackColor
         Me.Tempo.Enabled = False
         Me.I = MsgBox("Vuoi selezionare questo colore" & vbNewLine & "RGB " & Me.Label5.Text, MsgBoxStyle.Information + vbYesNo, "Colore selezionato")
-        If Me.I = 6 Then
+        If Me.I = vbYes Then
             Me.Button2_Click(sender, e)
         Else
             Me.Tempo.Enabled = True
@@ -121,7 +120,7 @@ Partial Class ColoriNew
     ''' Same steps as _Colori_45_Click, for _Colori_48.
     ''' </summary>
     Private Sub _Colori_48_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles _Colori_48.Click
-        Dim OldVal As Object
+        Dim ColoreDecimale As Object
         Dim RestCol As Long
         Dim Red As Long
         Dim Green As Long
@@ -133,16 +132,16 @@ Partial Class ColoriNew
         Green = 0
         Red = 0
 
-        OldVal = System.Drawing.ColorTranslator.ToOle(Me._Colori_48.BackColor)
+        ColoreDecimale = System.Drawing.ColorTranslator.ToOle(Me._Colori_48.BackColor)
 
-        If (OldVal And &HFF000000) <> 0 Then
-            OldVal = GetSysColor(OldVal And &HFFFFFF)
+        If (ColoreDecimale And &HFF000000) <> 0 Then
+            ColoreDecimale = GetSysColor(ColoreDecimale And &HFFFFFF)
         End If
-        Me.Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(OldVal).ToArgb() And &HFFFFFF), 6)
+        Me.Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(ColoreDecimale).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_48.BackColor
         Me.Tempo.Enabled = False
         Me.I = MsgBox("Vuoi selezionare questo colore" & vbNewLine & "RGB " & Me.Label5.Text, MsgBoxStyle.Information + vbYesNo, "Colore selezionato")
-        If Me.I = 6 Then
+        If Me.I = vbYes Then
             Me.Button2_Click(sender, e)
         Else
             Me.Tempo.Enabled = True
@@ -152,7 +151,7 @@ Partial Class ColoriNew
     ''' Same steps as _Colori_45_Click, for _Colori_49.
     ''' </summary>
     Private Sub _Colori_49_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles _Colori_49.Click
-        Dim OldVal As Object
+        Dim ColoreDecimale As Object
         Dim RestCol As Long
         Dim Red As Long
         Dim Green As Long
@@ -164,16 +163,16 @@ Partial Class ColoriNew
         Green = 0
         Red = 0
 
-        OldVal = System.Drawing.ColorTranslator.ToOle(Me._Colori_49.BackColor)
+        ColoreDecimale = System.Drawing.ColorTranslator.ToOle(Me._Colori_49.BackColor)
 
-        If (OldVal And &HFF000000) <> 0 Then
-            OldVal = GetSysColor(OldVal And &HFFFFFF)
+        If (ColoreDecimale And &HFF000000) <> 0 Then
+            ColoreDecimale = GetSysColor(ColoreDecimale And &HFFFFFF)
         End If
-        Me.Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(OldVal).ToArgb() And &HFFFFFF), 6)
+        Me.Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(ColoreDecimale).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_49.BackColor
         Me.Tempo.Enabled = False
         Me.I = MsgBox("Vuoi selezionare questo colore" & vbNewLine & "RGB " & Me.Label5.Text, MsgBoxStyle.Information + vbYesNo, "Colore selezionato")
-        If Me.I = 6 Then
+        If Me.I = vbYes Then
             Me.Button2_Click(sender, e)
         Else
             Me.Tempo.Enabled = True
@@ -183,7 +182,7 @@ Partial Class ColoriNew
     ''' Same steps as _Colori_45_Click, for _Colori_50.
     ''' </summary>
     Private Sub _Colori_50_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles _Colori_50.Click
-        Dim OldVal As Object
+        Dim ColoreDecimale As Object
         Dim RestCol As Long
         Dim Red As Long
         Dim Green As Long
@@ -195,16 +194,16 @@ Partial Class ColoriNew
         Green = 0
         Red = 0
 
-        OldVal = System.Drawing.ColorTranslator.ToOle(Me._Colori_50.BackColor)
+        ColoreDecimale = System.Drawing.ColorTranslator.ToOle(Me._Colori_50.BackColor)
 
-        If (OldVal And &HFF000000) <> 0 Then
-            OldVal = GetSysColor(OldVal And &HFFFFFF)
+        If (ColoreDecimale And &HFF000000) <> 0 Then
+            ColoreDecimale = GetSysColor(ColoreDecimale And &HFFFFFF)
         End If
-        Me.Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(OldVal).ToArgb() And &HFFFFFF), 6)
+        Me.Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(ColoreDecimale).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_50.BackColor
         Me.Tempo.Enabled = False
         Me.I = MsgBox("Vuoi selezionare questo colore" & vbNewLine & "RGB " & Me.Label5.Text, MsgBoxStyle.Information + vbYesNo, "Colore selezionato")
-        If Me.I = 6 Then
+        If Me.I = vbYes Then
             Me.Button2_Click(sender, e)
         Else
             Me.Tempo.Enabled = True
@@ -214,7 +213,7 @@ Partial Class ColoriNew
     ''' Same steps as _Colori_45_Click, for _Colori_51.
     ''' </summary>
     Private Sub _Colori_51_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles _Colori_51.Click
-        Dim OldVal As Object
+        Dim ColoreDecimale As Object
         Dim RestCol As Long
         Dim Red As Long
         Dim Green As Long
@@ -226,16 +225,16 @@ Partial Class ColoriNew
         Green = 0
         Red = 0
 
-        OldVal = System.Drawing.ColorTranslator.ToOle(Me._Colori_51.BackColor)
+        ColoreDecimale = System.Drawing.ColorTranslator.ToOle(Me._Colori_51.BackColor)
 
-        If (OldVal And &HFF000000) <> 0 Then
-            OldVal = GetSysColor(OldVal And &HFFFFFF)
+        If (ColoreDecimale And &HFF000000) <> 0 Then
+            ColoreDecimale = GetSysColor(ColoreDecimale And &HFFFFFF)
         End If
-        Me.Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(OldVal).ToArgb() And &HFFFFFF), 6)
+        Me.Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(ColoreDecimale).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_51.BackColor
         Me.Tempo.Enabled = False
         Me.I = MsgBox("Vuoi selezionare questo colore" & vbNewLine & "RGB " & Me.Label5.Text, MsgBoxStyle.Information + vbYesNo, "Colore selezionato")
-        If Me.I = 6 Then
+        If Me.I = vbYes Then
             Me.Button2_Click(sender, e)
         Else
             Me.Tempo.Enabled = True
@@ -245,7 +244,7 @@ Partial Class ColoriNew
     ''' Same steps as _Colori_45_Click, for _Colori_52.
     ''' </summary>
     Private Sub _Colori_52_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles _Colori_52.Click
-        Dim OldVal As Object
+        Dim ColoreDecimale As Object
         Dim RestCol As Long
         Dim Red As Long
         Dim Green As Long
@@ -257,16 +256,16 @@ Partial Class ColoriNew
         Green = 0
         Red = 0
 
-        OldVal = System.Drawing.ColorTranslator.ToOle(Me._Colori_52.BackColor)
+        ColoreDecimale = System.Drawing.ColorTranslator.ToOle(Me._Colori_52.BackColor)
 
-        If (OldVal And &HFF000000) <> 0 Then
-            OldVal = GetSysColor(OldVal And &HFFFFFF)
+        If (ColoreDecimale And &HFF000000) <> 0 Then
+            ColoreDecimale = GetSysColor(ColoreDecimale And &HFFFFFF)
         End If
-        Me.Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(OldVal).ToArgb() And &HFFFFFF), 6)
+        Me.Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(ColoreDecimale).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_52.BackColor
         Me.Tempo.Enabled = False
         Me.I = MsgBox("Vuoi selezionare questo colore" & vbNewLine & "RGB " & Me.Label5.Text, MsgBoxStyle.Information + vbYesNo, "Colore selezionato")
-        If Me.I = 6 Then
+        If Me.I = vbYes Then
             Me.Button2_Click(sender, e)
         Else
             Me.Tempo.Enabled = True
@@ -276,7 +275,7 @@ Partial Class ColoriNew
     ''' Same steps as _Colori_45_Click, for _Colori_53.
     ''' </summary>
     Private Sub _Colori_53_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles _Colori_53.Click
-        Dim OldVal As Object
+        Dim ColoreDecimale As Object
         Dim RestCol As Long
         Dim Red As Long
         Dim Green As Long
@@ -288,16 +287,16 @@ Partial Class ColoriNew
         Green = 0
         Red = 0
 
-        OldVal = System.Drawing.ColorTranslator.ToOle(Me._Colori_53.BackColor)
+        ColoreDecimale = System.Drawing.ColorTranslator.ToOle(Me._Colori_53.BackColor)
 
-        If (OldVal And &HFF000000) <> 0 Then
-            OldVal = GetSysColor(OldVal And &HFFFFFF)
+        If (ColoreDecimale And &HFF000000) <> 0 Then
+            ColoreDecimale = GetSysColor(ColoreDecimale And &HFFFFFF)
         End If
-        Me.Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(OldVal).ToArgb() And &HFFFFFF), 6)
+        Me.Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(ColoreDecimale).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_53.BackColor
         Me.Tempo.Enabled = False
         Me.I = MsgBox("Vuoi selezionare questo colore" & vbNewLine & "RGB " & Me.Label5.Text, MsgBoxStyle.Information + vbYesNo, "Colore selezionato")
-        If Me.I = 6 Then
+        If Me.I = vbYes Then
             Me.Button2_Click(sender, e)
         Else
             Me.Tempo.Enabled = True
@@ -307,7 +306,7 @@ Partial Class ColoriNew
     ''' Same steps as _Colori_45_Click, for _Colori_54.
     ''' </summary>
     Private Sub _Colori_54_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles _Colori_54.Click
-        Dim OldVal As Object
+        Dim ColoreDecimale As Object
         Dim RestCol As Long
         Dim Red As Long
         Dim Green As Long
@@ -319,16 +318,16 @@ Partial Class ColoriNew
         Green = 0
         Red = 0
 
-        OldVal = System.Drawing.ColorTranslator.ToOle(Me._Colori_54.BackColor)
+        ColoreDecimale = System.Drawing.ColorTranslator.ToOle(Me._Colori_54.BackColor)
 
-        If (OldVal And &HFF000000) <> 0 Then
-            OldVal = GetSysColor(OldVal And &HFFFFFF)
+        If (ColoreDecimale And &HFF000000) <> 0 Then
+            ColoreDecimale = GetSysColor(ColoreDecimale And &HFFFFFF)
         End If
-        Me.Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(OldVal).ToArgb() And &HFFFFFF), 6)
+        Me.Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(ColoreDecimale).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_54.BackColor
         Me.Tempo.Enabled = False
         Me.I = MsgBox("Vuoi selezionare questo colore" & vbNewLine & "RGB " & Me.Label5.Text, MsgBoxStyle.Information + vbYesNo, "Colore selezionato")
-        If Me.I = 6 Then
+        If Me.I = vbYes Then
             Me.Button2_Click(sender, e)
         Else
             Me.Tempo.Enabled = True
@@ -338,7 +337,7 @@ Partial Class ColoriNew
     ''' Same steps as _Colori_45_Click, for _Colori_55.
     ''' </summary>
     Private Sub _Colori_55_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles _Colori_55.Click
-        Dim OldVal As Object
+        Dim ColoreDecimale As Object
         Dim RestCol As Long
         Dim Red As Long
         Dim Green As Long
@@ -350,16 +349,16 @@ Partial Class ColoriNew
         Green = 0
         Red = 0
 
-        OldVal = System.Drawing.ColorTranslator.ToOle(Me._Colori_55.BackColor)
+        ColoreDecimale = System.Drawing.ColorTranslator.ToOle(Me._Colori_55.BackColor)
 
-        If (OldVal And &HFF000000) <> 0 Then
-            OldVal = GetSysColor(OldVal And &HFFFFFF)
+        If (ColoreDecimale And &HFF000000) <> 0 Then
+            ColoreDecimale = GetSysColor(ColoreDecimale And &HFFFFFF)
         End If
-        Me.Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(OldVal).ToArgb() And &HFFFFFF), 6)
+        Me.Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(ColoreDecimale).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_55.BackColor
         Me.Tempo.Enabled = False
         Me.I = MsgBox("Vuoi selezionare questo colore" & vbNewLine & "RGB " & Me.Label5.Text, MsgBoxStyle.Information + vbYesNo, "Colore selezionato")
-        If Me.I = 6 Then
+        If Me.I = vbYes Then
             Me.Button2_Click(sender, e)
         Else
             Me.Tempo.Enabled = True
@@ -369,7 +368,7 @@ Partial Class ColoriNew
     ''' Same steps as _Colori_45_Click, for _Colori_56.
     ''' </summary>
     Private Sub _Colori_56_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles _Colori_56.Click
-        Dim OldVal As Object
+        Dim ColoreDecimale As Object
         Dim RestCol As Long
         Dim Red As Long
         Dim Green As Long
@@ -381,16 +380,16 @@ Partial Class ColoriNew
         Green = 0
         Red = 0
 
-        OldVal = System.Drawing.ColorTranslator.ToOle(Me._Colori_56.BackColor)
+        ColoreDecimale = System.Drawing.ColorTranslator.ToOle(Me._Colori_56.BackColor)
 
-        If (OldVal And &HFF000000) <> 0 Then
-            OldVal = GetSysColor(OldVal And &HFFFFFF)
+        If (ColoreDecimale And &HFF000000) <> 0 Then
+            ColoreDecimale = GetSysColor(ColoreDecimale And &HFFFFFF)
         End If
-        Me.Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(OldVal).ToArgb() And &HFFFFFF), 6)
+        Me.Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(ColoreDecimale).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_56.BackColor
         Me.Tempo.Enabled = False
         Me.I = MsgBox("Vuoi selezionare questo colore" & vbNewLine & "RGB " & Me.Label5.Text, MsgBoxStyle.Information + vbYesNo, "Colore selezionato")
-        If Me.I = 6 Then
+        If Me.I = vbYes Then
             Me.Button2_Click(sender, e)
         Else
             Me.Tempo.Enabled = True
@@ -400,7 +399,7 @@ Partial Class ColoriNew
     ''' Same steps as _Colori_45_Click, for _Colori_57.
     ''' </summary>
     Private Sub _Colori_57_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles _Colori_57.Click
-        Dim OldVal As Object
+        Dim ColoreDecimale As Object
         Dim RestCol As Long
         Dim Red As Long
         Dim Green As Long
@@ -412,16 +411,16 @@ Partial Class ColoriNew
         Green = 0
         Red = 0
 
-        OldVal = System.Drawing.ColorTranslator.ToOle(Me._Colori_57.BackColor)
+        ColoreDecimale = System.Drawing.ColorTranslator.ToOle(Me._Colori_57.BackColor)
 
-        If (OldVal And &HFF000000) <> 0 Then
-            OldVal = GetSysColor(OldVal And &HFFFFFF)
+        If (ColoreDecimale And &HFF000000) <> 0 Then
+            ColoreDecimale = GetSysColor(ColoreDecimale And &HFFFFFF)
         End If
-        Me.Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(OldVal).ToArgb() And &HFFFFFF), 6)
+        Me.Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(ColoreDecimale).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_57.BackColor
         Me.Tempo.Enabled = False
         Me.I = MsgBox("Vuoi selezionare questo colore" & vbNewLine & "RGB " & Me.Label5.Text, MsgBoxStyle.Information + vbYesNo, "Colore selezionato")
-        If Me.I = 6 Then
+        If Me.I = vbYes Then
             Me.Button2_Click(sender, e)
         Else
             Me.Tempo.Enabled = True
@@ -432,7 +431,7 @@ Partial Class ColoriNew
     ''' Same steps as _Colori_45_Click, for _Colori_58.
     ''' </summary>
     Private Sub _Colori_58_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles _Colori_58.Click
-        Dim OldVal As Object
+        Dim ColoreDecimale As Object
         Dim RestCol As Long
         Dim Red As Long
         Dim Green As Long
@@ -444,16 +443,16 @@ Partial Class ColoriNew
         Green = 0
         Red = 0
 
-        OldVal = System.Drawing.ColorTranslator.ToOle(Me._Colori_58.BackColor)
+        ColoreDecimale = System.Drawing.ColorTranslator.ToOle(Me._Colori_58.BackColor)
 
-        If (OldVal And &HFF000000) <> 0 Then
-            OldVal = GetSysColor(OldVal And &HFFFFFF)
+        If (ColoreDecimale And &HFF000000) <> 0 Then
+            ColoreDecimale = GetSysColor(ColoreDecimale And &HFFFFFF)
         End If
-        Me.Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(OldVal).ToArgb() And &HFFFFFF), 6)
+        Me.Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(ColoreDecimale).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_58.BackColor
         Me.Tempo.Enabled = False
         Me.I = MsgBox("Vuoi selezionare questo colore" & vbNewLine & "RGB " & Me.Label5.Text, MsgBoxStyle.Information + vbYesNo, "Colore selezionato")
-        If Me.I = 6 Then
+        If Me.I = vbYes Then
             Me.Button2_Click(sender, e)
         Else
             Me.Tempo.Enabled = True
@@ -463,7 +462,7 @@ Partial Class ColoriNew
     ''' Same steps as _Colori_45_Click, for _Colori_59.
     ''' </summary>
     Private Sub _Colori_59_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles _Colori_59.Click
-        Dim OldVal As Object
+        Dim ColoreDecimale As Object
         Dim RestCol As Long
         Dim Red As Long
         Dim Green As Long
@@ -475,16 +474,16 @@ Partial Class ColoriNew
         Green = 0
         Red = 0
 
-        OldVal = System.Drawing.ColorTranslator.ToOle(Me._Colori_59.BackColor)
+        ColoreDecimale = System.Drawing.ColorTranslator.ToOle(Me._Colori_59.BackColor)
 
-        If (OldVal And &HFF000000) <> 0 Then
-            OldVal = GetSysColor(OldVal And &HFFFFFF)
+        If (ColoreDecimale And &HFF000000) <> 0 Then
+            ColoreDecimale = GetSysColor(ColoreDecimale And &HFFFFFF)
         End If
-        Me.Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(OldVal).ToArgb() And &HFFFFFF), 6)
+        Me.Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(ColoreDecimale).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_59.BackColor
         Me.Tempo.Enabled = False
         Me.I = MsgBox("Vuoi selezionare questo colore" & vbNewLine & "RGB " & Me.Label5.Text, MsgBoxStyle.Information + vbYesNo, "Colore selezionato")
-        If Me.I = 6 Then
+        If Me.I = vbYes Then
             Me.Button2_Click(sender, e)
         Else
             Me.Tempo.Enabled = True
@@ -494,7 +493,7 @@ Partial Class ColoriNew
     ''' Same steps as _Colori_45_Click, for _Colori_60.
     ''' </summary>
     Private Sub _Colori_60_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles _Colori_60.Click
-        Dim OldVal As Object
+        Dim ColoreDecimale As Object
         Dim RestCol As Long
         Dim Red As Long
         Dim Green As Long
@@ -506,16 +505,16 @@ Partial Class ColoriNew
         Green = 0
         Red = 0
 
-        OldVal = System.Drawing.ColorTranslator.ToOle(Me._Colori_60.BackColor)
+        ColoreDecimale = System.Drawing.ColorTranslator.ToOle(Me._Colori_60.BackColor)
 
-        If (OldVal And &HFF000000) <> 0 Then
-            OldVal = GetSysColor(OldVal And &HFFFFFF)
+        If (ColoreDecimale And &HFF000000) <> 0 Then
+            ColoreDecimale = GetSysColor(ColoreDecimale And &HFFFFFF)
         End If
-        Me.Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(OldVal).ToArgb() And &HFFFFFF), 6)
+        Me.Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(ColoreDecimale).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_60.BackColor
         Me.Tempo.Enabled = False
         Me.I = MsgBox("Vuoi selezionare questo colore" & vbNewLine & "RGB " & Me.Label5.Text, MsgBoxStyle.Information + vbYesNo, "Colore selezionato")
-        If Me.I = 6 Then
+        If Me.I = vbYes Then
             Me.Button2_Click(sender, e)
         Else
             Me.Tempo.Enabled = True
@@ -525,7 +524,7 @@ Partial Class ColoriNew
     ''' Same steps as _Colori_45_Click, for _Colori_61.
     ''' </summary>
     Private Sub _Colori_61_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles _Colori_61.Click
-        Dim OldVal As Object
+        Dim ColoreDecimale As Object
         Dim RestCol As Long
         Dim Red As Long
         Dim Green As Long
@@ -537,16 +536,16 @@ Partial Class ColoriNew
         Green = 0
         Red = 0
 
-        OldVal = System.Drawing.ColorTranslator.ToOle(Me._Colori_61.BackColor)
+        ColoreDecimale = System.Drawing.ColorTranslator.ToOle(Me._Colori_61.BackColor)
 
-        If (OldVal And &HFF000000) <> 0 Then
-            OldVal = GetSysColor(OldVal And &HFFFFFF)
+        If (ColoreDecimale And &HFF000000) <> 0 Then
+            ColoreDecimale = GetSysColor(ColoreDecimale And &HFFFFFF)
         End If
-        Me.Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(OldVal).ToArgb() And &HFFFFFF), 6)
+        Me.Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(ColoreDecimale).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_61.BackColor
         Me.Tempo.Enabled = False
         Me.I = MsgBox("Vuoi selezionare questo colore" & vbNewLine & "RGB " & Me.Label5.Text, MsgBoxStyle.Information + vbYesNo, "Colore selezionato")
-        If Me.I = 6 Then
+        If Me.I = vbYes Then
             Me.Button2_Click(sender, e)
         Else
             Me.Tempo.Enabled = True
@@ -556,7 +555,7 @@ Partial Class ColoriNew
     ''' Same steps as _Colori_45_Click, for _Colori_62.
     ''' </summary>
     Private Sub _Colori_62_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles _Colori_62.Click
-        Dim OldVal As Object
+        Dim ColoreDecimale As Object
         Dim RestCol As Long
         Dim Red As Long
         Dim Green As Long
@@ -568,16 +567,16 @@ Partial Class ColoriNew
         Green = 0
         Red = 0
 
-        OldVal = System.Drawing.ColorTranslator.ToOle(Me._Colori_62.BackColor)
+        ColoreDecimale = System.Drawing.ColorTranslator.ToOle(Me._Colori_62.BackColor)
 
-        If (OldVal And &HFF000000) <> 0 Then
-            OldVal = GetSysColor(OldVal And &HFFFFFF)
+        If (ColoreDecimale And &HFF000000) <> 0 Then
+            ColoreDecimale = GetSysColor(ColoreDecimale And &HFFFFFF)
         End If
-        Me.Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(OldVal).ToArgb() And &HFFFFFF), 6)
+        Me.Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(ColoreDecimale).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_62.BackColor
         Me.Tempo.Enabled = False
         Me.I = MsgBox("Vuoi selezionare questo colore" & vbNewLine & "RGB " & Me.Label5.Text, MsgBoxStyle.Information + vbYesNo, "Colore selezionato")
-        If Me.I = 6 Then
+        If Me.I = vbYes Then
             Me.Button2_Click(sender, e)
         Else
             Me.Tempo.Enabled = True
@@ -587,7 +586,7 @@ Partial Class ColoriNew
     ''' Same steps as _Colori_45_Click, for _Colori_63, the last swatch in the grid.
     ''' </summary>
     Private Sub _Colori_63_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles _Colori_63.Click
-        Dim OldVal As Object
+        Dim ColoreDecimale As Object
         Dim RestCol As Long
         Dim Red As Long
         Dim Green As Long
@@ -599,16 +598,16 @@ Partial Class ColoriNew
         Green = 0
         Red = 0
 
-        OldVal = System.Drawing.ColorTranslator.ToOle(Me._Colori_63.BackColor)
+        ColoreDecimale = System.Drawing.ColorTranslator.ToOle(Me._Colori_63.BackColor)
 
-        If (OldVal And &HFF000000) <> 0 Then
-            OldVal = GetSysColor(OldVal And &HFFFFFF)
+        If (ColoreDecimale And &HFF000000) <> 0 Then
+            ColoreDecimale = GetSysColor(ColoreDecimale And &HFFFFFF)
         End If
-        Me.Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(OldVal).ToArgb() And &HFFFFFF), 6)
+        Me.Label3.Text = "#" & Microsoft.VisualBasic.Right("00000" & Hex(ColorTranslator.FromOle(ColoreDecimale).ToArgb() And &HFFFFFF), 6)
         Me.BackColor = _Colori_63.BackColor
         Me.Tempo.Enabled = False
         Me.I = MsgBox("Vuoi selezionare questo colore" & vbNewLine & "RGB " & Me.Label5.Text, MsgBoxStyle.Information + vbYesNo, "Colore selezionato")
-        If Me.I = 6 Then
+        If Me.I = vbYes Then
             Me.Button2_Click(sender, e)
         Else
             Me.Tempo.Enabled = True

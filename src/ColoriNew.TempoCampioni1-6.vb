@@ -62,7 +62,7 @@ Partial Friend Class ColoriNew
 		' RGB(255, 128, 0) arrives as &H0080FF, giving red 255, green &H8000 / &H100 = 128 and
 		' blue 0.
 		intRed = lngColour And &HFF
-		intGreen = (lngColour And &HFF00) / &H100s
+		intGreen = (lngColour And &HFF00) / &H100
         intBlue = (lngColour And &HFF0000) / &H10000
         TextBox1.Text = intRed
         TextBox2.Text = intGreen
