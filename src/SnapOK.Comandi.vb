@@ -9,7 +9,7 @@ Partial Friend Class SnapOK
 	Dim I As Object
 	
 	Private Sub Check1_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Check1.CheckStateChanged
-		' CheckState 1 is Checked; the text box is editable only while the box is ticked.
+		' The text box is editable only while the box is ticked.
 		If Check1.CheckState = CheckState.Checked Then
 			Text1.Enabled = True
 			Text1.Focus()

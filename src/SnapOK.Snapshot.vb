@@ -145,8 +145,7 @@ Partial Friend Class SnapOK
                                 Riga = 0
                                 SRiga = Space(5)
                                 FileOpen(2, Destinazione, OpenMode.Output)
-                                ' CheckState 1 is Checked. The text becomes the first line of the
-                                ' truncated log.
+                                ' The text becomes the first line of the truncated log.
                                 If Check1.CheckState = CheckState.Checked Then
                                     If Len(Text1.Text) > 0 Then
                                         PrintLine(2, Text1.Text)
